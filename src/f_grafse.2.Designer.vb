@@ -1,0 +1,56 @@
+Partial Class f_grafse
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripContainer1 As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ZIndietro As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ZAvanti As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ZFinestra As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ZTutto As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PropIndicatore As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ColorScheme As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents combo4 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents SaveModello As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ApplyModello As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ch_modpredefinito As System.Windows.Forms.ToolStripButton
+    Friend WithEvents t_data1 As DateTimePicker
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents t_data2 As DateTimePicker
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Precedente As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Successivo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents Yahoo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SwitchScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CiclaRedraw As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PortButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents AggiungiAlPort As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RimuoviDalPort As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RedrawGr As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FlagTrading As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExportButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents SaveImage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintGrafico As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportGrafico As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SLTPButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents NuovoSLTP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SLTPOnOff As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SLTPMove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SLTPEditAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrendButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents AllarmePTL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Trend3P As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,5 @@
+Partial Class f_proptitoli
+  Inherits System.Windows.Forms.Form
+#Region "Codice generato da Progettazione Windows Form "
+#End Region
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripLabel11 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents c_Storicallista As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DownloadToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents LabelToolStrip As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EODOption As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EODDownload As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EODCicla As System.Windows.Forms.ToolStripButton
+    Friend WithEvents t_EODminuti As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents l_minuti As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents c_EODlista As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents EODTestSLTP As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EODTestPTL As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EODTestTS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TickerToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents l_barraticker As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents l_ticker As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TickerBarSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Metastock As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Wizard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Orario As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StoriciToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortafogliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraficiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalisiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllarmiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_PreferenzeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompattaIlDatabaseCorrenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SvuotaCompletamenteIlDatabaseCorrenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScaricaDaYahooToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportaStoriciDaFileMetastockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WizardImportExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditDiTuttiIDatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OperazioniAvanzateDiCancellazioneDeiDatiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenzeSuiDatiOdierniToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScaricaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
