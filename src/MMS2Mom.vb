@@ -522,7 +522,6 @@ Module MMS2Mom
     ''' Copies iBytes raw bytes from the marshalled string into the Short passed by reference. CVI
     ''' calls it with a length of 2.
     ''' </summary>
-    Declare Sub CopyMemoryCVI Lib "Kernel32" Alias "RtlMoveMemory" (ByRef hDest As Short, ByVal hSource As String, ByVal iBytes As Integer)
 
 
     ''' <summary>
@@ -692,7 +691,6 @@ Module MMS2Mom
     ''' <summary>
     ''' External conversion; the raw four-byte value is passed as a string.
     ''' </summary>
-    Declare Function CVSMBF Lib "QPRO32.DLL" (ByVal bstrSingleMBF As String) As Single
 
     ''' <summary>
     ''' Turns a numeric date of the form YYMMDD or CYYMMDD into day/month/year text. Six digits take

@@ -26,6 +26,10 @@ Partial Public Class f_grafse
     Dim VettDatiGiorno() As DatiGiorno
     Dim valxperpan As Integer
     Dim flagnorepeat As Integer
+    Dim AssiColore As Integer
+    Dim AreaPercentualeYGrafico As Integer
+    Dim AreaPercentualeYIndicatore As Integer
+    Dim AreaPercentualeYVolume As Integer
 
     Private Sub CreaEntDB(ByVal tipoent As String, ByVal p1x As Single, ByVal p1y As Single, ByVal p2x As Single, _
                         ByVal p2y As Single, ByVal p3x As Single, ByVal p3y As Single, _

@@ -6,7 +6,7 @@ Partial Public Class f_opzioni
     ''' saved preferences whenever the window regains focus. A list picked but not yet saved is
     ''' replaced.
     ''' </summary>
-    Private Sub f_opzioni_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub f_opzioni_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' The combo items must be reloaded before the saved names are assigned, so that a list
         ' added or removed elsewhere is reflected when the text is matched against the items.
         LoadComboListe()

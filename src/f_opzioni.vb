@@ -796,4 +796,27 @@ Partial Public Class f_opzioni
         Me.c_numerogg.Location = New System.Drawing.Point(183, 26)
     End Sub
 
+    Private Sub f_opzioni_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LoadParametri()
+        TreeView1.SelectedNode = TreeView1.Nodes(ftipoprefer)
+    End Sub
+
+    Private Sub ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ok.Click
+        SaveParametri()
+        SavePreferenze()
+        Me.Close()
+    End Sub
+
+    Private Sub LoadComboListe()
+        c_listastorici.Items.Clear()
+        c_listaodierni.Items.Clear()
+        Dim nome As String
+        For Each file_corrente As String In My.Computer.FileSystem.GetFiles(path_db & "Liste Titoli Yahoo", Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.lis")
+            nome = Mid(Trim(file_corrente), Len(path_db & "Liste Titoli Yahoo") + 2)
+            nome = Mid(nome, 1, Len(Trim(nome)) - 4)
+            c_listastorici.Items.Add(nome)
+            c_listaodierni.Items.Add(nome)
+        Next file_corrente
+    End Sub
+
 End Class

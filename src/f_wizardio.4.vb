@@ -28,6 +28,7 @@ Partial Public Class f_wizardio
         Dim valoreminimo As Single
         Dim valoremassimo As Single
         Dim valorechiusura As Single
+        Dim valore As Single
         Dim valorevolumi As String
         Dim differenza As Single
         Dim ultimochiusura As Single

@@ -44,7 +44,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         On Error Resume Next
         Me.c_Storicallista.Items.Clear()
         Me.c_EODlista.Items.Clear()
@@ -64,7 +64,7 @@ Partial Public Class frmMain
         Me.c_EODlista.Text = PreferenzeGenerali.YahooEODListaTitoli
     End Sub
 
-    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         On Error Resume Next
         ' A minimized window's bounds are not its restored bounds, so the previously saved values
         ' are kept.

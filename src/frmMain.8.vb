@@ -2,13 +2,6 @@ Imports System.IO
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents pbar1 As System.Windows.Forms.ToolStripProgressBar
-    Friend WithEvents Preferenze As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Titoli As System.Windows.Forms.ToolStripButton
-    Friend WithEvents FinestreButton As System.Windows.Forms.ToolStripSplitButton
-    Friend WithEvents InfoLicenza As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EffettuaIlTestSuiTrailingStopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EODTestTSL As System.Windows.Forms.ToolStripButton
 
     Private Sub CaricaAreaDiLavoroDaFileModelloToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaricaAreaDiLavoroDaFileModelloToolStripMenuItem.Click
         Dim FileModello As New OpenFileDialog
@@ -451,28 +444,28 @@ Partial Public Class frmMain
         On Error Resume Next
         ' The working folder is the root of the drive that holds the program, so "C:\Programs\App"
         ' gives "C:\". The last argument, 1, opens the window normally.
-        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "MomentumX.pdf", Nothing, Mid$(Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "MomentumX.pdf", Nothing, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
     Private Sub HelpGuidaCandlestick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpGuidaCandlestick.Click
         On Error Resume Next
-        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "GuidaCandlestick.pdf", Nothing, Mid$(Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "GuidaCandlestick.pdf", Nothing, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
 #Region "HELP WEB"
     Private Sub ConsultaSito_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsultaSito.Click
         On Error Resume Next
-        ShellExecute(Handle.ToInt32, Nothing, "http://www.trading-app.example", Nothing, Mid$(Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Handle.ToInt32, Nothing, "http://www.trading-app.example", Nothing, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
     Private Sub InfoLicenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InfoLicenza.Click
         On Error Resume Next
-        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "InfoLicenza.pdf", Nothing, Mid$(Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "InfoLicenza.pdf", Nothing, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
     Private Sub AcquistaLicenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcquistaLicenza.Click
         On Error Resume Next
-        ShellExecute(Handle.ToInt32, Nothing, "http://www.trading-app.example/licenza.htm", Nothing, Mid$(Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Handle.ToInt32, Nothing, "http://www.trading-app.example/licenza.htm", Nothing, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
 #End Region
@@ -482,7 +475,7 @@ Partial Public Class frmMain
         ' Order matters here. The stored Settings\Options section is deleted first, so the read
         ' that follows cannot bring back the old values. The result is then written back.
         If SeiSicuroNo("Si desidera cancellare tutte le Preferenze attuali e reimpostarle con i valori di default ?") Then
-            DeleteSetting(Application.Info.Title(), "Settings\Options")
+            DeleteSetting(My.Application.Info.Title(), "Settings\Options")
             ReadPreferenze()
             SavePreferenze()
         End If
@@ -491,12 +484,12 @@ Partial Public Class frmMain
 
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         On Error Resume Next
-        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "PresMomentumX.pdf", Nothing, Mid$(Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Handle.ToInt32, Nothing, path_db & "Documenti\" & "PresMomentumX.pdf", Nothing, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 
 #Region "VISUALIZZA YAHOO FINANCE AVANZATO ON-LINE"
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click, ToolStripMenuItem10.Click
-        ShellExecute(Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPAginaRicerca, Nothing, Mid$(Application.Info.DirectoryPath, 1, 1) & ":\", 1)
+        ShellExecute(Handle.ToInt32, Nothing, PreferenzeGenerali.YahooAvanzateWebPAginaRicerca, Nothing, Mid$(My.Application.Info.DirectoryPath, 1, 1) & ":\", 1)
     End Sub
 #End Region
 
