@@ -415,7 +415,7 @@ Module MMain
     Public NumTitoliStorici As Integer
 
     ' Data folders beside the exe.
-    Private ReadOnly CartelleDati() As String = {"Liste Titoli Yahoo", "Modelli", "Documenti", "Filmati", _
+    Public ReadOnly CartelleDati() As String = {"Liste Titoli Yahoo", "Modelli", "Documenti", "Filmati", _
         "Export\Ascii", "Export\Html", "Export\Bitmap", "Import", "Import\Excel", "LogGenetico"}
 
     ' ==========================================================================================
@@ -494,7 +494,7 @@ Module MMain
     ''' Italian culture with the separators of the Windows user settings (HKCU\Control
     ''' Panel\International sDecimal/sThousand), "." and "," when they are not set.
     ''' </summary>
-    Private Sub ImpostaCultura()
+    Public Sub ImpostaCultura()
         Dim sdec As String = ""
         Dim smig As String = ""
         Try
@@ -524,7 +524,7 @@ Module MMain
     End Sub
 
     ''' <summary>Opens the system and the data database, as frmMain.6.vb:37-48 reopens them.</summary>
-    Private Sub ApriDatabase()
+    Public Sub ApriDatabase()
         On Error Resume Next
         Err.Clear()
         DBConnessione = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & name_db & ";Jet OLEDB:Database Password=" & PWDDB)
@@ -995,7 +995,7 @@ Module MMain
     ' ==========================================================================================
 
     ' Runs a SELECT with positional ? parameters and returns its table.
-    Private Function LeggiTabella(ByVal conn As OleDbConnection, ByVal sql As String, ByVal ParamArray valori() As Object) As DataTable
+    Public Function LeggiTabella(ByVal conn As OleDbConnection, ByVal sql As String, ByVal ParamArray valori() As Object) As DataTable
         Dim comando As New OleDbCommand
         comando.Connection = conn
         comando.CommandType = CommandType.Text
@@ -1011,7 +1011,7 @@ Module MMain
     End Function
 
     ' Runs a statement with positional ? parameters.
-    Private Sub EseguiSQL(ByVal conn As OleDbConnection, ByVal sql As String, ByVal ParamArray valori() As Object)
+    Public Sub EseguiSQL(ByVal conn As OleDbConnection, ByVal sql As String, ByVal ParamArray valori() As Object)
         Dim comando As New OleDbCommand
         comando.Connection = conn
         comando.CommandType = CommandType.Text

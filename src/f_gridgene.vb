@@ -1,14 +1,16 @@
 ''' <summary>
 ''' Read-only grid of the genetic-algorithm results (DatiGenetico) saved for the stock in
 ''' rntitolo. The default instance is shown both modally (f_genetico) and as an MDI child
-''' (f_titoli), so the grid is read again at every activation.
+''' (f_titoli), so the grid is read again at every show.
 ''' </summary>
 Public Class f_gridgene
 
-    Private Sub f_gridgene_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub f_gridgene_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         '° Legge e carica Griglia Dati Genetico
         '--------------------------------------
-        LoadGrGene()
+        ' The default instance is hidden, not disposed, when the modal dialog closes, and shown
+        ' again by the next call, so Load alone would keep the first stock's rows.
+        If Me.Visible Then LoadGrGene()
     End Sub
 
     Private Sub chiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chiudi.Click

@@ -14,7 +14,7 @@ Public Class f_moditicker
 
         If Not Me.Visible Then Exit Sub
 
-        ' Colonne 1-24: descrizione del titolo; dalla colonna 26: ticker
+        ' Colonne 1-24: descrizione del titolo; dalla colonna 25 (uno spazio): ticker
         t_titolo.Text = Trim(Mid(streditticker, 1, 24))
         t_ticker.Text = Trim(Mid(streditticker, 25))
         streditticker = ""

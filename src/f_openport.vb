@@ -40,7 +40,7 @@ Public Class f_openport
         listaport.EndUpdate()
         ' The active portfolio is preselected, otherwise the first one.
         If listaport.Items.Count > 0 Then
-            listaport.SelectedIndex = Math.Max(0, listaport.Items.IndexOf(PreferenzeGenerali.GeneraleNomeUltimoPortafoglio))
+            listaport.SelectedIndex = Math.Max(0, listaport.Items.IndexOf(Trim(PreferenzeGenerali.GeneraleNomeUltimoPortafoglio)))
         End If
         ds = Nothing
         dat = Nothing
