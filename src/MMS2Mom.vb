@@ -1074,7 +1074,7 @@ p2:                                         cmdsql = "UPDATE Valori SET Apertura
         snum = 0 : PartPathMS = ""
         For i = Len(sdato) To 1 Step -1
             sval = CChar(Mid(sdato, i, 1))
-            If CStr(sval) = "\" Then
+            If CStr(sval) = "\" Or CStr(sval) = "/" Then
                 snum = snum + 1
                 If snum = nlev Then
                     Exit For

@@ -113,6 +113,13 @@ Module MMain
         Dim TSCommissOutFisse As Single
         Dim TSCommissOutPerc As Single
         Dim EquityLineCumulative As Integer
+        ' Periods of the chart's moving averages, volume average and Bollinger bands (f_grafse).
+        Dim GGMediaM1 As Integer
+        Dim GGMediaM2 As Integer
+        Dim GGMediaM3 As Integer
+        Dim GGMediaVolume As Integer
+        Dim GGBaseBollinger As Integer
+        Dim NSTDDEVBollinger As Integer
     End Structure
 
     ''' <summary>Display options of a chart; every colour is a packed ARGB Integer.</summary>
@@ -429,6 +436,14 @@ Module MMain
     Public Sub Avvio()
 
         ImpostaCultura()
+
+        ' The access password set with f_chap; an empty one asks for nothing.
+        If GetSetting(My.Application.Info.Title, "Settings", "Password", "") <> "" Then
+            If InputBox("Inserire la Password di accesso:", PROGRAM) <> GetSetting(My.Application.Info.Title, "Settings", "Password", "") Then
+                MsgBox("La Password di accesso non è corretta !!!  ", vbCritical + vbOKOnly, PROGRAM)
+                End
+            End If
+        End If
 
         path_db = My.Application.Info.DirectoryPath & "\"
         ' Downloaded YAHOO*.TXT pages go to the temporary folder ("cartella Temp").
@@ -774,12 +789,14 @@ Module MMain
             .YahooTemporizzaLanciaAdAvvio = 0
             .YahooTemporizzaLancioGiornaliero = 0
             .YahooTemporizzaLancioGiornalieroAlle = "18:00"
-            .YahooAvanzateWebStoriciP1 = "http://ichart.finance.yahoo.com/table.csv?s="
-            .YahooAvanzateWebEODP1 = "http://download.finance.yahoo.com/"
+            ' The Yahoo services are served by the local quote server (stubs/QuoteServer, port 18080).
+            .YahooAvanzateWebStoriciP1 = "http://127.0.0.1:18080/table.csv?s="
+            .YahooAvanzateWebEODP1 = "http://127.0.0.1:18080/"
             .YahooAvanzateWebEODP2 = "d/quotes.csv?s="
-            .YahooAvanzateWebEODP3 = "&f=sl1d1t1c1ohgv&e=.csv"
-            .YahooAvanzateWebPaginaTitolo = "http://it.finance.yahoo.com/q?s="
-            .YahooAvanzateWebPAginaRicerca = "http://it.biz.yahoo.com/p/it/cpi/index.html"
+            ' ReadPageYahooEOD reads the fields in the order of these f= letters (n: the name).
+            .YahooAvanzateWebEODP3 = "&f=snl1d1t1c1ohgv&e=.csv"
+            .YahooAvanzateWebPaginaTitolo = "http://127.0.0.1:18080/q?s="
+            .YahooAvanzateWebPAginaRicerca = "http://127.0.0.1:18080/p/it/cpi/index.html"
             .MetastockVisualizzaOpzioni = 1
             .MetastockCartellaPrincipale = "C:\"
             .MetastockImportaTuttiDati = -1
@@ -1305,6 +1322,12 @@ Module MMain
         p.GGMediaADX = CInt(CampoN(r, "GGMediaADX"))
         p.GGBaseDEMA = CInt(CampoN(r, "GGBaseDEMA"))
         p.GGBaseSMA = CInt(CampoN(r, "GGBaseSMA"))
+        p.GGMediaM1 = CInt(CampoN(r, "GGMediaM1"))
+        p.GGMediaM2 = CInt(CampoN(r, "GGMediaM2"))
+        p.GGMediaM3 = CInt(CampoN(r, "GGMediaM3"))
+        p.GGMediaVolume = CInt(CampoN(r, "GGMediaVolume"))
+        p.GGBaseBollinger = CInt(CampoN(r, "GGBaseBollinger"))
+        p.NSTDDEVBollinger = CInt(CampoN(r, "NSTDDEVBollinger"))
         p.TSCommissInFisse = CSng(CampoN(r, "TSCommissInFisse"))
         p.TSCommissInPerc = CSng(CampoN(r, "TSCommissInPerc"))
         p.TSCommissOutFisse = CSng(CampoN(r, "TSCommissOutFisse"))
@@ -1629,27 +1652,230 @@ Module MMain
 
     ''' <summary>Stop Loss / Take Profit test of the SLeTP levels on the last close.</summary>
     Public Sub TestSegnali()
-        Throw New NotImplementedException("TestSegnali: test degli Stop Loss e Take Profit (SLeTP) sull'ultima chiusura, da scrivere")
+        ' Levels "<" and "<=" are supports (Stop Loss), ">" and ">=" resistances (Take Profit),
+        ' as f_grafse writes them. A fired level is marked Scattato until ReimpostaSLTP.
+        Dim t As DataTable = LeggiTabella(DBConnessione2, "SELECT SLeTP.RN, SLeTP.RNTitolo, SLeTP.Tipo, SLeTP.Valore, SLeTP.Note, Titoli.Nome, Titoli.AllarmeSL, Titoli.AllarmeTP " & _
+            "FROM SLeTP INNER JOIN Titoli ON SLeTP.RNTitolo = Titoli.RN WHERE SLeTP.Attivo<>0 AND SLeTP.Scattato=0")
+        For Each r As DataRow In t.Rows
+            ValBarraAvanzamento(100 / t.Rows.Count)
+            Dim q As DataTable = ChiusureTitolo(r("RNTitolo"), DateAdd("yyyy", -3, Today))
+            If q.Rows.Count = 0 Then Continue For
+            Dim ult As DataRow = q.Rows(q.Rows.Count - 1)
+            Dim c As Double = ult("Chiusura"), v As Double = r("Valore"), tipo As String = ""
+            Select Case Trim(CStr(r("Tipo")))
+                Case "<" : If c < v And CBool(r("AllarmeSL")) Then tipo = "Stop Loss"
+                Case "<=" : If c <= v And CBool(r("AllarmeSL")) Then tipo = "Stop Loss"
+                Case ">" : If c > v And CBool(r("AllarmeTP")) Then tipo = "Take Profit"
+                Case ">=" : If c >= v And CBool(r("AllarmeTP")) Then tipo = "Take Profit"
+            End Select
+            If tipo = "" Then Continue For
+            EseguiSQL(DBConnessione2, "UPDATE SLeTP SET Scattato=? WHERE RN=?", True, r("RN"))
+            ScriviAllarme(r("RNTitolo"), CStr(r("Nome")), ult("Data"), tipo, c, Trim(r("Tipo") & " " & Format(v, "0.0000") & " " & r("Note").ToString()), False)
+        Next
     End Sub
 
     ''' <summary>Trend-line perforation test of the ElementiGrafici marked TRENDLINE.</summary>
     Public Sub TestTrendline()
-        Throw New NotImplementedException("TestTrendline: test delle perforazioni delle trendline, da scrivere")
+        Dim t As DataTable = LeggiTabella(DBConnessione2, "SELECT ElementiGrafici.RNTitolo, ElementiGrafici.DataP1, ElementiGrafici.ValoreP1, ElementiGrafici.DataP2, ElementiGrafici.ValoreP2, Titoli.Nome, Titoli.AllarmePerfUp, Titoli.AllarmePerfDown " & _
+            "FROM ElementiGrafici INNER JOIN Titoli ON ElementiGrafici.RNTitolo = Titoli.RN WHERE ElementiGrafici.Testo='TRENDLINE' AND (Titoli.AllarmePerfUp<>0 OR Titoli.AllarmePerfDown<>0)")
+        For Each r As DataRow In t.Rows
+            ValBarraAvanzamento(100 / t.Rows.Count)
+            If IsDBNull(r("DataP1")) Or IsDBNull(r("DataP2")) Then Continue For
+            Dim q As DataTable = ChiusureTitolo(r("RNTitolo"), Date.MinValue)
+            Dim n As Integer = q.Rows.Count
+            ' The chart's x axis counts sessions: the line through its two points is extended,
+            ' session by session, to the last two sessions up to today.
+            Dim i1 As Integer = IndiceSeduta(q, r("DataP1")), i2 As Integer = IndiceSeduta(q, r("DataP2"))
+            If i1 = i2 Or n < 2 Or n - 2 < Math.Min(i1, i2) Then Continue For
+            Dim l0 As Double = r("ValoreP1") + (r("ValoreP2") - r("ValoreP1")) * (n - 2 - i1) / (i2 - i1)
+            Dim l1 As Double = r("ValoreP1") + (r("ValoreP2") - r("ValoreP1")) * (n - 1 - i1) / (i2 - i1)
+            Dim c0 As Double = q.Rows(n - 2)("Chiusura"), c1 As Double = q.Rows(n - 1)("Chiusura")
+            If c0 <= l0 And c1 > l1 And CBool(r("AllarmePerfUp")) Then
+                ScriviAllarme(r("RNTitolo"), CStr(r("Nome")), q.Rows(n - 1)("Data"), "Cross-Up", c1, "Perforazione al Rialzo della Trendline a " & Format(l1, "0.0000"))
+            ElseIf c0 >= l0 And c1 < l1 And CBool(r("AllarmePerfDown")) Then
+                ScriviAllarme(r("RNTitolo"), CStr(r("Nome")), q.Rows(n - 1)("Data"), "Cross-Down", c1, "Perforazione al Ribasso della Trendline a " & Format(l1, "0.0000"))
+            End If
+        Next
     End Sub
 
     ''' <summary>Primary and secondary trading-system signals on the last bar.</summary>
     Public Sub TestTS()
-        Throw New NotImplementedException("TestTS: segnali del TS principale e secondario sull'ultima barra, da scrivere")
+        ' The signals of the last bar as f_segf.ElabGrid computes them on three years of closes.
+        Dim t As DataTable = LeggiTabella(DBConnessione2, "SELECT RN, Nome, AllarmeTSPr, AllarmeTSSec FROM Titoli WHERE AllarmeTSPr<>0 OR AllarmeTSSec<>0")
+        For Each r As DataRow In t.Rows
+            ValBarraAvanzamento(100 / t.Rows.Count)
+            Dim p As StructParamAT = ReadParTitolo(r("RN"))
+            Dim q As DataTable = ChiusureTitolo(r("RN"), DateAdd("yyyy", -3, Today))
+            Dim n As Integer = q.Rows.Count, i As Integer, sgn As Integer = 0, ult As Integer = 0
+            If n < 2 Then Continue For
+            Dim c(n) As Single
+            For i = 1 To n : c(i) = q.Rows(i - 1)("Chiusura") : Next
+            If CBool(r("AllarmeTSPr")) And p.AttivazioneTSPr Then
+                ' Crossing of the two exponential averages; buys and sells alternate, the first is a buy.
+                Dim m1() As Single = MediaTS(c, p.TSPrGGMediaM1), m2() As Single = MediaTS(c, p.TSPrGGMediaM2)
+                For i = Math.Max(p.TSPrGGMediaM1, p.TSPrGGMediaM2) + 1 To n
+                    sgn = 0
+                    If i < 2 Then Continue For
+                    If ult <> 1 And m1(i - 1) <= m2(i - 1) And m1(i) > m2(i) Then
+                        sgn = 1 : ult = 1
+                    ElseIf ult = 1 And m1(i - 1) >= m2(i - 1) And m1(i) < m2(i) Then
+                        sgn = 2 : ult = 2
+                    End If
+                Next
+                If sgn <> 0 Then ScriviAllarme(r("RN"), CStr(r("Nome")), q.Rows(n - 1)("Data"), IIf(sgn = 1, "TS-Buy", "TS-Sell"), c(n), _
+                    "TS Principale: incrocio delle medie esponenziali a " & p.TSPrGGMediaM1 & " e " & p.TSPrGGMediaM2 & " gg")
+            End If
+            If CBool(r("AllarmeTSSec")) And p.AttivazioneTSSec Then
+                sgn = SegnaleTSSec(c, p)
+                If sgn <> 0 Then ScriviAllarme(r("RN"), CStr(r("Nome")), q.Rows(n - 1)("Data"), IIf(sgn = 1, "TS-Buy", "TS-Sell"), c(n), _
+                    "TS Secondario: " & p.PreferenzaTS & " incrocia la sua media mobile")
+            End If
+        Next
     End Sub
+
+    ' Secondary signal on the last bar (1 buy, 2 sell, 0 none): the PreferenzaTS indicator
+    ' crossing its moving average past the TSSecSogliaPerc threshold, as f_segf.ElabGrid does.
+    Private Function SegnaleTSSec(ByVal c() As Single, ByVal p As StructParamAT) As Integer
+        Dim n As Integer = UBound(c), i As Integer, j As Integer
+        Dim ind(n) As Single, indm() As Single, aux(n) As Single, vmax As Single, vmin As Single, rmax As Single = 0
+        Dim su As Boolean, giu As Boolean, soglia As Boolean
+        Select Case p.PreferenzaTS
+            Case "RSI"
+                For i = p.GGBaseRSI + 1 To n
+                    vmax = 0 : vmin = 0
+                    For j = i - p.GGBaseRSI + 1 To i
+                        If c(j) > c(j - 1) Then vmax += c(j) - c(j - 1) Else vmin += c(j - 1) - c(j)
+                    Next
+                    ind(i) = IIf(vmin = 0, IIf(vmax = 0, 50, 100), 100 - 100 / (1 + vmax / vmin))
+                Next
+                indm = MediaTS(ind, p.GGMediaMRSI)
+                soglia = Math.Abs(indm(n)) >= 50 + (p.TSSecSogliaPercRSI / 100) * 50 Or Math.Abs(ind(n)) <= 50 - (p.TSSecSogliaPercRSI / 100) * 50
+            Case "ROC"
+                For i = p.GGBaseROC + 1 To n : ind(i) = 100 * (c(i) - c(i - p.GGBaseROC)) / c(i - p.GGBaseROC) : Next
+                indm = MediaTS(ind, p.GGMediaMROC)
+                For i = 1 To n : rmax = Math.Max(rmax, Math.Max(ind(i), indm(i))) : Next
+                soglia = Math.Abs(indm(n)) >= (p.TSSecSogliaPercROC / 100) * rmax
+            Case "MACD"
+                Dim lenta() As Single = MediaTS(c, 26), veloce() As Single = MediaTS(c, 12)
+                For i = 1 To n : ind(i) = veloce(i) - lenta(i) : Next
+                indm = MediaTS(ind, p.GGMediaMMACD)
+                For i = 1 To n : rmax = Math.Max(rmax, Math.Max(ind(i), indm(i))) : Next
+                soglia = Math.Abs(indm(n)) >= (p.TSSecSogliaPercMACD / 100) * rmax
+                ' The MACD counts equality as below.
+                su = ind(n - 1) <= indm(n - 1) And ind(n) > indm(n)
+                giu = ind(n - 1) > indm(n - 1) And ind(n) <= indm(n)
+            Case "Pista Ciclica"
+                For i = 1 To n
+                    aux(i) = IIf(i > p.GGPistaC, c(i) * (2 / (p.GGPistaC + 1)) + aux(i - 1) * (1 - 2 / (p.GGPistaC + 1)), c(1))
+                    If i > p.GGPistaC Then ind(i) = 100 * (c(i) - aux(i)) / c(i)
+                Next
+                indm = MediaTS(ind, p.GGMediaPistaC)
+                For i = 1 To n : rmax = Math.Max(rmax, Math.Max(ind(i), indm(i))) : Next
+                soglia = Math.Abs(indm(n)) >= (p.TSSecSogliaPercPC / 100) * rmax
+            Case "Stocastico"
+                For i = 1 To n
+                    aux(i) = 50
+                    If i > p.GGBaseStocastico Then
+                        vmax = 0 : vmin = 10000000
+                        For j = i - p.GGBaseStocastico + 1 To i
+                            vmax = Math.Max(vmax, c(j)) : vmin = Math.Min(vmin, c(j))
+                        Next
+                        aux(i) = IIf(vmax - vmin <> 0, 100 * (c(i) - vmin) / (vmax - vmin), aux(i - 1))
+                    End If
+                Next
+                For i = 1 To n
+                    If i < 3 Then
+                        ind(i) = aux(1)
+                    Else
+                        ind(i) = IIf(i = 3, (aux(1) + aux(2) + aux(3)) / 3, 0.5 * aux(i) + 0.5 * ind(i - 1))
+                    End If
+                Next
+                indm = MediaTS(ind, p.GGMediaStocastico)
+                ' The band of the chart's secondary TS on the stochastic (f_grafse.9.vb).
+                soglia = Math.Abs(indm(n)) >= 50 + (p.TSSecSogliaPercStocastico / 100) * 50 Or Math.Abs(ind(n)) <= 50 - (p.TSSecSogliaPercStocastico / 100) * 50
+            Case Else
+                Return 0
+        End Select
+        If p.PreferenzaTS <> "MACD" Then
+            su = ind(n - 1) < indm(n - 1) And ind(n) > indm(n)
+            giu = ind(n - 1) > indm(n - 1) And ind(n) < indm(n)
+        End If
+        If su And soglia Then Return 1
+        If giu And soglia Then Return 2
+        Return 0
+    End Function
+
+    ' Moving average of f_segf: the first value up to bar N-1, the simple mean of values 1..N at
+    ' bar N, exponential with weight 2/(N+1) after it. Arrays run from 1.
+    Private Function MediaTS(ByVal v() As Single, ByVal gg As Integer) As Single()
+        Dim m(UBound(v)) As Single, i As Integer, j As Integer
+        For i = 1 To UBound(v)
+            If i < gg Then
+                m(i) = v(1)
+            ElseIf i = gg Then
+                For j = 1 To gg : m(i) += v(j) / gg : Next
+            Else
+                m(i) = (2 / (gg + 1)) * v(i) + (1 - 2 / (gg + 1)) * m(i - 1)
+            End If
+        Next
+        Return m
+    End Function
 
     ''' <summary>Trailing stop loss test (TSLSoglia, TSLNumGG).</summary>
     Public Sub TestTSL()
-        Throw New NotImplementedException("TestTSL: test dei Trailing Stop Loss, da scrivere")
+        ' Fires when the last close is TSLSoglia % or more below the highest close of the last
+        ' TSLNumGG sessions (the last one included).
+        Dim t As DataTable = LeggiTabella(DBConnessione2, "SELECT RN, Nome, TSLSoglia, TSLNumGG FROM Titoli WHERE AllarmeTSL<>0")
+        For Each r As DataRow In t.Rows
+            ValBarraAvanzamento(100 / t.Rows.Count)
+            If IsDBNull(r("TSLSoglia")) Or IsDBNull(r("TSLNumGG")) Then Continue For
+            Dim q As DataTable = ChiusureTitolo(r("RN"), DateAdd("yyyy", -3, Today))
+            Dim n As Integer = q.Rows.Count, mx As Double = 0
+            If n = 0 Or r("TSLNumGG") < 1 Then Continue For
+            For i As Integer = Math.Max(0, n - r("TSLNumGG")) To n - 1
+                mx = Math.Max(mx, q.Rows(i)("Chiusura"))
+            Next
+            Dim c As Double = q.Rows(n - 1)("Chiusura")
+            If mx > 0 AndAlso (mx - c) / mx * 100 >= r("TSLSoglia") Then
+                ScriviAllarme(r("RN"), CStr(r("Nome")), q.Rows(n - 1)("Data"), "Trail Stop Loss", c, _
+                    "Ribasso del " & Format((mx - c) / mx * 100, "0.00") & "% dal massimo " & Format(mx, "0.0000") & " degli ultimi " & r("TSLNumGG") & " gg (soglia " & r("TSLSoglia") & "%)")
+            End If
+        Next
     End Sub
 
     ''' <summary>Re-arms the Stop Loss and Take Profit alarms.</summary>
     Public Sub ReimpostaSLTP()
-        Throw New NotImplementedException("ReimpostaSLTP: riattivazione degli Stop Loss e Take Profit, da scrivere")
+        EseguiSQL(DBConnessione2, "UPDATE SLeTP SET Scattato=? WHERE Scattato<>0", False)
+    End Sub
+
+    ' Closes of a security from dal up to today (the evaluation date), oldest first.
+    Private Function ChiusureTitolo(ByVal rn As Long, ByVal dal As Date) As DataTable
+        Return LeggiTabella(DBConnessione2, "SELECT Data, Chiusura FROM Valori WHERE RNTitolo=? AND Data>=? AND Data<=? ORDER BY Data", rn, dal, Today)
+    End Function
+
+    ' Index (from 0) of the first session on or after giorno.
+    Private Function IndiceSeduta(ByVal q As DataTable, ByVal giorno As Date) As Integer
+        Dim i As Integer = 0
+        While i < q.Rows.Count AndAlso q.Rows(i)("Data") < giorno
+            i += 1
+        End While
+        Return i
+    End Function
+
+    ' Writes a fired alarm in Allarmi (once per security, session, type and note, unless the
+    ' caller keeps its own mark as SLeTP.Scattato), sets flagallscattati and, when the
+    ' preferences ask for it, shows the f_alarm pop-up.
+    Private Sub ScriviAllarme(ByVal rn As Long, ByVal nome As String, ByVal seduta As Date, ByVal tipo As String, ByVal valore As Double, ByVal note As String, Optional ByVal unaVolta As Boolean = True)
+        If unaVolta AndAlso LeggiTabella(DBConnessione2, "SELECT RN FROM Allarmi WHERE RNTitolo=? AND Data=? AND Tipo=? AND [Note]=?", rn, seduta, tipo, note).Rows.Count > 0 Then Exit Sub
+        EseguiSQL(DBConnessione2, "INSERT INTO Allarmi (RNTitolo, Data, Ora, Tipo, Valore, [Note]) VALUES (?, ?, ?, ?, ?, ?)", _
+            rn, seduta, New Date(1899, 12, 30, Now.Hour, Now.Minute, Now.Second), tipo, valore, note)
+        flagallscattati = YES
+        If PreferenzeGenerali.AllarmiVisualizzaTutti <> 0 Then
+            Dim fa As New f_alarm
+            fa.msgtext.Text = nome & " - " & tipo & " del " & Format(seduta, "dd/MM/yyyy") & ": " & note
+            fa.t_rntitall.Text = CStr(rn)
+            fa.Show()
+        End If
     End Sub
 
     ''' <summary>Rescales the chart objects of a security after a split by fattore.</summary>
@@ -1657,29 +1883,321 @@ Module MMain
         Throw New NotImplementedException("SplitGrafico: adeguamento degli oggetti grafici dopo uno split, da scrivere")
     End Sub
 
-    ''' <summary>Downloads and imports the historical quotes of Lista2DownloadStorici.</summary>
+    ''' <summary>
+    ''' Downloads the history CSV of each title of Lista2DownloadStorici, for the last 5 years or
+    ''' the period of the preferences, into path_htm as YAHOOSTOR&lt;n&gt;.TXT and imports it into
+    ''' Valori when YahooAzioniImporta. "Stop" in the status bar ends it.
+    ''' </summary>
     Public Sub DownloadPageYahooStorici()
-        Throw New NotImplementedException("DownloadPageYahooStorici: download e importazione dei dati storici Yahoo, da scrivere")
+        Dim dal As Date = DateAdd(DateInterval.Year, -5, Today)
+        Dim al As Date = Today
+        If PreferenzeGenerali.YahooStoriciScaricaPeriodo <> 0 Then
+            If IsDate(PreferenzeGenerali.YahooStoriciScaricaPeriodoDal) Then dal = CDate(PreferenzeGenerali.YahooStoriciScaricaPeriodoDal)
+            If IsDate(PreferenzeGenerali.YahooStoriciScaricaPeriodoAl) Then al = CDate(PreferenzeGenerali.YahooStoriciScaricaPeriodoAl)
+        End If
+        CursorOff("Download dei Dati Storici da Yahoo ...")
+        stopaggstor = 0
+        frmMain.Interrompi.Visible = True
+        Dim importate As Integer = 0
+        For i As Integer = 1 To NumTitoliStorici
+            If stopaggstor Then Exit For
+            Dim ticker As String = Lista2DownloadStorici(i)
+            PrintMsg("Download dei Dati Storici da Yahoo: " & ticker & " (" & i & " di " & NumTitoliStorici & ")")
+            ' Yahoo's months (a, d) count from 0.
+            Dim url As String = PreferenzeGenerali.YahooAvanzateWebStoriciP1 & Uri.EscapeDataString(ticker) & _
+                "&d=" & (al.Month - 1) & "&e=" & al.Day & "&f=" & al.Year & "&g=d&a=" & (dal.Month - 1) & "&b=" & dal.Day & "&c=" & dal.Year & "&ignore=.csv"
+            Dim pagina As String = path_htm & "YAHOOSTOR" & i & ".TXT"
+            If ScaricaPagina(url, pagina) And PreferenzeGenerali.YahooAzioniImporta <> 0 Then importate += ImportaStorici(ticker, pagina)
+            ValBarraAvanzamento(100 / NumTitoliStorici)
+        Next
+        frmMain.Interrompi.Visible = False
+        PrintMsg("Dati Storici da Yahoo: " & importate & " quotazioni importate")
     End Sub
 
-    ''' <summary>Downloads the end-of-day pages of Lista2DownloadEOD into path_htm.</summary>
+    ''' <summary>
+    ''' Downloads the end-of-day quotes of each title of Lista2DownloadEOD into path_htm as
+    ''' YAHOOEOD&lt;n&gt;.TXT (URL: EODP1 + EODP2 + ticker + EODP3).
+    ''' </summary>
     Public Sub DownloadPageYahooEOD()
-        Throw New NotImplementedException("DownloadPageYahooEOD: download delle quotazioni di fine giornata Yahoo, da scrivere")
+        CursorOff("Download dei Dati Odierni da Yahoo ...")
+        stopaggstor = 0
+        frmMain.Interrompi.Visible = True
+        ' The pages of an earlier run would be imported again.
+        For Each vecchia As String In Directory.GetFiles(path_htm, "YAHOOEOD*.TXT")
+            File.Delete(vecchia)
+        Next
+        For i As Integer = 1 To NumTitoliEOD
+            If stopaggstor Then Exit For
+            Dim ticker As String = Lista2DownloadEOD(i)
+            PrintMsg("Download dei Dati Odierni da Yahoo: " & ticker & " (" & i & " di " & NumTitoliEOD & ")")
+            ScaricaPagina(PreferenzeGenerali.YahooAvanzateWebEODP1 & PreferenzeGenerali.YahooAvanzateWebEODP2 & Uri.EscapeDataString(ticker) & PreferenzeGenerali.YahooAvanzateWebEODP3, _
+                path_htm & "YAHOOEOD" & i & ".TXT")
+            ValBarraAvanzamento(100 / NumTitoliEOD)
+        Next
+        frmMain.Interrompi.Visible = False
     End Sub
 
-    ''' <summary>Imports the downloaded end-of-day pages of path_htm.</summary>
+    ''' <summary>
+    ''' Imports the end-of-day pages YAHOOEOD*.TXT of path_htm: one CSV line per ticker, its fields
+    ''' in the order of the f= letters of YahooAvanzateWebEODP3 (s ticker, n name, l1 close,
+    ''' d1 date M/d/yyyy, c1 change, o open, h high, g low, v volume). Lines without a date or a
+    ''' close (Yahoo's "N/A" for an unknown ticker) are skipped.
+    ''' </summary>
     Public Sub ReadPageYahooEOD()
-        Throw New NotImplementedException("ReadPageYahooEOD: importazione delle pagine di fine giornata Yahoo, da scrivere")
+        Dim campi As New List(Of String)
+        Dim p3 As String = PreferenzeGenerali.YahooAvanzateWebEODP3
+        Dim f As Integer = InStr(p3, "f=")
+        If f > 0 Then
+            Dim lettere As String = Mid(p3, f + 2)
+            If InStr(lettere, "&") > 0 Then lettere = Left(lettere, InStr(lettere, "&") - 1)
+            ' A letter and the digits after it make one field: "sl1d1" is s, l1, d1.
+            For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(lettere, "[a-zA-Z][0-9]*")
+                campi.Add(m.Value)
+            Next
+        End If
+        stopaggstor = 0
+        frmMain.Interrompi.Visible = True
+        Dim pagine() As String = Directory.GetFiles(path_htm, "YAHOOEOD*.TXT")
+        ' In the order of the list: YAHOOEOD2 before YAHOOEOD10.
+        Array.Sort(pagine, Function(x, y) If(x.Length <> y.Length, x.Length - y.Length, String.CompareOrdinal(x, y)))
+        For Each pagina As String In pagine
+            If stopaggstor Then Exit For
+            Using lettore As New Microsoft.VisualBasic.FileIO.TextFieldParser(pagina)
+                lettore.TextFieldType = FileIO.FieldType.Delimited
+                lettore.SetDelimiters(",")
+                lettore.HasFieldsEnclosedInQuotes = True
+                While Not lettore.EndOfData
+                    Dim riga() As String
+                    Try
+                        riga = lettore.ReadFields()
+                    Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
+                        Continue While
+                    End Try
+                    Dim v As New Dictionary(Of String, String)
+                    For k As Integer = 0 To Math.Min(campi.Count, riga.Length) - 1
+                        v(campi(k)) = Trim(riga(k))
+                    Next
+                    Dim data As Date
+                    If Not v.ContainsKey("s") OrElse Not v.ContainsKey("l1") OrElse Not v.ContainsKey("d1") Then Continue While
+                    If Not Date.TryParseExact(v("d1"), "M/d/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, data) Then Continue While
+                    Dim chiusura As Double = Val(v("l1"))
+                    If v("s") = "" Or chiusura = 0 Then Continue While
+                    PrintMsg("Caricamento delle pagine TXT ...  Titolo: " & v("s"))
+                    Dim rntit As Long = TitoloDaTicker3(v("s"), If(v.ContainsKey("n"), v("n"), ""))
+                    If rntit = 0 Then Continue While
+                    Dim precedente As Double = ChiusuraPrecedente(rntit, data)
+                    ' Without an earlier day in the archive the change of the page gives the close before.
+                    If precedente = 0 And v.ContainsKey("c1") Then precedente = chiusura - Val(v("c1"))
+                    ScriviValore(rntit, data, Val(If(v.ContainsKey("o"), v("o"), "")), Val(If(v.ContainsKey("g"), v("g"), "")), _
+                        Val(If(v.ContainsKey("h"), v("h"), "")), chiusura, Val(If(v.ContainsKey("v"), v("v"), "")), precedente)
+                End While
+            End Using
+            ValBarraAvanzamento(100 / pagine.Length)
+        Next
+        frmMain.Interrompi.Visible = False
     End Sub
 
-    ''' <summary>Downloads the tickers of a basket and writes them as a .lis list.</summary>
+    ''' <summary>
+    ''' Asks for a basket or index, downloads its page (the folder of YahooAvanzateWebPAginaRicerca
+    ''' + basket + ".html", a table of ticker and name rows) and writes the list
+    ''' "Liste Titoli Yahoo\&lt;basket&gt;.lis" as ticker;name rows, the name cut to 24 characters.
+    ''' </summary>
     Public Sub DownloadListaTitoliPaniereYahoo()
-        Throw New NotImplementedException("DownloadListaTitoliPaniereYahoo: download della lista titoli di un paniere Yahoo, da scrivere")
+        Dim paniere As String = Trim(InputBox("Nome del Paniere o Indice di cui scaricare da Yahoo la Lista dei Titoli (es. FTSEMIB):", PGLABEL))
+        If paniere = "" Then Exit Sub
+        Dim url As String = PreferenzeGenerali.YahooAvanzateWebPAginaRicerca
+        url = Left(url, InStrRev(url, "/")) & Uri.EscapeDataString(paniere) & ".html"
+        CursorOff("Download della Lista Titoli del Paniere " & paniere & " ...")
+        Dim pagina As String = path_htm & "YAHOOLISTA.TXT"
+        If Not ScaricaPagina(url, pagina) Then
+            CursorOn()
+            Exit Sub
+        End If
+        Dim lista As New System.Text.StringBuilder
+        Dim n As Integer = 0
+        Dim opzioni As System.Text.RegularExpressions.RegexOptions = System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Singleline
+        For Each tr As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(File.ReadAllText(pagina), "<tr[^>]*>(.*?)</tr>", opzioni)
+            Dim celle As System.Text.RegularExpressions.MatchCollection = System.Text.RegularExpressions.Regex.Matches(tr.Groups(1).Value, "<td[^>]*>(.*?)</td>", opzioni)
+            If celle.Count < 2 Then Continue For
+            ' The text of the cells, without tags and entities.
+            Dim ticker As String = Trim(System.Net.WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(celle(0).Groups(1).Value, "<[^>]*>", "")))
+            Dim nome As String = Trim(System.Net.WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(celle(1).Groups(1).Value, "<[^>]*>", "")))
+            If ticker = "" Then Continue For
+            lista.Append(ticker & ";" & Trim(Left(nome.Replace(";", ","), 24)) & vbCrLf)
+            n += 1
+        Next
+        If n = 0 Then
+            PrintMsg("Nessun Titolo trovato per il Paniere " & paniere & ": la lista non è stata scritta")
+        Else
+            File.WriteAllText(path_db & "Liste Titoli Yahoo\" & CheckSlash(paniere) & ".lis", lista.ToString())
+            PrintMsg("Lista Titoli " & CheckSlash(paniere) & ".lis scritta: " & n & " Titoli")
+        End If
+        CursorOn()
+    End Sub
+
+    ' Downloads url into the file nomefile; False (and a message) when the page can't be had.
+    Private Function ScaricaPagina(ByVal url As String, ByVal nomefile As String) As Boolean
+        Try
+            Using client As New System.Net.WebClient()
+                client.DownloadFile(url, nomefile)
+            End Using
+            Return True
+        Catch ex As Exception
+            PrintMsg("Pagina non scaricata: " & url & " (" & ex.Message & ")")
+            Return False
+        End Try
+    End Function
+
+    ' Imports a history page (Date,Open,High,Low,Close,Volume[,Adj Close], newest first) of
+    ' ticker; gives the number of days written. A page without rows writes nothing.
+    Private Function ImportaStorici(ByVal ticker As String, ByVal pagina As String) As Integer
+        Dim righe As New List(Of String())
+        Dim data As Date
+        For Each riga As String In File.ReadAllLines(pagina)
+            Dim c() As String = Split(riga, ",")
+            If c.Length >= 5 AndAlso Date.TryParseExact(Trim(c(0)), "yyyy-MM-dd", CultureInfo.InvariantCulture, DateTimeStyles.None, data) Then righe.Add(c)
+        Next
+        If righe.Count = 0 Then Return 0
+        Dim rntit As Long = TitoloDaTicker3(ticker, "")
+        If rntit = 0 Then Return 0
+        ' Oldest first, so each day's change is against the day before.
+        righe.Sort(Function(x, y) String.CompareOrdinal(Trim(x(0)), Trim(y(0))))
+        Dim precedente As Double = -1
+        Dim scritte As Integer = 0
+        For Each c() As String In righe
+            If stopaggstor Then Exit For
+            data = Date.ParseExact(Trim(c(0)), "yyyy-MM-dd", CultureInfo.InvariantCulture)
+            If precedente < 0 Then precedente = ChiusuraPrecedente(rntit, data)
+            Dim chiusura As Double = Val(c(4))
+            If chiusura = 0 Then Continue For
+            ScriviValore(rntit, data, Val(c(1)), Val(c(3)), Val(c(2)), chiusura, If(c.Length > 5, Val(c(5)), 0), precedente)
+            precedente = chiusura
+            scritte += 1
+            If scritte Mod 50 = 0 Then Application.DoEvents()
+        Next
+        Return scritte
+    End Function
+
+    ' RN of the title whose Ticker3 is ticker. A missing title is created (named nome, or the
+    ' ticker) when YahooAzioniCreaTitoli, otherwise 0; YahooAzioniImportDescrizione overwrites
+    ' the name of a title found.
+    Private Function TitoloDaTicker3(ByVal ticker As String, ByVal nome As String) As Long
+        Dim t As DataTable = LeggiTabella(DBConnessione2, "SELECT RN FROM Titoli WHERE Ticker3=?", ticker)
+        If t.Rows.Count > 0 Then
+            If PreferenzeGenerali.YahooAzioniImportDescrizione <> 0 And Trim(nome) <> "" Then
+                EseguiSQL(DBConnessione2, "UPDATE Titoli SET Nome=? WHERE RN=?", Left(Trim(nome), 60), t.Rows(0).Item(0))
+            End If
+            Return CLng(t.Rows(0).Item(0))
+        End If
+        If PreferenzeGenerali.YahooAzioniCreaTitoli = 0 Then Return 0
+        If Trim(nome) = "" Then nome = ticker
+        EseguiSQL(DBConnessione2, "INSERT INTO Titoli (Nome, Tipo, Paniere, Ticker3) VALUES (?, ?, ?, ?)", Left(Trim(nome), 60), "TITOLO", "Titoli Importati", ticker)
+        Dim rn As Long = CLng(LeggiTabella(DBConnessione2, "SELECT RN FROM Titoli ORDER BY RN DESC").Rows(0).Item(0))
+        UpdateDefaultTitoli(rn)
+        Return rn
+    End Function
+
+    ' Close of the last day before data in Valori, 0 when there is none.
+    Private Function ChiusuraPrecedente(ByVal rntit As Long, ByVal data As Date) As Double
+        Dim t As DataTable = LeggiTabella(DBConnessione2, "SELECT TOP 1 Chiusura FROM Valori WHERE RNTitolo=? AND Data<? ORDER BY Data DESC", rntit, data)
+        If t.Rows.Count = 0 OrElse IsDBNull(t.Rows(0).Item(0)) Then Return 0
+        Return CDbl(t.Rows(0).Item(0))
+    End Function
+
+    ' Writes the day data of rntit: a new row, or the row of that day updated. Differenza is the
+    ' % change against the close before (0 without it); missing prices are taken from the open,
+    ' the open from the close, as the ASCII import does (f_wizardio).
+    Private Sub ScriviValore(ByVal rntit As Long, ByVal data As Date, ByVal apertura As Double, ByVal minimo As Double, ByVal massimo As Double, ByVal chiusura As Double, ByVal volume As Double, ByVal precedente As Double)
+        Dim differenza As Double = 0
+        If precedente <> 0 And chiusura <> 0 Then differenza = chiusura / precedente * 100 - 100
+        If apertura = 0 Then apertura = chiusura
+        If minimo = 0 Then minimo = apertura
+        If massimo = 0 Then massimo = apertura
+        Dim t As DataTable = LeggiTabella(DBConnessione2, "SELECT RN FROM Valori WHERE RNTitolo=? AND Data=?", rntit, data)
+        If t.Rows.Count = 0 Then
+            EseguiSQL(DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", _
+                rntit, data, apertura, minimo, massimo, chiusura, volume, differenza)
+        Else
+            EseguiSQL(DBConnessione2, "UPDATE Valori SET Apertura=?, Minimo=?, Massimo=?, Chiusura=?, Volume=?, Differenza=? WHERE RN=?", _
+                apertura, minimo, massimo, chiusura, volume, differenza, t.Rows(0).Item(0))
+        End If
     End Sub
 
     ''' <summary>Updates the quotes from the Excel file of the preferences.</summary>
     Public Sub EseguiAggiornaDaExcel()
-        Throw New NotImplementedException("EseguiAggiornaDaExcel: aggiornamento delle quotazioni dal file Excel, da scrivere")
+        Dim nomefile As String = Trim(PreferenzeGenerali.ExcelFilePerAggiornamento)
+        If nomefile = "" OrElse Dir(nomefile) = "" Then Exit Sub
+        ' Shared read: the real-time feed keeps the workbook open while writing it.
+        Using flusso As New FileStream(nomefile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            Using lettore As ExcelDataReader.IExcelDataReader = ExcelDataReader.ExcelReaderFactory.CreateReader(flusso)
+                Do
+                    If String.Compare(Trim(lettore.Name), Trim(PreferenzeGenerali.ExcelNomeFoglioPerAggiornamento), True) = 0 Then
+                        Do While lettore.Read()
+                            AggiornaRigaExcel(lettore)
+                        Loop
+                        Exit Do
+                    End If
+                Loop While lettore.NextResult()
+            End Using
+        End Using
+    End Sub
+
+    ' Cell of the current row at a 1-based column (A = 1); Nothing for column 0 or past the row.
+    Private Function CellaExcel(ByVal lettore As ExcelDataReader.IExcelDataReader, ByVal colonna As Integer) As Object
+        If colonna < 1 OrElse colonna > lettore.FieldCount Then Return Nothing
+        Return lettore.GetValue(colonna - 1)
+    End Function
+
+    Private Function NumeroExcel(ByVal v As Object, ByVal predefinito As Double) As Double
+        If v Is Nothing OrElse IsDBNull(v) Then Return predefinito
+        If TypeOf v Is String AndAlso Trim(CStr(v)) = "" Then Return predefinito
+        If IsNumeric(v) Then Return CDbl(v)
+        Return predefinito
+    End Function
+
+    ' One sheet row: the title whose Ticker2 is the TICKER cell gets the row of its date (the DATA
+    ' cell, else today) inserted or updated in Valori. Rows without a known ticker or a numeric
+    ' close (headings, other symbols) are skipped.
+    Private Sub AggiornaRigaExcel(ByVal lettore As ExcelDataReader.IExcelDataReader)
+        Dim ticker As Object = CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaTicker)
+        If ticker Is Nothing OrElse IsDBNull(ticker) OrElse Trim(CStr(ticker)) = "" Then Exit Sub
+        Dim chiusura As Double = NumeroExcel(CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaClose), Double.NaN)
+        If Double.IsNaN(chiusura) Then Exit Sub
+        Dim titoli As DataTable = LeggiTabella(DBConnessione2, "SELECT RN FROM Titoli WHERE Ticker2=?", Trim(CStr(ticker)))
+        If titoli.Rows.Count = 0 Then Exit Sub
+        Dim rntit As Long = CLng(titoli.Rows(0)(0))
+
+        Dim giorno As Date = Today
+        Dim vdata As Object = CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaData)
+        If TypeOf vdata Is Date Then
+            giorno = CDate(vdata).Date
+        ElseIf vdata IsNot Nothing AndAlso Not IsDBNull(vdata) AndAlso IsDate(vdata) Then
+            giorno = CDate(vdata).Date
+        End If
+
+        Dim apertura As Double = NumeroExcel(CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaOpen), chiusura)
+        Dim minimo As Double = NumeroExcel(CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaMin), chiusura)
+        Dim massimo As Double = NumeroExcel(CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaMax), chiusura)
+        Dim volume As Double = NumeroExcel(CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaVolume), 0)
+        ' Without a DIFF column the % change is taken against the previous close in Valori, as
+        ' the MetaStock import does against the previous record.
+        Dim differenza As Double = NumeroExcel(CellaExcel(lettore, PreferenzeGenerali.ExcelDefColonnaDiff), Double.NaN)
+        If Double.IsNaN(differenza) Then
+            differenza = 0
+            Dim prec As DataTable = LeggiTabella(DBConnessione2, "SELECT Chiusura FROM Valori WHERE RNTitolo=? AND Data<? ORDER BY Data DESC", rntit, giorno)
+            If prec.Rows.Count > 0 AndAlso Val(ChkDBNull(prec.Rows(0)(0))) <> 0 Then
+                differenza = ((chiusura / CDbl(prec.Rows(0)(0))) * 100) - 100
+            End If
+        End If
+
+        Dim esistente As DataTable = LeggiTabella(DBConnessione2, "SELECT RN FROM Valori WHERE RNTitolo=? AND Data=?", rntit, giorno)
+        If esistente.Rows.Count > 0 Then
+            EseguiSQL(DBConnessione2, "UPDATE Valori SET Apertura=?, Minimo=?, Massimo=?, Chiusura=?, Volume=?, Differenza=? WHERE RN=?", _
+                      apertura, minimo, massimo, chiusura, volume, differenza, CLng(esistente.Rows(0)(0)))
+        Else
+            EseguiSQL(DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", _
+                      rntit, giorno, apertura, minimo, massimo, chiusura, volume, differenza)
+        End If
     End Sub
 
 End Module

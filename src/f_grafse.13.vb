@@ -375,6 +375,7 @@ Partial Public Class f_grafse
             Case 1
                 SaveImage_Click(Nothing, Nothing)
             Case 2
+                PrintGrafico_Click(Nothing, Nothing)
             Case 3
                 ExportGrafico_Click(Nothing, Nothing)
             Case Else
@@ -390,6 +391,7 @@ Partial Public Class f_grafse
 
         ExportButton.Image = My.Resources.PrintHS
         ExportButton.ToolTipText = "Stampa il Grafico"
+        StampaGrafico()
 
     End Sub
 

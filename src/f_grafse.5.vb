@@ -756,6 +756,7 @@ Partial Public Class f_grafse
                     MMain.PreferenzeGenerali.GraficoFondi.AreaPercentualeYGrafico = AreaPercentualeYGrafico
                 End If
             End If
+            GraficoAvanzato.AreaPercentualeYGrafico = AreaPercentualeYGrafico : GraficoAvanzato.AreaPercentualeYIndicatore = AreaPercentualeYIndicatore : GraficoAvanzato.AreaPercentualeYVolume = AreaPercentualeYVolume
             area.Refresh()
         End If
     End Sub

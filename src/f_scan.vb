@@ -971,6 +971,10 @@ Public Class f_scan
                 Next r
 
                 DataGridView1.ClearSelection()
+                ' The current row moves to the first title that passes (none: the list is emptied)
+                r = 0
+                Do While r < DataGridView1.RowCount - 1 AndAlso DataGridView1.Rows(r).Tag = 1 : r = r + 1 : Loop
+                If DataGridView1.RowCount > 0 AndAlso DataGridView1.Rows(r).Tag = 1 Then DBResultTmp.Tables("Valori").Clear()
 
                 i = 0
 
@@ -978,18 +982,10 @@ Public Class f_scan
 
                     If DataGridView1.Rows(i).Tag = 1 Then
 
-                        If DataGridView1.RowCount = 2 Then
-
-                            DataGridView1.RowCount = 1
-
-                            Exit Do
-
-                        End If
-
                         If i = DataGridView1.CurrentRow.Index Then
 
                             DataGridView1.ClearSelection()
-                            DataGridView1.CurrentCell = DataGridView1.Item(0, i + 1)
+                            DataGridView1.CurrentCell = DataGridView1.Item(0, r)
                             DataGridView1.Rows(i).Visible = False
 
                         Else

@@ -41,7 +41,7 @@ Public Class f_split
 
         xrisposta = SeiSicuroNo("Vuoi veramente proseguire l'elaborazione con le opzioni selezionate ?")
         ' Answering No leaves before any data is read or changed.
-        If xrisposta = MsgBoxResult.No Then Exit Sub
+        If xrisposta = 0 Then Exit Sub
 
 
         'gestione titolo

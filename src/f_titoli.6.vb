@@ -54,8 +54,10 @@ Partial Public Class f_titoli
                 numtitMS = tmp
                 Dim r As New f_seltms
                 r.ShowDialog()
+                ' Back to the multiple selection of the MetaStock import (MMS2Mom.ImportaDirMS).
+                fgettickdir = False
                 If numtitMS <> 0 Then
-                    For J = 0 To tmp - 1
+                    For J = 1 To tmp
                         ' The first entry whose cleaned name equals the selected title sets the
                         ' ticker. If none matches, the ticker box keeps its old text.
                         If v_seltit(0) = ClearNPC(MSMaster2(J).NomeTitolo) Then

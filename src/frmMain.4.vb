@@ -64,7 +64,8 @@ Partial Public Class frmMain
         Me.c_EODlista.Text = PreferenzeGenerali.YahooEODListaTitoli
     End Sub
 
-    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    ' On FormClosing, while every window is still open (Mono's Application.Exit raises no FormClosed).
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosing
         On Error Resume Next
         ' A minimized window's bounds are not its restored bounds, so the previously saved values
         ' are kept.

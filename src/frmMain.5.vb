@@ -257,6 +257,9 @@ Partial Public Class frmMain
             EODTestTSL.Visible = False
         End If
 
+        ' "Download at start" (f_opzioni, Yahoo page): the end-of-day download of the chosen list.
+        If PreferenzeGenerali.YahooTemporizzaLanciaAdAvvio <> 0 Then EODDownload_Click(Nothing, Nothing)
+
         ' The workspace is reloaded only when this preference is set and Models\Default.alx
         ' exists.
         If PreferenzeGenerali.GeneraleCaricaUltimoAmbiente = 0 Then Exit Sub

@@ -110,6 +110,12 @@ Partial Public Class frmMain
         f_elimina.listacanc.Text = "ELIMINA SL E TP"
         f_elimina.Show()
     End Sub
+    Private Sub GrigliaDiTuttiStopLossETakeProfitImpostatiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrigliaDiTuttiStopLossETakeProfitImpostatiToolStripMenuItem.Click
+        On Error Resume Next
+        f_scegli.ShowDialog()
+        If rntitolo = 0 Then Exit Sub
+        f_gridsltp.ShowDialog()
+    End Sub
     Private Sub GrigliaPerLEditDiTuttiITitoliToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         f_gridtitoli.MdiParent = Me

@@ -127,8 +127,8 @@ Partial Public Class frmMain
         If saveFileDialog.ShowDialog(Me) = DialogResult.OK Then
             Dim nomenewnome_db As String = saveFileDialog.FileName
             ' Overwriting the system database (name_db) is refused. The check is an exact string
-            ' match on the full path.
-            If nomenewnome_db = name_db Then
+            ' match on the full path (with "\" and "/" alike: the dialog gives "/", path_db ends in "\").
+            If Replace(nomenewnome_db, "\", "/") = Replace(name_db, "\", "/") Then
                 MsgBox("Copia del Database non autorizzata. Non è possibile copiare il Database Dati sul Database di Sistema !!!", MsgBoxStyle.Exclamation, "Applicazione Momentum ...")
                 Exit Sub
             Else

@@ -1,0 +1,210 @@
+Imports System.Linq
+
+''' <summary>
+''' The portfolio jobs (open, archive, buy/sell, operations grid, analysis table, return
+''' statistics) through the forms' own handlers, on portfolios and quotes of the test's own.
+''' </summary>
+Public Class PortafogliTest
+
+    ' A portfolio and its RN.
+    Private Shared Function NuovoPortafoglio(ByVal nome As String) As Long
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Portafogli (Nome) VALUES (?)", nome)
+        Return CLng(Ambiente.Righe("SELECT MAX(RN) FROM Portafogli").Rows(0)(0))
+    End Function
+
+    ' A buy of quote at prezzo on the day dt, still open, as f_acquisto writes it.
+    Private Shared Sub Acquisto(ByVal rnp As Long, ByVal rnt As Long, ByVal dt As Date, ByVal quote As Double, ByVal prezzo As Double)
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Operazioni (Data, RNPortafoglio, RNTitolo, Tipo, Descrizione, Importo, Quote, ValQuota, DtQuota, RNOperazione, DtAcquisto, TipoAcquisto) VALUES (?, ?, ?, 'A', 'ACQUISTO QUOTE', ?, ?, ?, ?, 0, ?, 'LOAD')",
+                        dt, rnp, rnt, quote * prezzo, quote, prezzo, dt, dt)
+    End Sub
+
+    Private Shared Function Attiva(ByVal nome As String, ByVal rnp As Long) As Long
+        MMain.rnportafoglio = rnp
+        MMain.PreferenzeGenerali.GeneraleNomeUltimoPortafoglio = nome
+        Return rnp
+    End Function
+
+    <Fact>
+    Public Sub ApriPortafoglio()
+        Ambiente.Prepara()
+        NuovoPortafoglio("Beta") : Dim rnA = NuovoPortafoglio("Alfa")
+        Dim f = Momentum_X.My.MyProject.Forms.f_openport
+        f.Show()
+        f.listaport.SelectedIndex = 0
+        f.ok.PerformClick()
+        Assert.Equal(rnA, MMain.rnportafoglio)
+        Assert.Equal("Alfa", MMain.PreferenzeGenerali.GeneraleNomeUltimoPortafoglio)
+        Assert.Equal(rnA, CLng(MMain.PreferenzeGenerali.GeneraleRNUltimoPortafoglio))
+        Assert.Equal("Portafoglio Attivo:   Alfa", Momentum_X.My.MyProject.Forms.frmMain.ToolStripStatusLabel.Text)
+        NuovoPortafoglio("Gamma")
+        f = Momentum_X.My.MyProject.Forms.f_openport
+        f.Show()
+        Assert.Equal(3, f.listaport.Items.Count)
+        f.listaport.SelectedIndex = 2
+        f.annulla.PerformClick()
+        Assert.Equal(rnA, MMain.rnportafoglio)
+    End Sub
+
+    <Fact>
+    Public Sub ArchivioNuovoEDuplicato()
+        Ambiente.Prepara()
+        Dim f = Momentum_X.My.MyProject.Forms.f_portafogli
+        f.Show()
+        Dialoghi.Rispondi("Uno")
+        f.ButtonNew.PerformClick()
+        Dialoghi.Rispondi("UNO", "Due")       ' the same name again, then another one
+        f.ButtonNew.PerformClick()
+        f.ButtonChiudi.PerformClick()
+        Assert.Equal({"Due", "Uno"}, Ambiente.Righe("SELECT Nome FROM Portafogli ORDER BY Nome").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub NomeVuotoRifiutato()
+        Ambiente.Prepara()
+        Dim f = Momentum_X.My.MyProject.Forms.f_portafogli
+        f.Show()
+        Dialoghi.Rispondi("")
+        f.ButtonNew.PerformClick()
+        f.Close()
+        Assert.Equal(0, Ambiente.Righe("SELECT * FROM Portafogli").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AcquistoAggiungeIlTitoloAlPortafoglio()
+        Ambiente.Prepara()
+        Attiva("P", NuovoPortafoglio("P"))
+        MMain.rntitolo = TitoliTest.NuovoTitolo("Tit", "P", 10, 11, 12)
+        MMain.dtoperaz = New Date(2024, 1, 2) : MMain.pzoperaz = 0
+        Dim f As New f_acquisto
+        f.Show()
+        Assert.Equal(Format(11, "0.000"), f.t_valq.Text)        ' the close of the day
+        f.o_tipo1.Checked = True
+        f.t_quote.Text = "10"
+        f.ok.PerformClick()
+        Dim r = Ambiente.Righe("SELECT Tipo, Quote, Importo, RNOperazione FROM Operazioni").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"A", "10", "110", "0"}, r.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal(1, Ambiente.Righe("SELECT * FROM TitoliPortafoglio WHERE RNTitolo=?", MMain.rntitolo).Rows.Count)
+    End Sub
+
+    ' Open buys of 10 and 5 quotes, a sale of 12: the first buy is closed by the sale's RN, the
+    ' second keeps 3 quotes open; a sale with nothing held is refused.
+    <Fact>
+    Public Sub VenditaCollegaGliAcquistiAperti()
+        Ambiente.Prepara()
+        Dim rnp = Attiva("P", NuovoPortafoglio("P"))
+        MMain.rntitolo = TitoliTest.NuovoTitolo("Tit", "P", 8, 8, 8)
+        Acquisto(rnp, MMain.rntitolo, New Date(2024, 1, 1), 10, 8)
+        Acquisto(rnp, MMain.rntitolo, New Date(2024, 1, 2), 5, 8)
+        MMain.dtoperaz = New Date(2024, 1, 3) : MMain.pzoperaz = 9
+        Dim f As New f_acquisto
+        f.Show()
+        Assert.Equal("15", f.l_numqmax.Text)
+        f.o_tipo2.Checked = True
+        f.t_quote.Text = "12"
+        f.ok.PerformClick()
+        Dim t = Ambiente.Righe("SELECT RN, Tipo, Quote, Importo, RNOperazione FROM Operazioni ORDER BY RN")
+        Dim vendita = CLng(t.Rows(2)("RN"))
+        Assert.Equal("V", t.Rows(2)("Tipo"))
+        Assert.Equal(vendita, CLng(t.Rows(0)("RNOperazione")))
+        Assert.Equal({3.0, 24.0, 0.0}, {CDbl(t.Rows(1)("Quote")), CDbl(t.Rows(1)("Importo")), CDbl(t.Rows(1)("RNOperazione"))})
+        MMain.rntitolo = TitoliTest.NuovoTitolo("Niente", "P", 8)
+        Dim g As New f_acquisto
+        g.Show()
+        g.o_tipo2.Checked = True
+        Dialoghi.Rispondi("OK")
+        g.ok.PerformClick()
+        Assert.Equal(0, Ambiente.Righe("SELECT * FROM Operazioni WHERE RNTitolo=?", MMain.rntitolo).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub GrigliaOperazioniImportoEdElimina()
+        Ambiente.Prepara()
+        Dim rnp = Attiva("P", NuovoPortafoglio("P"))
+        Dim rnt = TitoliTest.NuovoTitolo("Tit", "P", 8)
+        Acquisto(rnp, rnt, New Date(2024, 1, 1), 10, 8)
+        Acquisto(rnp, rnt, New Date(2024, 1, 2), 1, 8)
+        Dim f As New f_gridoper
+        f.Show()
+        f.DataGridView1.CurrentCell = f.DataGridView1(14, 0)
+        f.DataGridView1.BeginEdit(False)
+        f.DataGridView1.EditingControl.Text = "4"
+        f.DataGridView1.EndEdit()
+        Assert.Equal(32.0, CDbl(f.DataGridView1(13, 0).Value))
+        f.DataGridView1.CurrentCell = f.DataGridView1(14, 1)   ' the row is committed on leaving it
+        f.salva.PerformClick()
+        Dim r = Ambiente.Righe("SELECT Quote, Importo FROM Operazioni ORDER BY RN").Rows(0)
+        Assert.Equal({4.0, 32.0}, {CDbl(r(0)), CDbl(r(1))})
+        Dialoghi.Rispondi("Sì")
+        f.elimina.PerformClick()
+        f.Close()
+        Assert.Equal(0, Ambiente.Righe("SELECT * FROM Operazioni").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TabellaAnalisiEsportaHtml()
+        Ambiente.Prepara()
+        Dim rnp = Attiva("Mio", NuovoPortafoglio("Mio"))
+        Dim rnt = TitoliTest.NuovoTitolo("Tit", "P", Enumerable.Range(0, 60).Select(Function(i) 10 + Math.Sin(i / 5.0)).ToArray())
+        Dim rnt2 = TitoliTest.NuovoTitolo("Due", "P", 5, 6, 7)
+        ' Two titles: ElabGrid and the export work only on grids of more than one row (f_segf.vb:268, :1093).
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO TitoliPortafoglio (RNPortafoglio, NP, RNTitolo) VALUES (?, 1, ?), (?, 2, ?)", rnp, rnt, rnp, rnt2)
+        Dim f As New f_segf
+        f.Show()
+        f.LoadGrid()
+        f.ElabGrid()
+        Assert.Equal(2, f.DataGridView1.RowCount)
+        f.esporta.PerformClick()
+        f.Close()
+        Dim html = File.ReadAllText(Path.Combine(MMain.path_db.TrimEnd("\"c), "Export", "Html", "Mio_" & Format(Now, "yyyyMMdd") & ".htm"))
+        Assert.Contains("Tit", html)
+    End Sub
+
+    ' 10 quotes bought at 10 on 01/01/2024, last close 12 on 01/07/2024 (182 days): return 20%,
+    ' annualised 20 / 182 * 365.
+    <Fact>
+    Public Sub RendimentoAnnualizzato()
+        Ambiente.Prepara()
+        Dim rnp = Attiva("P", NuovoPortafoglio("P"))
+        Dim rnt = TitoliTest.NuovoTitolo("Tit", "P", 10)
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Chiusura) VALUES (?, ?, 12)", rnt, New Date(2024, 7, 1))
+        Acquisto(rnp, rnt, New Date(2024, 1, 1), 10, 10)
+        Dim f As New f_anap
+        f.Show()
+        f.LoadGrid()
+        f.ElabGrid()
+        Assert.Equal(100.0, CDbl(f.t_importo.Text), 3)
+        Assert.Equal(120.0, CDbl(f.t_capitale.Text), 3)
+        Assert.Equal(Format(20, "0.00"), f.t_perctot.Text)
+        Assert.Equal(Format(20 / 182 * 365, "0.00"), f.t_percann.Text)
+        f.Close()
+    End Sub
+
+End Class
+
+''' <summary>
+''' Answers the MsgBox and InputBox dialogs that the code under test opens, from a timer that runs
+''' inside their modal loop: "Sì" or "OK" presses the first button (Yes/OK), "No" the last, any
+''' other text is typed into the InputBox before OK.
+''' </summary>
+Friend Module Dialoghi
+
+    Private ReadOnly risposte As New Queue(Of String)
+    Private WithEvents orologio As New Timer With {.Interval = 50}
+
+    Public Sub Rispondi(ParamArray testi() As String)
+        For Each t In testi : risposte.Enqueue(t) : Next
+        orologio.Start()
+    End Sub
+
+    Private Sub orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles orologio.Tick
+        Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.GetType().Assembly IsNot GetType(MMain).Assembly)
+        If f Is Nothing OrElse risposte.Count = 0 Then Exit Sub
+        Dim r = risposte.Dequeue()
+        If risposte.Count = 0 Then orologio.Stop()
+        Dim pulsanti = f.Controls.OfType(Of Button)().ToList()
+        Dim casella = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+        If casella IsNot Nothing AndAlso r <> "Sì" AndAlso r <> "OK" Then casella.Text = r
+        If r = "No" Then pulsanti.Last().PerformClick() Else pulsanti.First().PerformClick()
+    End Sub
+
+End Module
