@@ -1880,7 +1880,13 @@ Module MMain
 
     ''' <summary>Rescales the chart objects of a security after a split by fattore.</summary>
     Public Sub SplitGrafico(ByVal rntit As Long, ByVal fattore As Single)
-        Throw New NotImplementedException("SplitGrafico: adeguamento degli oggetti grafici dopo uno split, da scrivere")
+        ' fattore is stored close / file close (ImportaDirMS), so the price levels drawn on the
+        ' chart are divided by it as f_split divides the prices: the drawings (ElementiGrafici)
+        ' and the stop loss / take profit levels set on the chart (SLeTP). A zero factor (stored
+        ' close 0) would wipe them, so nothing is changed then.
+        If fattore = 0 Then Exit Sub
+        EseguiSQL(DBConnessione2, "UPDATE ElementiGrafici SET ValoreP1=ValoreP1/?, ValoreP2=ValoreP2/?, ValoreP3=ValoreP3/? WHERE RNTitolo=?", fattore, fattore, fattore, rntit)
+        EseguiSQL(DBConnessione2, "UPDATE SLeTP SET Valore=Valore/? WHERE RNTitolo=?", fattore, rntit)
     End Sub
 
     ''' <summary>
@@ -2003,7 +2009,7 @@ Module MMain
     ''' "Liste Titoli Yahoo\&lt;basket&gt;.lis" as ticker;name rows, the name cut to 24 characters.
     ''' </summary>
     Public Sub DownloadListaTitoliPaniereYahoo()
-        Dim paniere As String = Trim(InputBox("Nome del Paniere o Indice di cui scaricare da Yahoo la Lista dei Titoli (es. FTSEMIB):", PGLABEL))
+        Dim paniere As String = Trim(InputBox("Paniere o Indice (es. FTSEMIB):", PGLABEL))
         If paniere = "" Then Exit Sub
         Dim url As String = PreferenzeGenerali.YahooAvanzateWebPAginaRicerca
         url = Left(url, InStrRev(url, "/")) & Uri.EscapeDataString(paniere) & ".html"

@@ -40,7 +40,9 @@ Public Class f_acquisto
         l_numqmax.Text = "0.000"
         ' Changing the date fires t_eta_ValueChanged, which loads that day's closing price into
         ' t_valq. A nonzero pzoperaz then overwrites that price, so pzoperaz takes precedence.
-        t_eta.Text = CStr(dtoperaz)
+        ' Value, not Text: Mono's DateTimePicker parses Text with the short date format alone, and
+        ' dtoperaz (Now from the menu) carries the time.
+        t_eta.Value = dtoperaz
         If pzoperaz <> 0 Then
             t_valq.Text = Format(pzoperaz, "0.000")
         End If

@@ -231,7 +231,7 @@ Public Class f_scan
 
         If DataGridView1.RowCount > 0 Then
 
-            l_titoli.Text = "Lista dei Titoli Selezionati (" & Trim(Str(DataGridView1.RowCount - 1)) & "):"
+            l_titoli.Text = "Lista dei Titoli Selezionati (" & Trim(Str(DataGridView1.RowCount)) & "):"
 
         Else
 
@@ -264,7 +264,7 @@ Public Class f_scan
 
         framet.Text = "Lista dei Titoli Selezionati:"
 
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 0 Then
 
             For ngg = 0 To DataGridView1.RowCount - 1
 
@@ -1167,7 +1167,7 @@ Public Class f_scan
 
         Dim da As Integer
         Dim indexand As Integer
-        Dim strandtrim, operando, valore As String
+        Dim strandtrim As Object, operando, valore As String
         Dim esito As Integer
 
         esito = -1
@@ -1671,7 +1671,7 @@ Public Class f_scan
 
         Dim i As Integer
 
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 0 Then
 
             Cursor.Current = Cursors.WaitCursor
 

@@ -20,7 +20,7 @@ Public Class f_scegli
     rntitolo = 0
     index_node = 0
     index_parent = 0
-    If tree.SelectedNode.IsSelected Then
+    If tree.SelectedNode IsNot Nothing Then
       rntitolo = tree.SelectedNode.Tag
     End If
     If rntitolo <> 0 Then

@@ -211,7 +211,7 @@ Public Class f_segf
         DataGridView1.Visible = True
 
         If DataGridView1.RowCount > 0 Then
-            l_titoli.Text = "Lista dei Titoli Selezionati (" & Trim(Str(DataGridView1.RowCount - 1)) & "):"
+            l_titoli.Text = "Lista dei Titoli Selezionati (" & Trim(Str(DataGridView1.RowCount)) & "):"
         Else
             l_titoli.Text = "Lista dei Titoli Selezionati:"
         End If
@@ -263,9 +263,8 @@ Public Class f_segf
 
         l_titoli.Text = "Lista dei Titoli Selezionati:"
 
-        ' Only grids with at least two rows are processed. With a single row, the placeholder
-        ' values stay as loaded.
-        If DataGridView1.RowCount > 1 Then
+        ' The grid has no new-row line (AllowUserToAddRows False), so every row is a title.
+        If DataGridView1.RowCount > 0 Then
 
             For kk = 0 To DataGridView1.RowCount - 1
 
@@ -1088,9 +1087,8 @@ Public Class f_segf
 
         puts = puts & "<p style=" & apici & "margin-left: 4; margin-right: 4; margin-top: 0; margin-bottom: 8" & apici & " class=" & apici & "PaginaTestoGrandeBlu" & apici & ">&nbsp;" & vbCrLf
 
-        ' Nothing but the opening and closing paragraphs is written unless the grid has at least
-        ' two rows.
-        If DataGridView1.RowCount > 1 Then
+        ' Nothing but the opening and closing paragraphs is written for an empty grid.
+        If DataGridView1.RowCount > 0 Then
             For I = 0 To DataGridView1.RowCount - 1
                 ' Column 9 (Paniere) is the group heading, 10 the name, 11 the last price date,
                 ' 23-26 the short- and long-term operativity and notes, and 27 (Ticker1) the base

@@ -158,10 +158,10 @@ Public Class AllarmiTest
         Livello(rn, "<", 95) : Livello(rn, ">", 120)
         Dim righe = -1
         MMain.fscegli = 0                                        ' the picker rebuilds its tree from this database
-        DialoghiForm.AlModale("f_scegli", Sub(s)
+        Dialoghi.AlModale("f_scegli", Sub(s)
                                               Dim sc = CType(s, f_scegli)
                                               sc.tree.SelectedNode = Nodo(sc.tree.Nodes, rn)
-                                              DialoghiForm.AlModale("f_gridsltp", Sub(g)
+                                              Dialoghi.AlModale("f_gridsltp", Sub(g)
                                                                                       righe = CType(g, f_gridsltp).DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
                                                                                       g.Close()
                                                                                   End Sub)

@@ -11,6 +11,7 @@ Public Module Ambiente
     Public Function Prepara() As String
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "momx-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(cartella)
+        Dialoghi.Azzera()
         MMain.CloseAllConn()
         MMain.ImpostaCultura()
         MMain.path_db = cartella & "\"

@@ -4,24 +4,6 @@
 ''' </summary>
 Public Module DialoghiForm
 
-    ''' <summary>
-    ''' Acts once on the first visible form named tipo (a modal dialog or a MsgBox/InputBox that
-    ''' the code under test opens), from a timer that ticks inside the dialog's own loop.
-    ''' </summary>
-    Public Sub AlModale(ByVal tipo As String, ByVal azione As Action(Of Form))
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If f.GetType().Name = tipo AndAlso f.Visible Then
-                                       t.Stop() : t.Dispose()
-                                       azione(f)
-                                       Exit Sub
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
     ''' <summary>The title under which the program keeps its settings.</summary>
     Public ReadOnly Property Titolo As String
         Get
@@ -64,7 +46,7 @@ Public Class AvvioTest
         Assert.False(f.OK.Enabled)
         f.OK.Enabled = True
         Dim messaggio As String = ""
-        AlModale("MessageBoxForm", Sub(m)
+        Dialoghi.AlModale("MessageBoxForm", Sub(m)
                                        messaggio = m.Text
                                        m.Close()
                                    End Sub)
@@ -160,7 +142,7 @@ Public Class OpzioniTest
         Predefinite()
         MMain.ftipoprefer = 1
         Dim f As New f_opzioni
-        AlModale("f_opzioni", Sub(d)
+        Dialoghi.AlModale("f_opzioni", Sub(d)
                                          CType(d, f_opzioni).ch_ciclico.Checked = True
                                          CType(d, f_opzioni).ok.PerformClick()
                                      End Sub)
@@ -182,7 +164,7 @@ Public Class OpzioniTest
         Dim prima As MMain.StructPreferenzeGenerali = MMain.PreferenzeGenerali
         MMain.ftipoprefer = 1
         Dim f As New f_opzioni
-        AlModale("f_opzioni", Sub(d)
+        Dialoghi.AlModale("f_opzioni", Sub(d)
                                          CType(d, f_opzioni).ch_ciclico.Checked = True
                                          CType(d, f_opzioni).annulla.PerformClick()
                                      End Sub)
@@ -203,7 +185,7 @@ Public Class OpzioniTest
         f.nuovo.PerformClick()
         Assert.True(File.Exists(Path.Combine(cartella, "Liste Titoli Yahoo", "Banche.lis")))
         Assert.Equal("Banche", f.c_listaliste.Text)
-        AlModale("f_editticker", Sub(d)
+        Dialoghi.AlModale("f_editticker", Sub(d)
                                          CType(d, f_editticker).t_editticker.Text = "ISP.MI;Intesa Sanpaolo"
                                          CType(d, f_editticker).ok.PerformClick()
                                      End Sub)
@@ -236,7 +218,7 @@ Public Class OpzioniTest
         ' edit Eni: a new ticker, same title
         f.listtit.SelectedItems.Clear()
         f.listtit.SelectedItems.Add(f.listtit.Items(f.listtit.FindString("Eni ")))
-        AlModale("f_moditicker", Sub(d)
+        Dialoghi.AlModale("f_moditicker", Sub(d)
                                          CType(d, f_moditicker).t_ticker.Text = "ENI2.MI"
                                          CType(d, f_moditicker).ok.PerformClick()
                                      End Sub)

@@ -14,6 +14,7 @@ Public Class DatabaseTest
         Implements IDisposable
         Private WithEvents orologio As New Timer With {.Interval = 200}
         Private ReadOnly testo As String
+        Private ReadOnly visti As New List(Of Form)
         Public ReadOnly Messaggi As New List(Of String)
 
         Public Sub New(ByVal testo As String)
@@ -24,12 +25,15 @@ Public Class DatabaseTest
         Private Sub orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles orologio.Tick
             ' The last modal window opened; the answer is clicked after the tick, because a dialog
             ' that opens another one (the overwrite question of the Save dialog) would otherwise
-            ' hold the tick.
+            ' hold the tick. Each window is answered once while it shows: a second click, queued
+            ' before the first ran, would press the Save button again under its overwrite question.
+            visti.RemoveAll(Function(x) x.IsDisposed OrElse Not x.Visible)
             Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-            If f Is Nothing Then Exit Sub
+            If f Is Nothing OrElse visti.Contains(f) Then Exit Sub
+            visti.Add(f)
             If TypeOf f Is f_scegli Then
                 ' The title chooser: the chosen RN, as OK_Button leaves it.
-                MMain.rntitolo = CLng(testo)
+                If testo <> "" Then MMain.rntitolo = CLng(testo)
                 f.DialogResult = DialogResult.OK
                 Exit Sub
             End If

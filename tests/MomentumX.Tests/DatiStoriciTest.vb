@@ -73,6 +73,23 @@ Public Class DatiStoriciTest
         Assert.Equal({0.0, 100.0, 50.0}, v.Rows.Cast(Of DataRow)().Select(Function(r) Math.Round(CDbl(r(0)), 4)).ToArray())
     End Sub
 
+    ' A MetaStock update whose first close is half the stored one (a 2:1 split) halves the levels
+    ' drawn on the title's chart (SplitGrafico) and rewrites the quotes from the file.
+    <Fact>
+    Public Sub SplitDaMetastockRiscalaIlGrafico()
+        Dim ms As String = Path.Combine(Ambiente.Prepara(), "MS")
+        MetaStockTest.ScriviMS(ms, 1, "ENI", "ENI.MI", {{1050102, 10, 11, 9, 10.5, 1000}, {1050103, 10.5, 13, 10, 12.5, 900}})
+        MMS2Mom.ImportaDirMS(ms, 1, 1, -1, 0, 0, 0)
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO ElementiGrafici (RNTitolo, Tipo, ValoreP1, ValoreP2, ValoreP3) VALUES (1, 'LINE', 12, 10, 0)")
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO SLeTP (RNTitolo, Tipo, Valore) VALUES (1, '<', 11)")
+        MetaStockTest.ScriviMS(ms, 1, "ENI", "ENI.MI", {{1050102, 5, 5.5, 4.5, 5.25, 2000}, {1050103, 5.25, 6.5, 5, 6.25, 1800}})
+        MMain.PreferenzeGenerali.MetastockImportaDatiRecentiVerificaSplit = -1
+        MMS2Mom.ImportaDirMS(ms, 1, 1, -1, -1, 0, 0)
+        MMain.PreferenzeGenerali.MetastockImportaDatiRecentiVerificaSplit = 0
+        Assert.Equal({6.0, 5.0, 0.0, 5.5}, Ambiente.Righe("SELECT ValoreP1, ValoreP2, ValoreP3, Valore FROM ElementiGrafici, SLeTP").Rows(0).ItemArray.Select(Function(x) CDbl(x)).ToArray())
+        Assert.Equal(6.25, CDbl(Ambiente.Righe("SELECT Chiusura FROM Valori ORDER BY Data").Rows(1)(0)))
+    End Sub
+
     ' f_split open on a title with closes 10, 20, 30 on 1 to 3 June 2024.
     Private Function ApriSplit() As f_split
         Ambiente.Prepara()
@@ -89,7 +106,7 @@ Public Class DatiStoriciTest
 
     ' Runs the processing, answering "Sì" (the message box's first button) to its confirmation.
     Private Sub Esegui(ByVal s As f_split)
-        MetaStockTest.Dialogo(Sub(d As Form) d.Controls.OfType(Of Button)().First().PerformClick())
+        Dialoghi.Dialogo(Sub(d As Form) d.Controls.OfType(Of Button)().First().PerformClick())
         s.eseguicancellazione.PerformClick()
         s.Close()
     End Sub

@@ -22,6 +22,7 @@ Public Class FormeTest
                         New Date(2024, 1, 2), New Date(2024, 1, 2))
         MMain.rntitolo = 1
         MMain.rnportafoglio = 1
+        MMain.dtoperaz = Now                ' f_acquisto's date, as its menus set it
         MMain.PreferenzeGenerali.GeneraleNomeUltimoPortafoglio = "Prova"
         MMain.PreferenzeGenerali.GeneraleRNUltimoPortafoglio = 1
 

@@ -176,4 +176,435 @@ Public Class GraficoAvanzatoTest
         End Try
     End Sub
 
+    ' Price at a fraction of the price pane's range.
+    Private Shared Function Quota(ByVal f As f_grafse, ByVal frazione As Single) As Single
+        Dim lo = CSng(Campo(f, "minass")), hi = CSng(Campo(f, "maxass"))
+        Return lo + (hi - lo) * frazione
+    End Function
+
+    ' A left click (release) on bar i at the price at fraction q of the pane.
+    Private Shared Sub Clic(ByVal f As f_grafse, ByVal i As Integer, ByVal q As Single)
+        Mouse(f, "MouseUp", Punto(f, i, Quota(f, q)))
+    End Sub
+
+    ' Whether a pixel near p, within dx/dy, has (about) colour c.
+    Private Shared Function Colorato(ByVal bmp As Bitmap, ByVal p As Point, ByVal c As Color, ByVal dx As Integer, ByVal dy As Integer) As Boolean
+        For x = p.X - dx To p.X + dx : For y = p.Y - dy To p.Y + dy
+                Dim k = bmp.GetPixel(x, y)
+                If Math.Abs(CInt(k.R) - c.R) + Math.Abs(CInt(k.G) - c.G) + Math.Abs(CInt(k.B) - c.B) < 90 Then Return True
+            Next : Next
+        Return False
+    End Function
+
+    Private Shared Function Immagine(ByVal f As f_grafse) As Bitmap
+        Dim bmp As New Bitmap(f.area.Width, f.area.Height)
+        f.area.DrawToBitmap(bmp, f.area.ClientRectangle)
+        Return bmp
+    End Function
+
+    <Fact>
+    Public Sub PanERotellaSpostanoLeDate()
+        Ambiente.Prepara()
+        Dim f = Apri(TitoloConQuote(300))
+        Try
+            Dim vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+            Dim numval = CInt(Campo(f, "numval"))
+            Dim d1 = f.t_data1.Value.Date, d2 = f.t_data2.Value.Date
+            ' Middle-button drag from bar numval-30 to bar numval-20: both dates go back by those days.
+            Mouse(f, "MouseDown", Punto(f, numval - 30, vett(numval - 30).Chiusura), MouseButtons.Middle)
+            Mouse(f, "MouseMove", Punto(f, numval - 20, vett(numval - 20).Chiusura), MouseButtons.Middle)
+            Mouse(f, "MouseUp", Punto(f, numval - 20, vett(numval - 20).Chiusura), MouseButtons.Middle)
+            Dim giorni = (vett(numval - 20).Data - vett(numval - 30).Data).Days
+            Assert.Equal(d1.AddDays(-giorni), f.t_data1.Value.Date)
+            Assert.Equal(d2.AddDays(-giorni), f.t_data2.Value.Date)
+            vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+            Assert.InRange(vett(CInt(Campo(f, "numval"))).Data, f.t_data2.Value.Date.AddDays(-3), f.t_data2.Value.Date)   ' drawn to the new end
+            ' The wheel scrolls both dates by the same days (the span stays), or with
+            ' GraficoScrollWZoom moves the start only.
+            d1 = f.t_data1.Value.Date : d2 = f.t_data2.Value.Date
+            Chiama(f, "area_MouseWheel", f.area, New MouseEventArgs(MouseButtons.None, 0, 100, 100, -120))
+            Dim passo = (d2 - f.t_data2.Value.Date).Days
+            Assert.True(passo > 0)
+            Assert.Equal(d1.AddDays(-passo), f.t_data1.Value.Date)
+            MMain.PreferenzeGenerali.GraficoScrollWZoom = -1
+            d2 = f.t_data2.Value.Date
+            Chiama(f, "area_MouseWheel", f.area, New MouseEventArgs(MouseButtons.None, 0, 100, 100, -120))
+            Assert.Equal(d2, f.t_data2.Value.Date)
+            Assert.Equal(d1.AddDays(-2 * passo), f.t_data1.Value.Date)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OgniStrumentoSalvaEVieneRidisegnato()
+        Ambiente.Prepara()
+        Dim rn = TitoloConQuote(300)
+        Dim f = Apri(rn)
+        Dim strumenti() As ToolStripItem = {f.Trend3P, f.Trend3PSbalzo, f.Trend2PExt, f.Trend2POrizz, f.Trend1POrizz, f.Trend2PVert, f.Trend1PVert,
+                                            f.TrendParall, f.Rettangolo, f.Cerchio, f.PuntoPrezzo, f.Testo, f.FibLines, f.FibFan}
+        Dim tipi() = {"LPSM", "LALM", "LATU", "LORI", "LORT", "LVER", "LVET", "LPAR", "RETT", "CIRC", "LABQ", "TEXT", "RFIB", "FGAN"}
+        Dim nclic() = {3, 3, 2, 2, 1, 2, 1, 3, 2, 2, 1, 1, 2, 2}
+        Dim colori() As ToolStripItem = {f.ColorRosso, f.ColorBlu, f.ColorVerde, f.ColorViola}
+        Dim numval = CInt(Campo(f, "numval")), numval2 = CInt(Campo(f, "numval2"))
+        For k = 0 To strumenti.Length - 1
+            colori(k Mod 4).PerformClick()
+            If tipi(k) = "TEXT" Then Dialoghi.Rispondi("Massimo")
+            strumenti(k).PerformClick()
+            Dim b = numval - numval2 + 4 + k * 8, q = 0.2F + (k Mod 5) * 0.15F
+            For c = 0 To nclic(k) - 1 : Clic(f, b + 3 * c, q + 0.05F * c) : Next
+        Next
+        f.Close()
+        Dim righe = Ambiente.Righe("SELECT * FROM ElementiGrafici WHERE RNTitolo=? ORDER BY RN", rn)
+        Assert.Equal(tipi, righe.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Tipo"))).ToArray())
+        Assert.Equal("Massimo", righe.Rows(11)("Testo"))
+        ' Opened again, each entity is drawn in its colour through its first point (the circle
+        ' through its second, on the circumference).
+        f = Apri(rn)
+        Try
+            Dim bmp = Immagine(f)
+            For k = 0 To tipi.Length - 1
+                Dim r = righe.Rows(k), n = If(tipi(k) = "CIRC", "2", "1")
+                Dim p As New Point(CInt(Chiama(f, "XBarra", Chiama(f, "IndiceData", CDate(r("DataP" & n))))), CInt(Chiama(f, "YPrezzo", CSng(r("ValoreP" & n)))))
+                Dim c = LongToColor(CLng(r("Colore")))
+                Assert.True(Colorato(bmp, p, c, If(tipi(k) = "TEXT", 8, 2), If(tipi(k) = "TEXT", 12, 2)), tipi(k))
+            Next
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    Private Shared Function LongToColor(ByVal v As Long) As Color
+        Dim c = MMain.LongToRGB(v)
+        Return Color.FromArgb(c.r, c.g, c.b)
+    End Function
+
+    <Fact>
+    Public Sub ModificaStileAllarmeECancellazioneDelleEntita()
+        Ambiente.Prepara()
+        MMain.PreferenzeGenerali.GraficoTitoli.SimboliPTLPlot = True       ' else the tool asks to show the marks
+        Dim rn = TitoloConQuote(200)
+        Dim f = Apri(rn)
+        Try
+            Dim numval = CInt(Campo(f, "numval")), numval2 = CInt(Campo(f, "numval2"))
+            Dim a = numval - numval2 + 10, b = numval - 40
+            f.ColorRosso.PerformClick()
+            f.Trend2P.PerformClick() : Clic(f, a, 0.3F) : Clic(f, b, 0.6F)
+            f.Trend2P.PerformClick() : Clic(f, a + 20, 0.7F) : Clic(f, b, 0.8F)
+            Dim riga = Function() Ambiente.Righe("SELECT * FROM ElementiGrafici WHERE RNTitolo=? ORDER BY RN", rn).Rows(0)
+            ' Modify: the first click on the line's first point, the second gives its new end.
+            f.ModifyEntity.PerformClick() : Clic(f, a, 0.3F) : Clic(f, numval - 5, 0.5F)
+            Assert.Equal(CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())(numval - 5).Data, CDate(riga()("DataP2")))
+            ' Restyle: blue, thickness 2.
+            f.ColorBlu.PerformClick() : f.Spess2.PerformClick()
+            f.ModifyColor.PerformClick() : Clic(f, a, 0.3F)
+            Assert.Equal(LongToColor(CLng(riga()("Colore"))).ToArgb, Color.Blue.ToArgb)
+            Assert.Equal(2, CInt(riga()("Spessore")))
+            ' Break alarm on the line: marked, and the mark drawn around its first point.
+            f.AllarmePTL.PerformClick() : Clic(f, a, 0.3F)
+            Assert.Equal("TRENDLINE", Trim(riga()("Testo")))
+            Assert.True(Colorato(Immagine(f), Point.Add(Punto(f, a, Quota(f, 0.3F)), New Size(4, 0)), Color.Blue, 1, 1))
+            ' Delete one, then all (answering the confirmation).
+            f.EraseEntity.PerformClick() : Clic(f, a, 0.3F)
+            Assert.Equal(1, Ambiente.Righe("SELECT RN FROM ElementiGrafici WHERE RNTitolo=?", rn).Rows.Count)
+            Dialoghi.Rispondi("Sì")
+            f.EraseAll.PerformClick()
+            Assert.Equal(0, Ambiente.Righe("SELECT RN FROM ElementiGrafici WHERE RNTitolo=?", rn).Rows.Count)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StopLossETakeProfitSulGrafico()
+        Ambiente.Prepara()
+        MMain.PreferenzeGenerali.GraficoTitoli.SLTPOff = True               ' else each tool asks to show them
+        Dim rn = TitoloConQuote(200)
+        Dim f = Apri(rn)
+        Try
+            Dim numval = CInt(Campo(f, "numval"))
+            Dim sltp = Function() Ambiente.Righe("SELECT * FROM SLeTP WHERE RNTitolo=? ORDER BY RN", rn)
+            Dim tolleranza = CSng(Campo(f, "scalayg")) * 1.5F
+            f.NuovoSLTP.PerformClick() : Clic(f, numval - 10, 0.9F)
+            f.NuovoSLTP.PerformClick() : Clic(f, numval - 10, 0.1F)
+            Dim t = sltp()
+            Assert.Equal({">", "<"}, t.Rows.Cast(Of DataRow).Select(Function(r) Trim(r("Tipo"))).ToArray())
+            Assert.InRange(CSng(t.Rows(0)("Valore")), Quota(f, 0.9F) - tolleranza, Quota(f, 0.9F) + tolleranza)
+            ' Shown on the chart: the TP line at its price.
+            Dim tp = Punto(f, numval - 1, CSng(t.Rows(0)("Valore")))
+            Assert.True(Colorato(Immagine(f), tp, Color.FromArgb(CInt(Campo(f, "GraficoAvanzato").SLTPColoreTP)), 1, 1))
+            ' Move the stop loss up, switch it off, then delete it.
+            f.SLTPMove.PerformClick() : Clic(f, numval - 10, 0.1F) : Clic(f, numval - 10, 0.3F)
+            Assert.InRange(CSng(sltp().Rows(1)("Valore")), Quota(f, 0.3F) - tolleranza, Quota(f, 0.3F) + tolleranza)
+            f.SLTPOnOff.PerformClick() : Clic(f, numval - 10, 0.3F)
+            Assert.Equal(0, CInt(sltp().Rows(1)("Attivo")))
+            f.EliminaUnoStopLossOTakeProfitToolStripMenuItem.PerformClick() : Clic(f, numval - 10, 0.3F)
+            Assert.Equal(1, sltp().Rows.Count)
+            ' The list of the title's levels.
+            Dim righe = -1
+            Modale(Sub(d As Form)
+                                      righe = CType(d, f_gridsltp).DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                                      d.Close()
+                                  End Sub)
+            f.SLTPEditAll.PerformClick()
+            Assert.Equal(1, righe)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PortafoglioEOperazioneConUnClic()
+        Ambiente.Prepara()
+        Dim rn = TitoloConQuote(200)
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Portafogli (Nome) VALUES ('Prova')")
+        MMain.rnportafoglio = CLng(Ambiente.Righe("SELECT RN FROM Portafogli").Rows(0)(0))
+        Dim f = Apri(rn)
+        Try
+            Dim numval = CInt(Campo(f, "numval"))
+            Dim vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+            Dim nel = Function() Ambiente.Righe("SELECT RN FROM TitoliPortafoglio WHERE RNTitolo=? AND RNPortafoglio=?", rn, MMain.rnportafoglio).Rows.Count
+            Dialoghi.Rispondi("OK")
+            f.AggiungiAlPort.PerformClick()
+            Assert.Equal(1, nel())
+            ' Buy by click: f_acquisto gets the date and price under the mouse.
+            Dim letti = ""
+            Modale(Sub(d As Form)
+                                      Dim a = CType(d, f_acquisto)
+                                      letti = a.t_eta.Value.Date.ToString("yyyy-MM-dd") & " " & a.t_valq.Text
+                                      a.o_tipo1.Checked = True : a.t_quote.Text = "10" : a.t_importon.Text = "200"
+                                      a.ok.PerformClick()
+                                  End Sub)
+            f.OperazioneBuySell.PerformClick() : Clic(f, numval - 10, 0.4F)
+            Assert.Equal(vett(numval - 10).Data.ToString("yyyy-MM-dd") & " " & Format(Quota(f, 0.4F), "0.000"), letti)
+            Dim op = Ambiente.Righe("SELECT Tipo, DtQuota, ValQuota FROM Operazioni WHERE RNTitolo=?", rn).Rows(0)
+            Assert.Equal(vett(numval - 10).Data, CDate(op("DtQuota")))
+            ' Drawn: the buy arrow under the price of the operation.
+            Assert.True(Colorato(Immagine(f), Point.Add(Punto(f, numval - 10, CSng(op("ValQuota"))), New Size(0, 5)),
+                                 Color.FromArgb(MMain.PreferenzeGenerali.GraficoTitoli.OperazioniBuyColore), 1, 3))
+            Dialoghi.Rispondi("Sì", "OK")
+            f.RimuoviDalPort.PerformClick()
+            Assert.Equal(0, nel())
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NoteGrigliaQuoteEFlagTrading()
+        Ambiente.Prepara()
+        Dim rn = TitoloConQuote(200)
+        Dim f = Apri(rn)
+        Try
+            Modale(Sub(d As Form)
+                                      Dim n = CType(d, f_editnote)
+                                      n.c_note1.Text = "Entrare" : n.t_note1.Text = "rottura"
+                                      n.ok.PerformClick()
+                                  End Sub)
+            f.AnnotazioniTrading.PerformClick()
+            Dim t = Ambiente.Righe("SELECT OperativitaBreve, NoteBreve, FlagTrading FROM Titoli WHERE RN=?", rn).Rows(0)
+            Assert.Equal("Entrare rottura", t("OperativitaBreve") & " " & t("NoteBreve"))
+            f.FlagTrading.Checked = True
+            Assert.Equal(-1, CInt(Ambiente.Righe("SELECT FlagTrading FROM Titoli WHERE RN=?", rn).Rows(0)(0)))
+            ' The quotes grid: the last close edited there is the one the chart draws after a redraw.
+            Dim m = Momentum_X.My.MyProject.Forms.frmMain       ' the grid opens as its MDI child
+            m.Show()
+            f.EditValori.PerformClick()
+            Dim g = Momentum_X.My.MyProject.Forms.f_griddati
+            Try
+                Assert.Equal(200, g.DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                g.DataGridView1.Rows(199).Cells("Chiusura").Value = 30
+                g.salva.PerformClick()
+            Finally
+                g.Close()
+                m.Close()
+            End Try
+            f.RedrawGr.PerformClick()
+            Dim vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+            Assert.Equal(30.0F, vett(CInt(Campo(f, "numval"))).Chiusura)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IndicatoreVisibilitaColoriELayout()
+        Ambiente.Prepara()
+        Dim rn = TitoloConQuote(200)
+        Dim f = Apri(rn)
+        Try
+            Dim numval = CInt(Campo(f, "numval"))
+            ' Indicator parameters: a 7-day first average, stored and drawn from.
+            Modale(Sub(d As Form)
+                                      Dim i = CType(d, f_editindi)
+                                      i.t_ggmm1.Text = "7" : i.ok.PerformClick()
+                                  End Sub)
+            f.PropIndicatore.PerformClick()
+            Assert.Equal(7, CInt(Ambiente.Righe("SELECT GGMediaM1 FROM Titoli WHERE RN=?", rn).Rows(0)(0)))
+            Dim vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+            Dim media = Enumerable.Range(numval - 6, 7).Average(Function(i) vett(i).Chiusura)
+            Assert.InRange(vett(numval).MediaM1, CSng(media) - 0.001F, CSng(media) + 0.001F)
+            ' Visibility: the grid switched off in f_editoptvis, and a trendline hidden by its toggle.
+            Dim griglia = f.visgriglia.Checked
+            Modale(Sub(d As Form)
+                                      Dim v = CType(d, f_editoptvis)
+                                      v.visgriglia.Checked = Not griglia : v.ok.PerformClick()
+                                  End Sub)
+            f.visallopt.PerformClick()
+            Assert.Equal(Not griglia, f.visgriglia.Checked)
+            Assert.Equal(Not griglia, CType(Campo(f, "GraficoAvanzato"), MMain.StructGraficoAvanzato).GrigliaXPlot)
+            f.ColorRosso.PerformClick()
+            f.Trend2P.PerformClick() : Clic(f, numval - 60, 0.5F) : Clic(f, numval - 20, 0.5F)
+            Dim m = Punto(f, numval - 40, Quota(f, 0.5F))
+            Assert.True(Colorato(Immagine(f), m, Color.Red, 0, 1))
+            f.vistrendline.Checked = False
+            Assert.False(Colorato(Immagine(f), m, Color.Red, 0, 1))
+            ' Colours: a yellow background from f_editoptgra.
+            Modale(Sub(d As Form)
+                                      Dim c = CType(d, f_editoptgra)
+                                      c.lista.Items("Sfondo").SubItems(1).Tag = Color.Yellow.ToArgb : c.ok.PerformClick()
+                                  End Sub)
+            f.ColorScheme.PerformClick()
+            Assert.Equal(Color.Yellow.ToArgb, Immagine(f).GetPixel(2, 2).ToArgb)
+            ' Layout: the areas of f_editoptgra2 give the panes.
+            Modale(Sub(d As Form)
+                                      Dim l = CType(d, f_editoptgra2)
+                                      l.n_grafico.Value = 50 : l.n_indicatore.Value = 25 : l.n_volume.Value = 25 : l.ok.PerformClick()
+                                  End Sub)
+            f.LayoutFinestra.PerformClick()
+            Assert.Equal(25, MMain.PreferenzeGenerali.GraficoTitoli.AreaPercentualeYVolume)
+            Assert.Equal(CLng(CLng(Campo(f, "yarea")) * 25 / 100), CLng(Campo(f, "ogy")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Acts on the next modal dialog; an action that fails closes it, so a test cannot hang on it.
+    Private Shared Sub Modale(ByVal azione As Action(Of Form))
+        Dialoghi.Dialogo(Sub(d As Form)
+                                  Try
+                                      azione(d)
+                                  Catch
+                                      d.Close()
+                                  End Try
+                              End Sub)
+    End Sub
+
+    ' Answers the next save dialog (Mono's file dialog) with the file percorso.
+    Private Shared Sub SalvaCome(ByVal percorso As String)
+        Modale(Sub(d As Form)
+                                  Dim tutti = Function(c As Control) c.Controls.Cast(Of Control)
+                                  Dim nome = d.Controls.Cast(Of Control).SelectMany(Function(c) tutti(c).Concat({c})).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                  nome.Text = percorso
+                                  d.AcceptButton.PerformClick()
+                              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImmagineECsvSalvati()
+        Ambiente.Prepara()
+        Dim f = Apri(TitoloConQuote(200))
+        Try
+            Dim cartella = IO.Path.Combine(IO.Path.GetTempPath(), "grafse" & Guid.NewGuid.ToString("N"))
+            IO.Directory.CreateDirectory(cartella)
+            SalvaCome(IO.Path.Combine(cartella, "grafico.gif"))
+            f.SaveImage.PerformClick()
+            Using b As New Bitmap(IO.Path.Combine(cartella, "grafico.gif"))
+                Assert.Equal(f.area.Size, b.Size)
+            End Using
+            SalvaCome(IO.Path.Combine(cartella, "dati.csv"))
+            f.ExportGrafico.PerformClick()
+            Dim righe = IO.File.ReadAllLines(IO.Path.Combine(cartella, "dati.csv"))
+            Dim vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+            Dim numval = CInt(Campo(f, "numval"))
+            Assert.Equal(CInt(Campo(f, "numval2")) + 1, righe.Length)
+            Assert.StartsWith("Data,Chiusura,MediaM1,MediaM2", righe(0))
+            Assert.StartsWith(Format(vett(numval).Data, "yyyy/MM/dd") & "," & Trim(Str(vett(numval).Chiusura)) & ",", righe.Last())
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ModelloSalvatoApplicatoEPredefinito()
+        Ambiente.Prepara()
+        MMain.PreferenzeGenerali.GraficoTitoli.SfondoColore = Color.Yellow.ToArgb
+        Dim rn = TitoloConQuote(300)
+        Dim f = Apri(rn)
+        Try
+            f.combo2.Text = "1 Anno"
+            SalvaCome(IO.Path.Combine(MMain.path_db.Replace("\", "/"), "Modelli", "Prova.mgx"))
+            f.SaveModello.PerformClick()
+            Assert.Equal("1 Anno", IO.File.ReadLines(IO.Path.Combine(MMain.path_db.Replace("\", "/"), "Modelli", "Prova.mgx")).First())
+            Assert.Contains("Prova", f.combo4.Items.Cast(Of String))
+            f.combo4.Text = "Prova"
+            f.ApplyModello.PerformClick()
+            Assert.Equal("Prova", Trim(Ambiente.Righe("SELECT Aux1 FROM Titoli WHERE RN=?", rn).Rows(0)(0)))
+        Finally
+            f.Close()
+        End Try
+        ' Reopened with the default model in use: its period and background, whatever the preferences say.
+        MMain.PreferenzeGenerali.GraficoTitoli.SfondoColore = Color.White.ToArgb
+        MMain.PreferenzeGenerali.GraficoUsaModelloPredefinito = 1
+        f = Apri(rn)
+        Try
+            Assert.Equal("1 Anno", f.combo2.Text)
+            Assert.InRange(CInt(Campo(f, "numval2")), 250, 265)
+            Assert.Equal(Color.Yellow.ToArgb, Immagine(f).GetPixel(2, 2).ToArgb)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    Private Shared Function Nodi(ByVal c As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return c.Cast(Of TreeNode).SelectMany(Function(n) Nodi(n.Nodes).Concat({n}))
+    End Function
+
+    <Fact>
+    Public Sub TitoloSuccessivoPrecedenteEBarraTicker()
+        Ambiente.Prepara()
+        Dim a = TitoloConQuote(200)
+        Dim b = TitoliTest.NuovoTitolo("Grafico Secondo", "Paniere G")
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET Ticker3='SEC.MI' WHERE RN=?", b)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET Tipo='TITOLO'")            ' shown under TITOLI in f_scegli
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Apertura, Minimo, Massimo, Chiusura, Volume, Differenza) SELECT ?, Data, Apertura, Minimo, Massimo, Chiusura * 2, Volume, Differenza FROM Valori WHERE RNTitolo=?", b, a)
+        Dim m = Momentum_X.My.MyProject.Forms.frmMain
+        m.Show()
+        Try
+            ' Opened from "Grafici: Apri" on the first title of the basket in f_scegli.
+            MMain.fscegli = 0
+            Dialoghi.AlModale("f_scegli", Sub(s)
+                                                  Dim sc = CType(s, f_scegli)
+                                                  sc.tree.SelectedNode = Nodi(sc.tree.Nodes).First(Function(n) n.Nodes.Count = 0 AndAlso Val(n.Tag & "") = a)
+                                                  sc.OK_Button.PerformClick()
+                                              End Sub)
+            m.ApriGraficoAvanzato.PerformClick()
+            Dim f = Application.OpenForms.OfType(Of f_grafse).Single()
+            Application.DoEvents() : f.area.Refresh()
+            Assert.Equal(a, CLng(Campo(f, "myrntitolo")))
+            Dim chiusura = Function() CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())(CInt(Campo(f, "numval"))).Chiusura
+            Dim ca = chiusura()
+            ' Mono forgets a TreeView's selection once the dialog is hidden (mono/mono#19948), Windows
+            ' keeps it; the picker's selection is what the next/previous buttons walk from.
+            Dim sc2 = Momentum_X.My.MyProject.Forms.f_scegli
+            sc2.tree.SelectedNode = Nodi(sc2.tree.Nodes).First(Function(n) n.Nodes.Count = 0 AndAlso Val(n.Tag & "") = a)
+            f.Successivo.PerformClick()
+            Assert.Equal(b, CLng(Campo(f, "myrntitolo")))
+            Assert.StartsWith("Grafico Secondo", f.Text)
+            f.area.Refresh()
+            Assert.Equal(ca * 2, chiusura())
+            f.Precedente.PerformClick()
+            Assert.Equal(a, CLng(Campo(f, "myrntitolo")))
+            f.Close()
+            ' The ticker bar: a click on "SEC.MI 12,3" opens the chart of that title.
+            Dim voce = m.TickerToolStrip.Items.Add("SEC.MI 12,3")
+            GetType(frmMain).GetMethod("TickerToolStrip_ItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {m.TickerToolStrip, New ToolStripItemClickedEventArgs(voce)})
+            f = Application.OpenForms.OfType(Of f_grafse).Single()
+            Assert.Equal(b, CLng(Campo(f, "myrntitolo")))
+            f.Close()
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
 End Class

@@ -202,21 +202,4 @@ Public Class MetaStockTest
         Return New Byte() {b(0), b(1), CByte((b(2) And &H7F) Or (b(3) And &H80)), CByte(esp + 2)}
     End Function
 
-    ' Answers the modal dialogs the next call opens, in order: each action gets the dialog that
-    ' is on top when it runs.
-    Friend Shared Sub Dialogo(ByVal ParamArray azioni() As Action(Of Form))
-        Dim coda As New Queue(Of Action(Of Form))(azioni)
-        Dim base As Form = Form.ActiveForm
-        Dim visti As New List(Of Form)
-        Dim timer As New Timer With {.Interval = 200}
-        AddHandler timer.Tick, Sub()
-                                   Dim d As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso Not visti.Contains(x))
-                                   If d Is Nothing OrElse Not d.Visible Then Exit Sub
-                                   visti.Add(d)
-                                   coda.Dequeue()(d)
-                                   If coda.Count = 0 Then timer.Dispose()
-                               End Sub
-        timer.Start()
-    End Sub
-
 End Class

@@ -179,32 +179,154 @@ Public Class PortafogliTest
         f.Close()
     End Sub
 
+    ' The tab page that holds c becomes the one shown, so that c's button can be pressed.
+    Private Shared Sub Scheda(ByVal c As Control)
+        Dim t = TitoliTest.TabDi(c)
+        CType(t.Parent, TabControl).SelectedTab = t
+    End Sub
+
+    Private Shared Function Colonna(ByVal sql As String, ParamArray valori() As Object) As String()
+        Return Ambiente.Righe(sql, valori).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub EliminaPortafoglio()
+        Ambiente.Prepara()
+        NuovoPortafoglio("Resta") : Attiva("Via", NuovoPortafoglio("Via"))
+        Dim f = Momentum_X.My.MyProject.Forms.f_portafogli
+        f.Show()
+        Dialoghi.Rispondi("Sì")
+        f.ButtonElimina.PerformClick()
+        Assert.Equal("Resta", f.l_prop.Text)
+        f.Close()
+        Assert.Equal({"Resta"}, Colonna("SELECT Nome FROM Portafogli"))
+        Assert.Equal(0L, CLng(MMain.rnportafoglio))
+        Assert.Equal("Nessun Portafoglio Attivo.", Momentum_X.My.MyProject.Forms.frmMain.ToolStripStatusLabel.Text)
+    End Sub
+
+    ' "Aggiungi": Yes adds the title chosen in f_scegli, No the whole basket of the chosen title.
+    <Fact>
+    Public Sub AggiungiTitoloEPaniere()
+        Ambiente.Prepara()
+        Attiva("P", NuovoPortafoglio("P"))
+        Dim t1 = TitoliTest.NuovoTitolo("Uno", "X", 1), t2 = TitoliTest.NuovoTitolo("Due", "Y", 1), t3 = TitoliTest.NuovoTitolo("Tre", "Y", 1)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET Ticker3=Nome")
+        MMain.fscegli = 0
+        Dim f = Momentum_X.My.MyProject.Forms.f_portafogli
+        f.Show()
+        Scheda(f.aggiungi)
+        For Each scelta In {({"Sì", "Uno"}), ({"No", "Tre"})}
+            Dialoghi.Rispondi(scelta(0))
+            Dialoghi.AlModale("f_scegli", Sub(s)
+                                                  CType(s, f_scegli).t_cercaticker.Text = scelta(1)
+                                                  CType(s, f_scegli).cercaticker.PerformClick()
+                                              End Sub)
+            f.aggiungi.PerformClick()
+        Next
+        f.Close()
+        Assert.Equal({t1, t2, t3}.Select(Function(x) CStr(x)), Colonna("SELECT RNTitolo FROM TitoliPortafoglio ORDER BY NP"))
+    End Sub
+
+    ' "Elimina Titolo" removes the title and its operations from the portfolio; "Su" moves a
+    ' title up.
+    <Fact>
+    Public Sub RimuoviTitoloERiordina()
+        Ambiente.Prepara()
+        Dim rnp = Attiva("P", NuovoPortafoglio("P"))
+        Dim t = {"Uno", "Due", "Tre"}.Select(Function(n) TitoliTest.NuovoTitolo(n, "X", 1)).ToArray()
+        For i = 0 To 2
+            MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO TitoliPortafoglio (RNPortafoglio, NP, RNTitolo) VALUES (?, ?, ?)", rnp, i, t(i))
+            Acquisto(rnp, t(i), New Date(2024, 1, 1), 1, 1)
+        Next
+        Dim f = Momentum_X.My.MyProject.Forms.f_portafogli
+        f.Show()
+        Scheda(f.eliminatitolo)
+        f.DataGridView1.CurrentCell = f.DataGridView1(0, 1)
+        f.eliminatitolo.PerformClick()
+        Assert.Equal("Tre", f.DataGridView1.CurrentRow.Cells(0).Value)
+        f.muovisu.PerformClick()
+        f.Close()
+        Assert.Equal({"Tre", "Uno"}, Colonna("SELECT Nome FROM Titoli, TitoliPortafoglio WHERE Titoli.RN=RNTitolo ORDER BY NP"))
+        Assert.Equal({CStr(t(0)), CStr(t(2))}, Colonna("SELECT RNTitolo FROM Operazioni ORDER BY RNTitolo"))
+    End Sub
+
+    ' Asset allocation: f_genass (age 35, ultra-conservative, 1 year: 7% shares, 37% cash, 56%
+    ' bonds) fills the targets, "Salva" writes them to a .maa model and "Carica" reads them back.
+    <Fact>
+    Public Sub AssetAllocationGenassEModello()
+        Dim cartella = Ambiente.Prepara()
+        Attiva("P", NuovoPortafoglio("P"))
+        Dim modello = Path.Combine(cartella, "Modelli", "Prudente.maa")
+        Dim scegliFile As Action(Of Form) = Sub(d)
+                                                d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = modello
+                                                d.AcceptButton.PerformClick()
+                                            End Sub
+        Dim f = Momentum_X.My.MyProject.Forms.f_portafogli
+        f.Show()
+        Scheda(f.ButtonGeneraAsset)
+        Dialoghi.AlModale("f_genass", Sub(g)
+                                              CType(g, f_genass).t_eta.Text = "35"
+                                              CType(g, f_genass).genera.PerformClick()
+                                          End Sub)
+        f.ButtonGeneraAsset.PerformClick()
+        Dim campi = {f.t_percsicav, f.t_percazionari, f.t_percbilanciati, f.t_percflessibili, f.t_percobbligazionari, f.t_percliquidita}
+        Assert.Equal({0.0, 7, 0, 0, 56, 37}, campi.Select(Function(c) CDbl(c.Text)))
+        Dialoghi.Dialogo(scegliFile)
+        f.ButtonSalvaAsset.PerformClick()
+        Assert.Equal(campi.Select(Function(c) c.Text), File.ReadAllLines(modello))
+        f.t_percazionari.Text = "50"
+        Dialoghi.Dialogo(scegliFile)
+        f.ButtonCaricaAsset.PerformClick()
+        f.Close()
+        Assert.Equal({0.0, 7, 0, 0, 56, 37}, Ambiente.Righe("SELECT PercSICAV, PercAzionari, PercBilanciati, PercFlessibili, PercObbligazionari, PercLiquidita FROM Portafogli").Rows(0).ItemArray.Select(Function(v) CDbl(v)))
+    End Sub
+
+    ' Auto-refresh of f_segf every 5 s: a new close of today shows in the grid without a click.
+    <Fact>
+    Public Sub TabellaAnalisiAggiornaDaSola()
+        Ambiente.Prepara()
+        Dim rnp = Attiva("Mio", NuovoPortafoglio("Mio"))
+        Dim rnt = TitoliTest.NuovoTitolo("Tit", "P", Enumerable.Range(0, 60).Select(Function(i) 10 + Math.Sin(i / 5.0)).ToArray())
+        Dim rnt2 = TitoliTest.NuovoTitolo("Due", "P", 5, 6, 7)
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO TitoliPortafoglio (RNPortafoglio, NP, RNTitolo) VALUES (?, 1, ?), (?, 2, ?)", rnp, rnt, rnp, rnt2)
+        Dim f As New f_segf
+        f.Show()
+        f.LoadGrid()
+        f.ElabGrid()
+        Dialoghi.Rispondi("5")
+        f.refreshlab.PerformClick()
+        Assert.Equal(5000, f.timer1.Interval)
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Chiusura) VALUES (?, ?, 99)", rnt, Today)
+        Dim fine = Now.AddSeconds(10)
+        Do While Now < fine AndAlso Val(f.DataGridView1(12, 0).Value) <> 99
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.Equal(99.0, CDbl(f.DataGridView1(12, 0).Value))
+        f.stopagg.PerformClick()
+        Assert.False(f.timer1.Enabled)
+        f.Close()
+    End Sub
+
+    ' Unregistered (LicDEMA = 0), frmMain_Load hides the DEMA menu item and f_grafse_Load the DEMA
+    ' buttons, even if they were shown.
+    <Fact>
+    Public Sub DemaNascostoSenzaLicenza()
+        Ambiente.Prepara()
+        MMain.VerFormat1()
+        Assert.Equal(0, MMain.LicDEMA)
+        Dim m = Momentum_X.My.MyProject.Forms.frmMain
+        m.AnalisiBacktestDEMA.Visible = True
+        m.Show()
+        Assert.False(m.AnalisiBacktestDEMA.Available)
+        Assert.False(m.ToolStripSeparator16.Available)
+        MMain.rntitolo = TitoliTest.NuovoTitolo("Tit", "P", 1, 2, 3)
+        Dim g As New f_grafse
+        g.VisualDEMA.Visible = True
+        g.Show()
+        Assert.All({g.VisualDEMA, g.EditDatiDEMA, g.ApriPortDEMA, CType(g.Separat_DEMA, ToolStripItem)}, Sub(b) Assert.False(b.Available))
+        g.Close()
+        m.Close()
+    End Sub
+
 End Class
-
-''' <summary>
-''' Answers the MsgBox and InputBox dialogs that the code under test opens, from a timer that runs
-''' inside their modal loop: "Sì" or "OK" presses the first button (Yes/OK), "No" the last, any
-''' other text is typed into the InputBox before OK.
-''' </summary>
-Friend Module Dialoghi
-
-    Private ReadOnly risposte As New Queue(Of String)
-    Private WithEvents orologio As New Timer With {.Interval = 50}
-
-    Public Sub Rispondi(ParamArray testi() As String)
-        For Each t In testi : risposte.Enqueue(t) : Next
-        orologio.Start()
-    End Sub
-
-    Private Sub orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles orologio.Tick
-        Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.GetType().Assembly IsNot GetType(MMain).Assembly)
-        If f Is Nothing OrElse risposte.Count = 0 Then Exit Sub
-        Dim r = risposte.Dequeue()
-        If risposte.Count = 0 Then orologio.Stop()
-        Dim pulsanti = f.Controls.OfType(Of Button)().ToList()
-        Dim casella = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-        If casella IsNot Nothing AndAlso r <> "Sì" AndAlso r <> "OK" Then casella.Text = r
-        If r = "No" Then pulsanti.Last().PerformClick() Else pulsanti.First().PerformClick()
-    End Sub
-
-End Module

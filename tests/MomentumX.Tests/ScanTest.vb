@@ -93,4 +93,38 @@ Public Class ScanTest
         f.Close()
     End Sub
 
+    ' One title in the scan (the SQL filter keeps only the index) still gets its changes computed.
+    <Fact>
+    Public Sub UnSoloTitolo()
+        Quote()
+        Dim f As New f_scan
+        f.Show()
+        f.list1.Items.Add(Filtro("Titoli.Tipo", "=", "INDICE"))
+        f.check1.CheckState = CheckState.Checked
+        f.aggiorna.PerformClick()
+        Assert.Equal(-2, CDbl(f.DataGridView1.Item(7, 0).Value), 3)
+        f.Close()
+    End Sub
+
+    ' With the comma as decimal separator (f_impint) the filters compare the same numbers.
+    <Fact>
+    Public Sub FiltroConLaVirgolaDecimale()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sDecimal", ",")
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sThousand", ".")
+        Try
+            Quote()
+            Dim f As New f_scan
+            f.Show()
+            f.list1.Items.Add(Filtro("Valori.Differenza%", "<", "-2,1"))
+            f.check1.CheckState = CheckState.Checked
+            f.aggiorna.PerformClick()
+            Assert.Equal("FIAT", Titoli(f))
+            f.Close()
+        Finally
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sDecimal", ".")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\International", "sThousand", ",")
+            MMain.ImpostaCultura()
+        End Try
+    End Sub
+
 End Class

@@ -22,7 +22,7 @@ Public Class TitoliTest
     End Function
 
     ' The tab page that holds the control, to be chosen before its buttons can be pressed.
-    Private Shared Function TabDi(ByVal c As Control) As TabPage
+    Friend Shared Function TabDi(ByVal c As Control) As TabPage
         Do Until TypeOf c Is TabPage : c = c.Parent : Loop
         Return c
     End Function
@@ -152,6 +152,76 @@ Public Class TitoliTest
         Assert.Equal(Conta("SELECT COUNT(*) FROM DatiGenetico"), righe)
         Dim r = Ambiente.Righe("SELECT TSPrGGMediaM1, TSPrGGMediaM2 FROM Titoli WHERE RN=?", MMain.rntitolo).Rows(0)
         Assert.Equal({3, 5}, {CInt(r(0)), CInt(r(1))})
+    End Sub
+
+    ' The values of one row as text, a Yes/No as -1/0.
+    Private Shared Function Testi(ByVal r As DataRow) As String()
+        Return r.ItemArray.Select(Function(v) If(TypeOf v Is Boolean, CStr(CInt(v)), CStr(v))).ToArray()
+    End Function
+
+    ' Notes, moving averages, alarm flags and TS parameters of an existing title, stored when the
+    ' form closes (SaveCampi).
+    <Fact>
+    Public Sub CampiNoteMedieAllarmiTS()
+        Ambiente.Prepara()
+        MMain.rntitolo = NuovoTitolo("Campi", "P", 1)
+        Dim f = Momentum_X.My.MyProject.Forms.f_titoli
+        f.Show()
+        f.t_note2.Text = "nota lunga" : f.c_note1.Text = "Acquisto"
+        f.t_ggmm2.Text = "40" : f.ck_mm3.Checked = True
+        f.ck_takeprofit.Checked = True : f.ck_ptlribasso.Checked = True
+        f.ch_AttivaTSPR.Checked = True : f.t_tsprggmm2.Text = "30" : f.t_sogliarsi.Text = "12"
+        f.ButtonChiudi.PerformClick()
+        Dim r = Ambiente.Righe("SELECT NoteLungo, OperativitaBreve, GGMediaM2, AttivazioneMM3, AllarmeTP, AllarmePerfDown, AttivazioneTSPr, TSPrGGMediaM2, TSSecSogliaPercRSI FROM Titoli").Rows(0)
+        Assert.Equal({"nota lunga", "Acquisto", "40", "-1", "-1", "-1", "-1", "30", "12"}, Testi(r))
+    End Sub
+
+    ' "Cerca Titolo": the title found by its ticker in f_scegli becomes the record shown.
+    <Fact>
+    Public Sub CercaConScegli()
+        Ambiente.Prepara()
+        MMain.rntitolo = NuovoTitolo("Primo", "P", 1)
+        Dim rn = NuovoTitolo("Secondo", "P", 1)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET Ticker3='SEC.MI' WHERE RN=?", rn)
+        MMain.fscegli = 0
+        Dim f = Momentum_X.My.MyProject.Forms.f_titoli
+        f.Show()
+        Dialoghi.AlModale("f_scegli", Sub(s)
+                                              CType(s, f_scegli).t_cercaticker.Text = "SEC"
+                                              CType(s, f_scegli).cercaticker.PerformClick()
+                                          End Sub)
+        f.cercatit.PerformClick()
+        Assert.Equal(rn, MMain.rntitolo)
+        Assert.Equal("Secondo", f.t_nome.Text)
+        f.Close()
+    End Sub
+
+    ' "Pagina Yahoo" hands the title page (the preference's address + Ticker3) to the desktop's
+    ' opener: a recording xdg-open of the test's own, first on PATH, stands in for the browser.
+    <Fact>
+    Public Sub PaginaYahoo()
+        Dim cartella = Ambiente.Prepara()
+        MMain.rntitolo = NuovoTitolo("Yah", "P", 1)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET Ticker3='YAH.MI' WHERE RN=?", MMain.rntitolo)
+        Dim aperto = Path.Combine(cartella, "aperto.txt"), opener = Path.Combine(cartella, "xdg-open")
+        File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & aperto & "'" & vbLf)
+        Process.Start("chmod", "+x " & opener).WaitForExit()
+        Dim percorso = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", cartella & ":" & percorso)
+        Try
+            Dim f = Momentum_X.My.MyProject.Forms.f_titoli
+            f.Show()
+            f.TabControl1.SelectedTab = TabDi(f.apriyahoo)
+            f.apriyahoo.PerformClick()
+            f.Close()
+            For i = 1 To 50
+                If File.Exists(aperto) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("PATH", percorso)
+        End Try
+        Assert.Equal(MMain.PreferenzeGenerali.YahooAvanzateWebPaginaTitolo & "YAH.MI", File.ReadAllText(aperto).Trim())
     End Sub
 
 End Class
