@@ -777,6 +777,16 @@ Public Class f_scegli
     Me.Hide()
   End Sub
 
+  ''' <summary>
+  ''' Mono destroys the hidden dialog's windows when ShowDialog ends, and a TreeView without a window
+  ''' reports as SelectedNode only what was set while it had none. The windows go parent first in
+  ''' Controls order, so the tree's goes before TableLayoutPanel1's: the tree keeps its selection there.
+  ''' </summary>
+  Dim nodoscelto As TreeNode
+  Private Sub tree_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles tree.HandleDestroyed, TableLayoutPanel1.HandleDestroyed
+    If tree.IsHandleCreated Then nodoscelto = tree.SelectedNode Else tree.SelectedNode = nodoscelto
+  End Sub
+
   Private Sub aggalbero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aggalbero.Click
     On Error Resume Next
     ' This is a manual rebuild. floading blocks Enter-key and ticker selections until it ends.

@@ -584,10 +584,6 @@ Public Class GraficoAvanzatoTest
             Assert.Equal(a, CLng(Campo(f, "myrntitolo")))
             Dim chiusura = Function() CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())(CInt(Campo(f, "numval"))).Chiusura
             Dim ca = chiusura()
-            ' Mono forgets a TreeView's selection once the dialog is hidden (mono/mono#19948), Windows
-            ' keeps it; the picker's selection is what the next/previous buttons walk from.
-            Dim sc2 = Momentum_X.My.MyProject.Forms.f_scegli
-            sc2.tree.SelectedNode = Nodi(sc2.tree.Nodes).First(Function(n) n.Nodes.Count = 0 AndAlso Val(n.Tag & "") = a)
             f.Successivo.PerformClick()
             Assert.Equal(b, CLng(Campo(f, "myrntitolo")))
             Assert.StartsWith("Grafico Secondo", f.Text)
