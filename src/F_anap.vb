@@ -485,11 +485,11 @@ Public Class f_anap
     Private Sub DockWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DockWindow.Click
         '
         On Error Resume Next
-        Me.MdiParent = frmMain
+        ImpostaMdiParent(Me, frmMain)
         '
     End Sub
     Private Sub UnDockWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnDockWindow.Click
         On Error Resume Next
-        Me.MdiParent = Nothing
+        ImpostaMdiParent(Me, Nothing)
     End Sub
 End Class

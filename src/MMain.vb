@@ -1595,6 +1595,37 @@ Module MMain
         End Try
     End Function
 
+    ''' <summary>
+    ''' Docks f in padre, or undocks it when padre is Nothing, as MdiParent = padre does on Windows.
+    ''' Under Mono the change makes a new window handle and raises Load again once it is shown, and
+    ''' a form that leaves the main window keeps the handlers of its MDI window manager, which then
+    ''' fail on the missing parent at the next move, resize, title change or close. Those handlers
+    ''' are taken off and that second Load is skipped. Windows has neither of the two.
+    ''' </summary>
+    Public Sub ImpostaMdiParent(ByVal f As Form, ByVal padre As Form)
+        Const privati As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim gestore As Object = GetType(Form).GetField("window_manager", privati)?.GetValue(f)
+        If padre Is Nothing AndAlso gestore IsNot Nothing AndAlso gestore.GetType().Name = "MdiWindowManager" Then
+            For Each evento As String In New String() {"Closed", "TextChanged", "SizeChanged", "LocationChanged", "VisibleChanged"}
+                Dim metodo As MethodInfo = gestore.GetType().GetMethod(If(evento = "Closed", "FormClosed", "Form" & evento & "Handler"), privati)
+                If metodo IsNot Nothing Then GetType(Form).GetEvent(evento).RemoveEventHandler(f, [Delegate].CreateDelegate(GetType(EventHandler), gestore, metodo))
+            Next
+        End If
+        Dim chiave As Object = GetType(Form).GetField("LoadEvent", BindingFlags.NonPublic Or BindingFlags.Static)?.GetValue(Nothing)
+        If chiave IsNot Nothing AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso padre IsNot f.MdiParent Then
+            Dim eventi As ComponentModel.EventHandlerList = GetType(ComponentModel.Component).GetProperty("Events", privati).GetValue(f)
+            Dim carica As [Delegate] = eventi(chiave)
+            Dim salta As EventHandler = Nothing
+            salta = Sub(o, e)
+                        eventi.RemoveHandler(chiave, salta)
+                        eventi.AddHandler(chiave, carica)
+                    End Sub
+            eventi.RemoveHandler(chiave, carica)
+            eventi.AddHandler(chiave, salta)
+        End If
+        f.MdiParent = padre
+    End Sub
+
     ' ==========================================================================================
     ' Licence
     ' ==========================================================================================

@@ -29,13 +29,13 @@ Partial Public Class f_graflin
         If DockWindow.Checked Then
 
             ' Before flagregen is set, the buttons still swap but the form stays put.
-            If flagregen = True Then Me.MdiParent = frmMain
+            If flagregen = True Then ImpostaMdiParent(Me, frmMain)
             ' Setting the other button fires its handler, which re-checks this one; the chain
             ' stops there because the state no longer changes.
             Me.UnDockWindow.Checked = False
         Else
 
-            If flagregen = True Then Me.MdiParent = Nothing
+            If flagregen = True Then ImpostaMdiParent(Me, Nothing)
             Me.UnDockWindow.Checked = True
 
         End If
@@ -48,12 +48,12 @@ Partial Public Class f_graflin
 
         If UnDockWindow.Checked Then
 
-            If flagregen = True Then Me.MdiParent = Nothing
+            If flagregen = True Then ImpostaMdiParent(Me, Nothing)
 
             Me.DockWindow.Checked = False
         Else
 
-            If flagregen = True Then Me.MdiParent = frmMain
+            If flagregen = True Then ImpostaMdiParent(Me, frmMain)
             Me.DockWindow.Checked = True
 
         End If

@@ -157,12 +157,12 @@ Partial Public Class f_grafse
             ' While flagregen is False during Load, the buttons only follow the saved preference
             ' and the form is not reparented.
             If flagregen = True Then
-                Me.MdiParent = frmMain
+                ImpostaMdiParent(Me, frmMain)
             End If
             UnDockWindow.Checked = False
         Else
             If flagregen = True Then
-                Me.MdiParent = Nothing
+                ImpostaMdiParent(Me, Nothing)
             End If
             UnDockWindow.Checked = True
         End If
@@ -184,12 +184,12 @@ Partial Public Class f_grafse
         On Error Resume Next
         If UnDockWindow.Checked Then
             If flagregen = True Then
-                Me.MdiParent = Nothing
+                ImpostaMdiParent(Me, Nothing)
             End If
             DockWindow.Checked = False
         Else
             If flagregen = True Then
-                Me.MdiParent = frmMain
+                ImpostaMdiParent(Me, frmMain)
             End If
             DockWindow.Checked = True
         End If

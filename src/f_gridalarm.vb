@@ -176,10 +176,10 @@ Public Class f_gridalarm
         ' Setting the other button's Checked raises its handler once. It then sets this button to
         ' the value it already has, which raises no event, so the chain stops.
         If DockWindow.Checked = True Then
-            Me.MdiParent = My.Forms.frmMain
+            ImpostaMdiParent(Me, My.Forms.frmMain)
             UnDockWindow.Checked = False
         Else
-            Me.MdiParent = Nothing
+            ImpostaMdiParent(Me, Nothing)
             UnDockWindow.Checked = True
         End If
     End Sub
@@ -187,10 +187,10 @@ Public Class f_gridalarm
         On Error Resume Next
 
         If UnDockWindow.Checked = True Then
-            Me.MdiParent = Nothing
+            ImpostaMdiParent(Me, Nothing)
             DockWindow.Checked = False
         Else
-            Me.MdiParent = My.Forms.frmMain
+            ImpostaMdiParent(Me, My.Forms.frmMain)
             DockWindow.Checked = True
         End If
     End Sub

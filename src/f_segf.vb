@@ -1317,7 +1317,7 @@ Public Class f_segf
     ''' </summary>
     Private Sub DockWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DockWindow.Click
         On Error Resume Next
-        MdiParent = Momentum_X.frmMain
+        ImpostaMdiParent(Me, Momentum_X.frmMain)
 
     End Sub
 
@@ -1326,7 +1326,7 @@ Public Class f_segf
     ''' </summary>
     Private Sub UnDockWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnDockWindow.Click
         On Error Resume Next
-        MdiParent = Nothing
+        ImpostaMdiParent(Me, Nothing)
     End Sub
 
 End Class

@@ -4,7 +4,8 @@
 ''' </summary>
 Public Class GraficoLineareTest
 
-    Private Shared Function Apri() As f_graflin
+    Private Shared Function Apri(Optional ByVal padre As Form = Nothing) As f_graflin
+        ' As frmMain opens it: a child of the main window.
         Ambiente.Prepara()
         Quote("ENI", {50, 55, 0, 0, 61, 60})
         Quote("FIAT", {20, 21, 22, 23, 24, 25})
@@ -13,6 +14,7 @@ Public Class GraficoLineareTest
             .LineareTitolo2 = 2 : .LineareTitolo2Colore = MMain.RGBToLong(0, 128, 0)
         End With
         Dim f As New f_graflin
+        If padre IsNot Nothing Then padre.Show() : f.MdiParent = padre
         f.Show()
         f.t_data1.Value = New Date(2024, 3, 1)
         f.t_data2.Value = New Date(2024, 3, 6)
@@ -69,6 +71,32 @@ Public Class GraficoLineareTest
         f.combo4.SelectedIndex = buchi
         Assert.Equal(attesi, Serie(f, 1))
         f.Close()
+    End Sub
+
+    ' Undock and dock again from the toolbar, as opened from the main window: the window leaves
+    ' frmMain and comes back, keeps its lists and dates (Load is not run again), and takes a new
+    ' title, a move and a close.
+    <Fact>
+    Public Sub SganciaERiaggancia()
+        Dim m As frmMain = Momentum_X.My.MyProject.Forms.frmMain
+        Dim f As f_graflin = Apri(m)
+        Application.DoEvents()
+        f.UnDockWindow.PerformClick()
+        Application.DoEvents()
+        Assert.Null(f.MdiParent)
+        Assert.False(f.DockWindow.Checked)
+        f.Text &= " *"
+        f.Left += 20
+        Application.DoEvents()
+        Assert.Equal(22, f.combo2.Items.Count)
+        Assert.Equal(New Date(2024, 3, 1), f.t_data1.Value.Date)
+        f.DockWindow.PerformClick()
+        Application.DoEvents()
+        Assert.Same(m, f.MdiParent)
+        Assert.Equal(22, f.combo2.Items.Count)
+        f.Close()
+        Assert.True(f.IsDisposed)
+        m.Close()
     End Sub
 
 End Class
