@@ -1600,7 +1600,8 @@ Module MMain
     ''' Under Mono the change makes a new window handle and raises Load again once it is shown, and
     ''' a form that leaves the main window keeps the handlers of its MDI window manager, which then
     ''' fail on the missing parent at the next move, resize, title change or close. Those handlers
-    ''' are taken off and that second Load is skipped. Windows has neither of the two.
+    ''' are taken off, and that second Load is skipped and the controls are stacked again. Windows
+    ''' has neither of the two.
     ''' </summary>
     Public Sub ImpostaMdiParent(ByVal f As Form, ByVal padre As Form)
         Const privati As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -1619,11 +1620,24 @@ Module MMain
             salta = Sub(o, e)
                         eventi.RemoveHandler(chiave, salta)
                         eventi.AddHandler(chiave, carica)
+                        f.BeginInvoke(New MethodInvoker(Sub() RiordinaControlli(f)))
                     End Sub
             eventi.RemoveHandler(chiave, carica)
             eventi.AddHandler(chiave, salta)
         End If
         f.MdiParent = padre
+    End Sub
+
+    ' The new windows of the controls are stacked in the reverse order of each Controls
+    ' collection; they are brought to the front again from the last to the first (the date
+    ' pickers that lie over the chart's tool strip).
+    Private Sub RiordinaControlli(ByVal contenitore As Control)
+        Dim figli(contenitore.Controls.Count - 1) As Control
+        contenitore.Controls.CopyTo(figli, 0)
+        For i As Integer = figli.Length - 1 To 0 Step -1
+            figli(i).BringToFront()
+            RiordinaControlli(figli(i))
+        Next
     End Sub
 
     ' ==========================================================================================

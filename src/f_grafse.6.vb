@@ -9,6 +9,19 @@ Imports System.Drawing.Printing
 Partial Public Class f_grafse
 	Inherits System.Windows.Forms.Form
 	
+	' Under Mono the wheel reaches the control that has the focus, not the one under the mouse as
+	' on Windows: the chart area takes the focus when the mouse enters it.
+	Private Sub area_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles area.MouseEnter
+		area.Focus()
+	End Sub
+
+	' Mono looks for the arrow of a split button at the top of its tool strip, so on the vertical
+	' ToolStrip2 a click on the arrow never opened the list; it opens it here.
+	Private Sub SplitButton_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PropButton.MouseUp, PortButton.MouseUp, ExportButton.MouseUp, SLTPButton.MouseUp, TrendButton.MouseUp, FigureButton.MouseUp, FibButton.MouseUp, ModifyButton.MouseUp, SpessButton.MouseUp
+		Dim pulsante As ToolStripSplitButton = sender
+		If e.X >= pulsante.Bounds.Right - pulsante.DropDownButtonWidth AndAlso Not pulsante.DropDown.Visible Then pulsante.ShowDropDown()
+	End Sub
+
 	Private Sub area_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles area.MouseWheel
 		Dim somma As Integer
 		' A date beyond the picker's MinDate or MaxDate raises an error on assignment. The error
