@@ -340,7 +340,14 @@ Public Class GraficoAvanzatoTest
             Assert.Equal(0, CInt(sltp().Rows(1)("Attivo")))
             f.EliminaUnoStopLossOTakeProfitToolStripMenuItem.PerformClick() : Clic(f, numval - 10, 0.3F)
             Assert.Equal(1, sltp().Rows.Count)
-            ' The list of the title's levels.
+            ' The list of the title's levels, also reached from the arrow of the split button in
+            ' the vertical tool strip.
+            Dim freccia As New MouseEventArgs(MouseButtons.Left, 1, f.SLTPButton.Bounds.Right - 3, f.SLTPButton.Bounds.Top + 5, 0)
+            For Each evento In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+                GetType(ToolStrip).GetMethod(evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ToolStrip2, {freccia})
+            Next
+            Assert.True(f.SLTPButton.DropDown.Visible)
+            f.SLTPButton.HideDropDown()
             Dim righe = -1
             Modale(Sub(d As Form)
                                       righe = CType(d, f_gridsltp).DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
