@@ -276,6 +276,7 @@ Module MMS2Mom
 
         End If
 
+        pathname = TrovaFileMS(pathname)
         If Dir(pathname) <> "" Then
 
             Dim bytes As Byte() = My.Computer.FileSystem.ReadAllBytes(pathname)
@@ -537,9 +538,9 @@ Module MMS2Mom
         Dim valdata As String
         Dim i As Integer, MaxVoci As Integer
 
-        If Dir(pathdir & "\Master") <> "" Then
+        If Dir(TrovaFileMS(pathdir & "\Master")) <> "" Then
 
-            Dim bytes As Byte() = My.Computer.FileSystem.ReadAllBytes(pathdir & "\Master")
+            Dim bytes As Byte() = My.Computer.FileSystem.ReadAllBytes(TrovaFileMS(pathdir & "\Master"))
 
 
             'NUMERO DI VOCI
@@ -1059,6 +1060,20 @@ p2:                                         cmdsql = "UPDATE Valori SET Apertura
             ImportaDirMS = 0
         End If
 
+    End Function
+
+    ''' <summary>
+    ''' The path of the file as the folder holds it, its name found whatever its letter case
+    ''' (MetaStock writes MASTER and F1.DAT); pathname itself when the folder holds no such name.
+    ''' </summary>
+    Public Function TrovaFileMS(ByVal pathname As String) As String
+        Dim p As String = pathname.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        If IO.Directory.Exists(IO.Path.GetDirectoryName(p)) Then
+            For Each f As String In IO.Directory.GetFiles(IO.Path.GetDirectoryName(p))
+                If String.Compare(IO.Path.GetFileName(f), IO.Path.GetFileName(p), True) = 0 Then Return f
+            Next
+        End If
+        Return pathname
     End Function
 
     ''' <summary>

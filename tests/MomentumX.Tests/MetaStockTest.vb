@@ -158,18 +158,19 @@ Public Class MetaStockTest
         Assert.Equal("F.MI", ticker)
     End Sub
 
-    ' A MetaStock folder "MS" with ENI in F1.dat, seven fields.
+    ' A MetaStock folder "MS" with ENI in F1.DAT, seven fields.
     Private Function CartellaMS(ByVal cartella As String) As String
         Dim ms As String = Path.Combine(cartella, "MS")
         ScriviMS(ms, 1, "ENI S.p.A.", "ENI.MI", QuoteENI)
         Return ms
     End Function
 
-    ' Adds (or rewrites) entry numfile of the folder's Master and writes F<numfile>.dat: 53-byte
-    ' Master entries, 28-byte records of seven MBF values, as MMS2Mom reads them.
+    ' Adds (or rewrites) entry numfile of the folder's MASTER and writes F<numfile>.DAT, named in
+    ' MetaStock's upper case: 53-byte Master entries, 28-byte records of seven MBF values, as
+    ' MMS2Mom reads them.
     Friend Shared Sub ScriviMS(ByVal cartella As String, ByVal numfile As Integer, ByVal nome As String, ByVal ticker As String, ByVal quote As Single(,))
         Directory.CreateDirectory(cartella)
-        Dim master As String = Path.Combine(cartella, "Master")
+        Dim master As String = Path.Combine(cartella, "MASTER")
         Dim m As Byte() = If(File.Exists(master), File.ReadAllBytes(master), New Byte(52) {})
         If m.Length < (numfile + 1) * 53 Then Array.Resize(m, (numfile + 1) * 53)
         m(0) = CByte(numfile) : m(2) = CByte(numfile + 1)
@@ -191,7 +192,7 @@ Public Class MetaStockTest
                 Mbf(quote(r, c)).CopyTo(d, (r + 1) * 28 + c * 4)
             Next
         Next
-        File.WriteAllBytes(Path.Combine(cartella, "F" & numfile & ".dat"), d)
+        File.WriteAllBytes(Path.Combine(cartella, "F" & numfile & ".DAT"), d)
     End Sub
 
     ' MBF bytes of a Single: the IEEE exponent plus 2 in the fourth byte, the sign in bit 7 of the third.
