@@ -10,7 +10,7 @@ Public Class f_editticker
     End Sub
 
     Private Sub ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ok.Click
-        streditticker = Me.t_editticker.Text
+        streditticker = Join(Me.t_editticker.Lines, vbCrLf)
         Me.Close()
     End Sub
 

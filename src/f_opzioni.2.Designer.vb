@@ -747,6 +747,7 @@ Partial Class f_opzioni
         Me.c_ntickerbar.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.c_ntickerbar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.c_ntickerbar.FormattingEnabled = True
+        Me.c_ntickerbar.Items.AddRange(New Object() {"Ticker1", "Ticker2", "Ticker3", "Ticker4", "Ticker5", "Ticker6"})
         Me.c_ntickerbar.Location = New System.Drawing.Point(394, 38)
         Me.c_ntickerbar.MaxDropDownItems = 24
         Me.c_ntickerbar.MaxLength = 60

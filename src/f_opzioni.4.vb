@@ -412,6 +412,7 @@ Partial Public Class f_opzioni
         ' 1 in gestliste2_Click.
         ftipolistey = 0
         f_modipy.ShowDialog()
+        LoadComboListe()
         ' Brings the combos back in line with the preferences once the dialog closes. Assigning
         ' only on a difference avoids a redundant Text change.
         If c_listastorici.Text <> PreferenzeGenerali.YahooStoriciListaTitoli Then c_listastorici.Text = PreferenzeGenerali.YahooStoriciListaTitoli
@@ -422,6 +423,7 @@ Partial Public Class f_opzioni
         Dim f_modipy As New f_modificaliste
         ftipolistey = 1
         f_modipy.ShowDialog()
+        LoadComboListe()
         If c_listastorici.Text <> PreferenzeGenerali.YahooStoriciListaTitoli Then c_listastorici.Text = PreferenzeGenerali.YahooStoriciListaTitoli
         If c_listaodierni.Text <> PreferenzeGenerali.YahooEODListaTitoli Then c_listaodierni.Text = PreferenzeGenerali.YahooEODListaTitoli
     End Sub

@@ -797,6 +797,7 @@ Partial Public Class f_opzioni
     End Sub
 
     Private Sub f_opzioni_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LoadComboListe()
         LoadParametri()
         TreeView1.SelectedNode = TreeView1.Nodes(ftipoprefer)
     End Sub
@@ -805,6 +806,11 @@ Partial Public Class f_opzioni
         SaveParametri()
         SavePreferenze()
         Me.Close()
+    End Sub
+
+    ' The main window's list combos take the lists and the choices made here once the window closes.
+    Private Sub f_opzioni_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        frmMain.frmMain_Activated(Nothing, Nothing)
     End Sub
 
     Private Sub LoadComboListe()

@@ -44,7 +44,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Friend Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         On Error Resume Next
         Me.c_Storicallista.Items.Clear()
         Me.c_EODlista.Items.Clear()

@@ -149,6 +149,7 @@ Partial Public Class frmMain
             l_minuti.Enabled = False
         End If
         t_EODminuti.Text = PreferenzeGenerali.YahooTemporizzaCiclaMinuti
+        nochangemin = 0
         c_EODlista.Text = PreferenzeGenerali.YahooEODListaTitoli
         If PreferenzeGenerali.YahooAzioniTestSLTP = 0 Then
             EODTestSLTP.Checked = False

@@ -186,12 +186,12 @@ Public Class OpzioniTest
         Assert.True(File.Exists(Path.Combine(cartella, "Liste Titoli Yahoo", "Banche.lis")))
         Assert.Equal("Banche", f.c_listaliste.Text)
         Dialoghi.AlModale("f_editticker", Sub(d)
-                                         CType(d, f_editticker).t_editticker.Text = "ISP.MI;Intesa Sanpaolo"
+                                         CType(d, f_editticker).t_editticker.Text = "ISP.MI;Intesa Sanpaolo" & vbLf & "AAPL;Apple"
                                          CType(d, f_editticker).ok.PerformClick()
                                      End Sub)
         f.digita.PerformClick()
         f.ButtonChiudi.PerformClick()
-        Assert.Equal({"ISP.MI;Intesa Sanpaolo"}, Righe(cartella, "Banche"))
+        Assert.Equal({"AAPL;Apple", "ISP.MI;Intesa Sanpaolo"}, Righe(cartella, "Banche"))
     End Sub
 
     <Fact>
@@ -225,6 +225,54 @@ Public Class OpzioniTest
         f.edittitolo.PerformClick()
         f.ButtonChiudi.PerformClick()
         Assert.Equal({"ENEL.MI;Enel", "ENI2.MI;Eni"}, Righe(cartella, "Azioni"))
+    End Sub
+
+    ' The preferred lists are shown on opening and kept by OK; a list made while f_modificaliste is
+    ' open from the page is offered on closing it, and by the main window once Preferenze closes.
+    <Fact>
+    Public Sub Le_liste_preferite_restano_e_seguono()
+        Dim cartella As String = Predefinite()
+        Lista(cartella, "Azioni", "ENI.MI;Eni" & vbCrLf)
+        MMain.ScriviPreferenze("", "YahooStoriciListaTitoli", "Azioni")
+        MMain.ftipoprefer = 1
+        Dim offerte As New List(Of String)
+        Dialoghi.Dialogo(Sub(d)
+                             Dim o = CType(d, f_opzioni)
+                             o.gestliste.PerformClick()
+                             offerte.AddRange(o.c_listaodierni.Items.Cast(Of String))
+                             o.ok.PerformClick()
+                         End Sub,
+                         Sub(l)
+                             Lista(cartella, "Banche", "ISP.MI;Intesa" & vbCrLf)
+                             l.Close()
+                         End Sub)
+        Dim f As New f_opzioni
+        f.ShowDialog()
+        Assert.Equal("Azioni", MMain.PreferenzeGenerali.YahooStoriciListaTitoli)
+        Assert.Contains("Banche", offerte)
+        Assert.Contains("Banche", Momentum_X.My.MyProject.Forms.frmMain.c_Storicallista.Items.Cast(Of String))
+    End Sub
+
+    ' The ticker-bar page: a title added with Aggiungi Titolo is listed by its Ticker3, and OK
+    ' puts it in the bar's list.
+    <Fact>
+    Public Sub Barra_dei_ticker_aggiungi_titolo()
+        Predefinite()
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Titoli (Nome, Tipo, Paniere, Ticker3) VALUES ('Eni', 'TITOLO', 'Italia', 'ENI.MI')")
+        MMain.fscegli = 0
+        MMain.ftipoprefer = 9
+        Dim f As New f_opzioni
+        f.Show()
+        Dialoghi.AlModale("f_scegli", Sub(s)
+                                          Dim sc = CType(s, f_scegli)
+                                          sc.tree.SelectedNode = GraficoAvanzatoTest.Nodi(sc.tree.Nodes).First(Function(n) n.Text = "Eni")
+                                          sc.OK_Button.PerformClick()
+                                      End Sub)
+        f.aggiungititolo.PerformClick()
+        Assert.StartsWith("ENI.MI ", CStr(f.listtitbarra.Items(0)))
+        f.ok.PerformClick()
+        Assert.Equal("Ticker3", MMain.PreferenzeGenerali.TickerBarTickerVisualizzato)
+        Assert.Equal("1", MMain.PreferenzeGenerali.TickerBarListaTitoli)
     End Sub
 
     <Fact>

@@ -59,6 +59,7 @@ Public Class DownloadYahooTest
             .YahooStoriciScaricaPeriodoDal = "02/01/2024" : .YahooStoriciScaricaPeriodoAl = "05/01/2024"
         End With
         File.WriteAllLines(MMain.path_db & "Liste Titoli Yahoo/Prova.lis", tickers.Select(Function(t) t & ";" & t))
+        Main.frmMain_Activated(Nothing, EventArgs.Empty)          ' the list combos offer the folder's lists
         Main.c_Storicallista.Text = "Prova"
         Main.c_EODlista.Text = "Prova"
     End Sub
@@ -165,6 +166,21 @@ Public Class DownloadYahooTest
             Assert.Equal(0, Valori("G.MI").Rows.Count)
             MMain.PreferenzeGenerali.YahooTemporizzaLancioGiornaliero = 0
         End Using
+    End Sub
+
+    ' The EOD bar's minutes box of a main window loaded as at the start sets the cycle.
+    <Fact>
+    Public Sub MinutiDellaBarraEOD()
+        Prepara()
+        Main.Close()
+        MMain.nochangemin = -1
+        Main.Show()
+        Try
+            Main.t_EODminuti.Text = "2"
+            Assert.Equal(2, MMain.PreferenzeGenerali.YahooTemporizzaCiclaMinuti)
+        Finally
+            Main.Close()
+        End Try
     End Sub
 
     ' Job 14: the basket FTSEMIB (asked by InputBox) becomes "Liste Titoli Yahoo/FTSEMIB.lis" with
