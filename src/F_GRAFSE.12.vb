@@ -255,7 +255,7 @@ Partial Public Class f_grafse
     End Sub
 
     Private Sub Successivo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Successivo.Click
-        ' On Error Resume Next
+        On Error Resume Next
 
         fileportdema = ""
         NumOpeDEMA = 0

@@ -1366,7 +1366,8 @@ Module MMain
         {"TSCommissInFisse", 0.0}, {"TSCommissInPerc", 0.0}, {"TSCommissOutFisse", 0.0}, {"TSCommissOutPerc", 0.0}, _
         {"GGBaseDEMA", 20}, {"GGBaseSMA", 20}}
 
-    ' Text columns that get the empty text " " when a new security leaves them Null.
+    ' Text columns that get the empty text " " when a new security leaves them blank; the basket gets
+    ' "Nuovi Titoli" instead, since the title picker (f_scegli) files every title in its basket's folder.
     Private ReadOnly TestiTitoli() As String = {"Nome", "Tipo", "Paniere", "Commento", "Ticker1", "Ticker2", "Ticker3", _
         "Ticker4", "Ticker5", "Ticker6", "PreferenzaTS", "Aux1", "NoteBreve", "NoteLungo", _
         "OperativitaBreve", "OperativitaLungo", "FileMetastock"}
@@ -1391,7 +1392,7 @@ Module MMain
         For Each nome As String In TestiTitoli
             If t.Columns.Contains(nome) AndAlso Trim(ChkDBNull(r.Item(nome))) = "" Then
                 sql &= If(sql = "", "", ", ") & nome & "=?"
-                valori.Add(If(nome = "PreferenzaTS", "RSI", " "))
+                valori.Add(If(nome = "PreferenzaTS", "RSI", If(nome = "Paniere", "Nuovi Titoli", " ")))
             End If
         Next
         If sql = "" Then Exit Sub

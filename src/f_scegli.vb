@@ -737,6 +737,8 @@ Public Class f_scegli
         rntitolo = 0
         rntitolo = v_rn(combo1.SelectedIndex)
         If rntitolo <> 0 Then
+          ' A title picked outside the tree leaves no tree position for Successivo and Precedente.
+          tree.SelectedNode = Nothing : index_node = 0 : index_parent = 0
           Ritorno()
         End If
       End If
@@ -826,6 +828,7 @@ Public Class f_scegli
       If Not floading Then
         If rntit <> 0 Then
           rntitolo = rntit
+          tree.SelectedNode = Nothing : index_node = 0 : index_parent = 0
           Ritorno()
         End If
       End If

@@ -563,7 +563,7 @@ Public Class GraficoAvanzatoTest
         End Try
     End Sub
 
-    Private Shared Function Nodi(ByVal c As TreeNodeCollection) As IEnumerable(Of TreeNode)
+    Friend Shared Function Nodi(ByVal c As TreeNodeCollection) As IEnumerable(Of TreeNode)
         Return c.Cast(Of TreeNode).SelectMany(Function(n) Nodi(n.Nodes).Concat({n}))
     End Function
 
@@ -598,6 +598,20 @@ Public Class GraficoAvanzatoTest
             Assert.Equal(ca * 2, chiusura())
             f.Precedente.PerformClick()
             Assert.Equal(a, CLng(Campo(f, "myrntitolo")))
+            f.Close()
+            ' Picked from the picker's list (combo, Enter) instead: there is no tree position, and
+            ' Successivo and Precedente keep the title.
+            Dialoghi.Azzera()
+            Dialoghi.AlModale("f_scegli", Sub(s)
+                                                  Dim sc = CType(s, f_scegli)
+                                                  sc.combo1.SelectedIndex = sc.combo1.Items.Cast(Of String).ToList().FindIndex(Function(x) x.StartsWith("Grafico Secondo"))
+                                                  GetType(f_scegli).GetMethod("combo1_KeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sc, {sc.combo1, New KeyEventArgs(Keys.Enter)})
+                                              End Sub)
+            m.ApriGraficoAvanzato.PerformClick()
+            f = Application.OpenForms.OfType(Of f_grafse).Single()
+            f.Successivo.PerformClick()
+            f.Precedente.PerformClick()
+            Assert.Equal(b, CLng(Campo(f, "myrntitolo")))
             f.Close()
             ' The ticker bar: a click on "SEC.MI 12,3" opens the chart of that title.
             Dim voce = m.TickerToolStrip.Items.Add("SEC.MI 12,3")

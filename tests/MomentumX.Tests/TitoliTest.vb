@@ -47,6 +47,28 @@ Public Class TitoliTest
         Assert.Equal(50, CInt(r("GGMediaM2")))   ' default of a new title
     End Sub
 
+    ' A title just made in the archive (a name only) is at once in the picker's tree, in a basket.
+    <Fact>
+    Public Sub NuovoTitoloSubitoNelSelettore()
+        Ambiente.Prepara()
+        NuovoTitolo("Altro", "P")
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET Tipo='TITOLO'")
+        Dim f = Momentum_X.My.MyProject.Forms.f_titoli
+        f.Show()
+        Dialoghi.Rispondi("DELTA")
+        f.nuovo.PerformClick()
+        MMain.fscegli = 0
+        Dim cartella As String = ""
+        Dialoghi.AlModale("f_scegli", Sub(s)
+                                          Dim sc = CType(s, f_scegli)
+                                          cartella = GraficoAvanzatoTest.Nodi(sc.tree.Nodes).First(Function(n) n.Text = "DELTA").Parent.Text
+                                          sc.Cancel_Button.PerformClick()
+                                      End Sub)
+        f.cercatit.PerformClick()
+        f.Close()
+        Assert.Equal("Nuovi Titoli", cartella)
+    End Sub
+
     <Fact>
     Public Sub EliminaTitoloNonLasciaRighe()
         Ambiente.Prepara()
