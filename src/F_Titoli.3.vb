@@ -214,7 +214,7 @@ Partial Public Class f_titoli
         cmdTitoli = Nothing
 
         DataGridView1.RowHeadersVisible = False
-        DataGridView1.RowTemplate.Height = 17
+        DataGridView1.RowTemplate.Height = 18
         DataGridView1.Columns.Item(0).Width = 150
         DataGridView1.Columns.Item(1).Width = 58
         DataGridView1.Columns.Item(2).Width = 62

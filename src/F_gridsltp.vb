@@ -176,6 +176,10 @@ Public Class f_gridsltp
         '° Cambio segno sulla cella [0]
         '------------------------------
         If DataGridView1.Rows.Count > 0 Then
+            ' The double click may have begun editing the cell: that edit ends first, so that its old
+            ' sign is not written back over the swapped one, and the clicked cell becomes the current one.
+            DataGridView1.EndEdit()
+            If e.RowIndex >= 0 And e.ColumnIndex >= 0 Then DataGridView1.CurrentCell = DataGridView1(e.ColumnIndex, e.RowIndex)
             If DataGridView1.CurrentCell.ColumnIndex = 0 Then
                 ' Only the four signs are swapped. Any other value is left as it is. The change
                 ' goes into the bound row and is written by the next Update.

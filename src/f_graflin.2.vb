@@ -11,6 +11,10 @@ Partial Public Class f_graflin
     ''' </summary>
     Private Sub f_graflin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' Mono lays the two spacer separators out at their thin preferred width: a margin gives back
+        ' the room of the date pickers that lie over them, so that the items after them can be clicked.
+        If t_data2.Right > ToolStripSeparator10.Bounds.Right Then ToolStripSeparator10.Margin = New Padding(0, 0, t_data2.Right - ToolStripSeparator10.Bounds.Right, 0)
+
         curcro = 0
         valxperpan = 0
         flagnorepeat = 0

@@ -348,7 +348,8 @@ Partial Public Class f_grafse
         ImageSaveDlg.FileName = TitoloFile
 
         If ImageSaveDlg.ShowDialog(Me) = DialogResult.OK Then
-            Dim myfile As String = ImageSaveDlg.FileName
+            ' Bitmap.Save hands the name to GDI+ as it is, so "\" becomes the system's separator.
+            Dim myfile As String = ImageSaveDlg.FileName.Replace("\", IO.Path.DirectorySeparatorChar)
             ' The user has already confirmed the overwrite in the dialog, so the old file is
             ' removed before saving.
             If My.Computer.FileSystem.FileExists(myfile) Then Kill(myfile)

@@ -201,6 +201,9 @@ Partial Public Class f_grafse
         Dim mytooltip As New ToolTip
 
         fileportdema = ""
+        ' Mono lays the two spacer separators out at their thin preferred width: a margin gives back
+        ' the room of the date pickers that lie over them, so that the items after them can be clicked.
+        If t_data2.Right > ToolStripSeparator10.Bounds.Right Then ToolStripSeparator10.Margin = New Padding(0, 0, t_data2.Right - ToolStripSeparator10.Bounds.Right, 0)
 
         If utente = "Marco Rossi" Or utente = "ALFA.SRV" Then
             redimw.Visible = True

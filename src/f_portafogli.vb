@@ -367,7 +367,7 @@ tro:
         dat = Nothing
         valcmd = Nothing
         DataGridView1.RowHeadersVisible = False
-        DataGridView1.RowTemplate.Height = 17
+        DataGridView1.RowTemplate.Height = 18
         DataGridView1.Columns(0).Width = 280
         DataGridView1.Columns(1).Width = 60
         DataGridView1.Columns(2).Width = 160

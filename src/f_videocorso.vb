@@ -290,12 +290,12 @@ Public Class f_videocorso
     End Sub
 
     ''' <summary>
-    ''' Same pattern as filmato01_Click. Here the checked and launched names carry extra trailing
-    ''' spaces, so this handler must be edited character for character if the file is renamed.
+    ''' Same pattern as filmato01_Click. Here the launched name carries two trailing spaces, which
+    ''' the opener drops, so this handler must be edited character for character if the file is renamed.
     ''' </summary>
     Private Sub filmato15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filmato15.Click
         On Error Resume Next
-        If Len(Dir(MMain.path_db + "Filmati\" + "15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv ")) Then
+        If Len(Dir(MMain.path_db + "Filmati\" + "15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv")) Then
             Call MMain.ShellExecute(Me.Handle.ToInt32, vbNullString, MMain.path_db + "Filmati\" + "15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv  ", vbNullString, Mid(My.Application.Info.DirectoryPath, 1, 1) + ":\", 1)
             Exit Sub
         Else

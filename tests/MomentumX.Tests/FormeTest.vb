@@ -48,4 +48,21 @@ Public Class FormeTest
         Assert.Empty(errori)
     End Sub
 
+    ' ? > Videocorso: video 15 is found by its file name in Filmati, as the others are.
+    <Fact>
+    Public Sub Video15Trovato()
+        Ambiente.Prepara()
+        File.Create(MMain.path_db.Replace("\", "/") & "Filmati/15 Comandi di Utilità e Gestione delle Aree di Lavoro.wmv").Close()
+        Dim avvisi As Integer = 0
+        Dialoghi.Dialogo(Sub(d As Form)
+                             avvisi += 1
+                             d.Close()
+                         End Sub)
+        Dim f As New f_videocorso
+        f.Show()
+        f.filmato15.PerformClick()
+        f.Close()
+        Assert.Equal(0, avvisi)
+    End Sub
+
 End Class

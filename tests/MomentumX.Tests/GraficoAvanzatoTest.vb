@@ -510,13 +510,16 @@ Public Class GraficoAvanzatoTest
     <Fact>
     Public Sub ImmagineECsvSalvati()
         Ambiente.Prepara()
-        Dim f = Apri(TitoloConQuote(200))
+        Dim rn = TitoloConQuote(200)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET Ticker1='BETA.MI' WHERE RN=?", rn)
+        Dim f = Apri(rn)
         Try
             Dim cartella = IO.Path.Combine(IO.Path.GetTempPath(), "grafse" & Guid.NewGuid.ToString("N"))
             IO.Directory.CreateDirectory(cartella)
-            SalvaCome(IO.Path.Combine(cartella, "grafico.gif"))
+            ' The image under the name the code gives it, in Export/Bitmap of the data folder.
+            Modale(Sub(d As Form) d.AcceptButton.PerformClick())
             f.SaveImage.PerformClick()
-            Using b As New Bitmap(IO.Path.Combine(cartella, "grafico.gif"))
+            Using b As New Bitmap(IO.Path.Combine(MMain.path_db.Replace("\", "/"), "Export", "Bitmap", "BETA.MI_6M"))
                 Assert.Equal(f.area.Size, b.Size)
             End Using
             SalvaCome(IO.Path.Combine(cartella, "dati.csv"))
@@ -529,6 +532,25 @@ Public Class GraficoAvanzatoTest
             Assert.StartsWith(Format(vett(numval).Data, "yyyy/MM/dd") & "," & Trim(Str(vett(numval).Chiusura)) & ",", righe.Last())
         Finally
             f.Close()
+        End Try
+    End Sub
+
+    ' The period combo and the zoom buttons lie clear of the two date pickers placed over the top
+    ' tool strip, in the advanced and in the linear chart, so that a click reaches them.
+    <Fact>
+    Public Sub LeDateNonCopronoLaBarra()
+        Ambiente.Prepara()
+        Dim f = Apri(TitoloConQuote(50))
+        Dim l As New f_graflin
+        l.Show()
+        Dim coperti = Function(ts As ToolStrip, selettori As Control()) ts.Items.Cast(Of ToolStripItem).Where(Function(i) i.Visible AndAlso Not TypeOf i Is ToolStripSeparator AndAlso Not TypeOf i Is ToolStripLabel AndAlso
+                                                                                       selettori.Any(Function(d) d.RectangleToScreen(d.ClientRectangle).IntersectsWith(ts.RectangleToScreen(i.Bounds)))).Select(Function(i) i.Name).ToList()
+        Try
+            Assert.Empty(coperti(f.ToolStrip1, {f.t_data1, f.t_data2}))
+            Assert.Empty(coperti(l.ToolStrip1, {l.t_data1, l.t_data2}))
+        Finally
+            f.Close()
+            l.Close()
         End Try
     End Sub
 
