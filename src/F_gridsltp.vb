@@ -172,13 +172,19 @@ Public Class f_gridsltp
         End If
     End Sub
 
+    ''' <summary>
+    ''' A click on a sign begins no edit: Mono begins one on a click of the current cell, and its
+    ''' editor then takes the second click of the double click that swaps the sign. Keys still edit it.
+    ''' </summary>
+    Private Sub DataGridView1_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
+        If e.ColumnIndex = 0 And Control.MouseButtons <> System.Windows.Forms.MouseButtons.None Then e.Cancel = True
+    End Sub
+
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         '° Cambio segno sulla cella [0]
         '------------------------------
         If DataGridView1.Rows.Count > 0 Then
-            ' The double click may have begun editing the cell: that edit ends first, so that its old
-            ' sign is not written back over the swapped one, and the clicked cell becomes the current one.
-            DataGridView1.EndEdit()
+            ' The clicked cell becomes the current one, so that the swap lands on its row.
             If e.RowIndex >= 0 And e.ColumnIndex >= 0 Then DataGridView1.CurrentCell = DataGridView1(e.ColumnIndex, e.RowIndex)
             If DataGridView1.CurrentCell.ColumnIndex = 0 Then
                 ' Only the four signs are swapped. Any other value is left as it is. The change

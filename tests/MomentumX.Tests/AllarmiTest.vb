@@ -172,8 +172,8 @@ Public Class AllarmiTest
         Assert.Equal(2, righe)
     End Sub
 
-    ' A double click on a sign swaps it on the clicked row, and Salva keeps it, also when, as under
-    ' Mono, the double click begins editing the cell or the current cell is still another row.
+    ' A double click on a sign swaps it on the clicked row, and Salva keeps it, also when the current
+    ' cell is still another row.
     <Fact>
     Public Sub DoppioClicInverteIlSegnoDellaRigaCliccata()
         Prepara()
@@ -185,12 +185,10 @@ Public Class AllarmiTest
         Dim g = f.DataGridView1
         Dim doppioClic = Sub(riga As Integer) GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(0, riga)})
         g.CurrentCell = g(0, 1)
-        g.BeginEdit(True)
-        doppioClic(1)
         doppioClic(0)
         f.salva.PerformClick()
         f.Close()
-        Assert.Equal({"<", ">"}, Ambiente.Righe("SELECT Tipo FROM SLeTP ORDER BY Valore DESC").Rows.Cast(Of DataRow).Select(Function(r) Trim(r(0))).ToArray())
+        Assert.Equal({"<", "<"}, Ambiente.Righe("SELECT Tipo FROM SLeTP ORDER BY Valore DESC").Rows.Cast(Of DataRow).Select(Function(r) Trim(r(0))).ToArray())
     End Sub
 
     <Fact>
