@@ -538,9 +538,10 @@ Module MMS2Mom
         Dim valdata As String
         Dim i As Integer, MaxVoci As Integer
 
-        If Dir(TrovaFileMS(pathdir & "\Master")) <> "" Then
+        Dim nomemaster As String = TrovaFileMS(pathdir & "\Master")
+        If Dir(nomemaster) <> "" Then
 
-            Dim bytes As Byte() = My.Computer.FileSystem.ReadAllBytes(TrovaFileMS(pathdir & "\Master"))
+            Dim bytes As Byte() = My.Computer.FileSystem.ReadAllBytes(nomemaster)
 
 
             'NUMERO DI VOCI
