@@ -74,7 +74,7 @@ Partial Public Class f_grafse
             t_data1.Value = DateAdd("yyyy", -12, t_data2.Value)
         ElseIf combo2.Text = "15 Anni" Then
             t_data2.Value = DateAdd("yyyy", 7, t_data2.Value)
-            t_data1.Value = DateAdd("yyyy", -14, t_data2.Value)
+            t_data1.Value = DateAdd("yyyy", -15, t_data2.Value)
         ElseIf combo2.Text = "20 Anni" Then
             t_data2.Value = DateAdd("yyyy", 10, t_data2.Value)
             t_data1.Value = DateAdd("yyyy", -20, t_data2.Value)
