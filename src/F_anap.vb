@@ -208,6 +208,7 @@ Public Class f_anap
                 s3 = 0
                 s4 = 0
                 s5 = 0
+                v1old = 0
                 '
                 rntitolo = DataGridView1.Item(13, i1).Value
                 d1 = t_dt1.Value
