@@ -7,6 +7,7 @@ Imports System.Data.OleDb
 Friend Class FileListView
     Inherits ListView
     Private strDirectory As String
+    Private importInCorso As Boolean
 
     Public Sub New()
         Me.View = Windows.Forms.View.Details
@@ -36,7 +37,10 @@ Friend Class FileListView
     Protected Overrides Sub OnItemActivate(ByVal ea As EventArgs)
         Dim diffa As Single
         Dim rntitolo As Long
+        If importInCorso Then Return
         MyBase.OnItemActivate(ea)
+        importInCorso = True
+        Try
 
         For Each lvi As ListViewItem In SelectedItems
             Dim i As Integer
@@ -47,7 +51,7 @@ Friend Class FileListView
             ' item text. Master entries start at index 1, and i is used as that index until the
             ' price loops.
             For i = 1 To MMS2Mom.MSMaster2.Length - 1
-                If Trim(lvi.Text) = Trim(ClearNPC(MMS2Mom.MSMaster2(i).NomeTitolo)) Then Exit For
+                If Trim(ClearNPC(lvi.Text)) = Trim(ClearNPC(MMS2Mom.MSMaster2(i).NomeTitolo)) Then Exit For
             Next i
 
             Dim rstTitolo As DataSet
@@ -474,6 +478,9 @@ Friend Class FileListView
             frmMain.Interrompi.Visible = False
             stopaggstor = 0
         Next
+        Finally
+            importInCorso = False
+        End Try
 
         ' This drops the fourth character of the folder path, so "C:\\Dati" is saved as "C:\Dati".
         PreferenzeGenerali.MetastockCartellaPrincipale = Mid(strDirectory, 1, 3) & Mid(strDirectory, 5)
