@@ -347,21 +347,22 @@ Module MMS2Mom
 
             System.Windows.Forms.Application.DoEvents()
 
-            ' The count is the header's last_rec and is set before the loop, so an early exit on a
-            ' short file still returns it. Callers loop 1 To count - 1 because last_rec is one
+            ' The count is the header's last_rec and is set before the loop; an early exit on a
+            ' short file returns one past the last complete record instead. Callers loop 1 To count - 1 because last_rec is one
             ' past the last data record: a last_rec of 5 means records 1 to 4.
             LeggiDatiMS = CShort(MSDati1.last_rec)
 
             For i = 1 To MSDati1.last_rec - 1
 
-                If (i * 28) >= bytes.Length() Then
+                If ((i + 1) * numfields * 4) > bytes.Length() Then
 
+                    LeggiDatiMS = CShort(i)
                     Exit Function
 
                 End If
 
-                ' Record i starts at byte i*28. Record 0 is the header, so the first data record
-                ' is at byte 28.
+                ' Record i starts at byte i times the record length: 28, 24 or 20 bytes for seven,
+                ' six or five fields. Record 0 is the header, so the first data record follows it.
                 If numfields = 7 Then
                     testaDat72(i).date1 = bytes(i * 28)
                     testaDat72(i).date2 = bytes(i * 28 + 1)
@@ -416,30 +417,30 @@ Module MMS2Mom
                     End If
 
                 ElseIf numfields = 6 Then
-                    testaDat62(i).date1 = bytes(i * 28)
-                    testaDat62(i).date2 = bytes(i * 28 + 1)
-                    testaDat62(i).date3 = bytes(i * 28 + 2)
-                    testaDat62(i).date4 = bytes(i * 28 + 3)
-                    testaDat62(i).open1 = bytes(i * 28 + 4)
-                    testaDat62(i).open2 = bytes(i * 28 + 5)
-                    testaDat62(i).open3 = bytes(i * 28 + 6)
-                    testaDat62(i).open4 = bytes(i * 28 + 7)
-                    testaDat62(i).high1 = bytes(i * 28 + 8)
-                    testaDat62(i).high2 = bytes(i * 28 + 9)
-                    testaDat62(i).high3 = bytes(i * 28 + 10)
-                    testaDat62(i).high4 = bytes(i * 28 + 11)
-                    testaDat62(i).low1 = bytes(i * 28 + 12)
-                    testaDat62(i).low2 = bytes(i * 28 + 13)
-                    testaDat62(i).low3 = bytes(i * 28 + 14)
-                    testaDat62(i).low4 = bytes(i * 28 + 15)
-                    testaDat62(i).close1 = bytes(i * 28 + 16)
-                    testaDat62(i).close2 = bytes(i * 28 + 17)
-                    testaDat62(i).close3 = bytes(i * 28 + 18)
-                    testaDat62(i).close4 = bytes(i * 28 + 19)
-                    testaDat62(i).volume1 = bytes(i * 28 + 20)
-                    testaDat62(i).volume2 = bytes(i * 28 + 21)
-                    testaDat62(i).volume3 = bytes(i * 28 + 22)
-                    testaDat62(i).volume4 = bytes(i * 28 + 23)
+                    testaDat62(i).date1 = bytes(i * 24)
+                    testaDat62(i).date2 = bytes(i * 24 + 1)
+                    testaDat62(i).date3 = bytes(i * 24 + 2)
+                    testaDat62(i).date4 = bytes(i * 24 + 3)
+                    testaDat62(i).open1 = bytes(i * 24 + 4)
+                    testaDat62(i).open2 = bytes(i * 24 + 5)
+                    testaDat62(i).open3 = bytes(i * 24 + 6)
+                    testaDat62(i).open4 = bytes(i * 24 + 7)
+                    testaDat62(i).high1 = bytes(i * 24 + 8)
+                    testaDat62(i).high2 = bytes(i * 24 + 9)
+                    testaDat62(i).high3 = bytes(i * 24 + 10)
+                    testaDat62(i).high4 = bytes(i * 24 + 11)
+                    testaDat62(i).low1 = bytes(i * 24 + 12)
+                    testaDat62(i).low2 = bytes(i * 24 + 13)
+                    testaDat62(i).low3 = bytes(i * 24 + 14)
+                    testaDat62(i).low4 = bytes(i * 24 + 15)
+                    testaDat62(i).close1 = bytes(i * 24 + 16)
+                    testaDat62(i).close2 = bytes(i * 24 + 17)
+                    testaDat62(i).close3 = bytes(i * 24 + 18)
+                    testaDat62(i).close4 = bytes(i * 24 + 19)
+                    testaDat62(i).volume1 = bytes(i * 24 + 20)
+                    testaDat62(i).volume2 = bytes(i * 24 + 21)
+                    testaDat62(i).volume3 = bytes(i * 24 + 22)
+                    testaDat62(i).volume4 = bytes(i * 24 + 23)
 
                     Data = MSByte2Single(testaDat62(i).date1, testaDat62(i).date2, testaDat62(i).date3, testaDat62(i).date4)
                     TextData = MSSingle2Date(Data)
@@ -463,26 +464,26 @@ Module MMS2Mom
                     End If
 
                 ElseIf numfields = 5 Then
-                    testaDat52(i).date1 = bytes(i * 28)
-                    testaDat52(i).date2 = bytes(i * 28 + 1)
-                    testaDat52(i).date3 = bytes(i * 28 + 2)
-                    testaDat52(i).date4 = bytes(i * 28 + 3)
-                    testaDat52(i).high1 = bytes(i * 28 + 4)
-                    testaDat52(i).high2 = bytes(i * 28 + 5)
-                    testaDat52(i).high3 = bytes(i * 28 + 6)
-                    testaDat52(i).high4 = bytes(i * 28 + 7)
-                    testaDat52(i).low1 = bytes(i * 28 + 8)
-                    testaDat52(i).low2 = bytes(i * 28 + 9)
-                    testaDat52(i).low3 = bytes(i * 28 + 10)
-                    testaDat52(i).low4 = bytes(i * 28 + 11)
-                    testaDat52(i).close1 = bytes(i * 28 + 12)
-                    testaDat52(i).close2 = bytes(i * 28 + 13)
-                    testaDat52(i).close3 = bytes(i * 28 + 14)
-                    testaDat52(i).close4 = bytes(i * 28 + 15)
-                    testaDat52(i).volume1 = bytes(i * 28 + 16)
-                    testaDat52(i).volume2 = bytes(i * 28 + 17)
-                    testaDat52(i).volume3 = bytes(i * 28 + 18)
-                    testaDat52(i).volume4 = bytes(i * 28 + 19)
+                    testaDat52(i).date1 = bytes(i * 20)
+                    testaDat52(i).date2 = bytes(i * 20 + 1)
+                    testaDat52(i).date3 = bytes(i * 20 + 2)
+                    testaDat52(i).date4 = bytes(i * 20 + 3)
+                    testaDat52(i).high1 = bytes(i * 20 + 4)
+                    testaDat52(i).high2 = bytes(i * 20 + 5)
+                    testaDat52(i).high3 = bytes(i * 20 + 6)
+                    testaDat52(i).high4 = bytes(i * 20 + 7)
+                    testaDat52(i).low1 = bytes(i * 20 + 8)
+                    testaDat52(i).low2 = bytes(i * 20 + 9)
+                    testaDat52(i).low3 = bytes(i * 20 + 10)
+                    testaDat52(i).low4 = bytes(i * 20 + 11)
+                    testaDat52(i).close1 = bytes(i * 20 + 12)
+                    testaDat52(i).close2 = bytes(i * 20 + 13)
+                    testaDat52(i).close3 = bytes(i * 20 + 14)
+                    testaDat52(i).close4 = bytes(i * 20 + 15)
+                    testaDat52(i).volume1 = bytes(i * 20 + 16)
+                    testaDat52(i).volume2 = bytes(i * 20 + 17)
+                    testaDat52(i).volume3 = bytes(i * 20 + 18)
+                    testaDat52(i).volume4 = bytes(i * 20 + 19)
 
                     Data = MSByte2Single(testaDat52(i).date1, testaDat52(i).date2, testaDat52(i).date3, testaDat52(i).date4)
                     TextData = MSSingle2Date(Data)
