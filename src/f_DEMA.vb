@@ -113,6 +113,8 @@ Public Class f_DEMA
                 v_ope(i) = 0
                 i = i + 1
             Next
+        Else
+            ngiorni = 0
         End If
         daily_ds = Nothing
         sqladapter = Nothing
@@ -145,7 +147,7 @@ Public Class f_DEMA
         For i = 0 To ngiorni - 1
             ' This is an EMA of the EMA with the same period, seeded from the placeholder values
             ' before day ggdema-1.
-            If i > ggdema - 2 Then
+            If i > ggdema - 2 And i > 0 Then
                 perc_ema = 2 / (ggdema + 1)
                 v_dema(i) = perc_ema * v_ema(i) + (1 - perc_ema) * v_dema(i - 1)
             Else
@@ -478,7 +480,7 @@ godopo:
                         End If
                     End If
                     'Ricerca la data massima
-                    If v_lb(i) = data2 Then
+                    If v_lb(i) = data2 And step1 = 1 Then
                         ' The forced closing sale happens only if a price row exists exactly on
                         ' data2. Otherwise the position stays marked at the last close with no
                         ' exit commissions.
@@ -685,10 +687,10 @@ godopo:
         t_deltaperminimo.Text = percdeltaminsma
         t_superamsma.Text = percsupersma
         t_percliquid.Text = percliquidita
-        t_comminfisse.Text = comminfixed
-        t_comminperc.Text = comminperc
-        t_commoutfisse.Text = commoutfixed
-        t_commoutperc.Text = commoutperc
+        t_comminfisse.Text = Trim(Str(comminfixed))
+        t_comminperc.Text = Trim(Str(comminperc))
+        t_commoutfisse.Text = Trim(Str(commoutfixed))
+        t_commoutperc.Text = Trim(Str(commoutperc))
         t_capitale.Text = capital1
         t_capitale2.Text = capital2
         ToolStripStatusLabel.Text = "Status"
@@ -736,10 +738,10 @@ godopo:
         t_dema.Text = ggdema
         t_sma.Text = ggsma
 
-        t_comminfisse.Text = comminfixed
-        t_comminperc.Text = comminperc
-        t_commoutfisse.Text = commoutfixed
-        t_commoutperc.Text = commoutperc
+        t_comminfisse.Text = Trim(Str(comminfixed))
+        t_comminperc.Text = Trim(Str(comminperc))
+        t_commoutfisse.Text = Trim(Str(commoutfixed))
+        t_commoutperc.Text = Trim(Str(commoutperc))
         ToolStripStatusLabel.Text = "Status"
         pbar1.Value = 0
 
