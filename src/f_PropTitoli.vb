@@ -204,7 +204,9 @@ Partial Public Class f_proptitoli
 
                 ' Names are trimmed before display, so the shown text may differ from the stored
                 ' value by surrounding spaces.
-                c_paniere.Items.Add(Trim(Row("Paniere")))
+                If Not IsDBNull(Row("Paniere")) Then
+                    c_paniere.Items.Add(Trim(Row("Paniere")))
+                End If
 
             Next
 
