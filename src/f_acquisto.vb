@@ -91,7 +91,7 @@ Public Class f_acquisto
         cm1dc = Nothing
 
         'setta il numero di quote totali alla quota massimo possibile
-        t_quote.Text = CStr(numqmax)
+        t_quote.Text = Trim(Str(numqmax))
 
         'visualizza il numero max di quite disponibili
         l_numqmax.Text = Trim(Str(numqmax))
@@ -212,6 +212,12 @@ Public Class f_acquisto
                 Exit Sub
             End If
 
+            If Val(t_quote.Text) > Val(l_numqmax.Text) Then
+                MsgBox("Le Quote da vendere superano le Quote del Titolo  " & Trim(l_nomet.Text) & _
+                       "  presenti in Portafoglio !!!", MsgBoxStyle.Critical, PGLABEL)
+                Exit Sub
+            End If
+
             ' numqvend is a field and keeps its value between clicks, so it must restart from zero
             ' for each sale.
             numqvend = 0
@@ -283,7 +289,7 @@ Public Class f_acquisto
                     ' Equal means this buy closes the sale exactly. Below means the buy is fully
                     ' used and the loop moves on. If the holdings run out first, every open buy is
                     ' marked and nothing else happens.
-                    If numqvend = Val(t_quote.Text) Then
+                    If numqvend = CSng(Val(t_quote.Text)) Then
                         'EQUIVALENZA
                         'caso di vendita che coinvolge totalmente le quantità residue dell'acquisto in elaborazione
                         'IL TRAMITE E' DATO DALL'INSERIMENTO IN RN DI DETTA OPERAZIONE DI ACQUISTO DEL NUMERO DE
@@ -302,7 +308,7 @@ Public Class f_acquisto
                         cm2u = Nothing
 
                         Exit For
-                    ElseIf numqvend < Val(t_quote.Text) Then
+                    ElseIf numqvend < CSng(Val(t_quote.Text)) Then
                         'caso di vendita che coinvolge totalmente le quantità residue dell'acquisto in elaborazione
                         'IL TRAMITE E' DATO DALL'INSERIMENTO IN RN DI DETTA OPERAZIONE DI ACQUISTO DEL NUMERO DE
                         'L'OPERAZIONE DI VENDITA APPENA INSERITA
@@ -316,7 +322,7 @@ Public Class f_acquisto
                             .ExecuteNonQuery()
                         End With
                         cm2u = Nothing
-                    ElseIf numqvend > Val(t_quote.Text) Then
+                    ElseIf numqvend > CSng(Val(t_quote.Text)) Then
                         'caso vendita che coinvolge parzialmente l'operazione in elaborazione, si è quindi raggiunto il
                         'nuom cumulativo delle quantità stabilite in vendita
 
@@ -374,9 +380,11 @@ Public Class f_acquisto
             ' nonzero value, such as 1, gives a nonzero Not and the guard would not block.
             nocha_nq = True
             nocha_il = True
-            ' A price of zero or an empty price divides by zero. The Double result is Infinity or
-            ' NaN, and that text goes into t_quote.
-            t_quote.Text = CStr(Val(t_importon.Text) / Val(t_valq.Text))
+            ' With a price of zero or an empty price the units cannot be derived, so t_quote is
+            ' left as it is.
+            If Val(t_valq.Text) <> 0 Then
+                t_quote.Text = CStr(Val(t_importon.Text) / Val(t_valq.Text))
+            End If
             nocha_nq = False
             nocha_il = False
         End If
