@@ -57,7 +57,9 @@ Public Class f_elimina
         If MyDataSet.Tables(0).Rows.Count > 0 Then
             ' Circola tra tutte le linguette del DataSet:
             For Each MyDataRow In MyDataSet.Tables(0).Rows
-                c_paniere.Items.Add(Trim(MyDataRow("Paniere")))
+                If Not IsDBNull(MyDataRow("Paniere")) Then
+                    c_paniere.Items.Add(Trim(MyDataRow("Paniere")))
+                End If
             Next MyDataRow
         End If
         ' Pulizia degli Oggetti:
