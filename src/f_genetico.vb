@@ -23,8 +23,8 @@ Public Class f_genetico
     Dim newpopulation() As genotype
     ''' <summary>
     ''' genotype is a Structure, but gene, upper and lower are arrays. Assigning one genotype to
-    ''' another copies the numbers and shares the arrays. After sselect, members drawn from the same
-    ''' parent point at one gene array until the arrays are reallocated with ReDim.
+    ''' another copies the numbers and shares the arrays. sselect gives each member its own copy of
+    ''' the gene array when the selected members are copied back into population.
     ''' </summary>
     Private Structure genotype  ' genotype (GT)
         Dim gene() As Double ' a string of variables
@@ -320,6 +320,7 @@ Public Class f_genetico
 
         For i = 0 To POPSIZE - 1
             population(i) = newpopulation(i)
+            population(i).gene = CType(newpopulation(i).gene.Clone(), Double())
         Next
     End Sub
     ''' <summary>
@@ -671,8 +672,8 @@ Public Class f_genetico
                         ' the long is opened. State 0 has no short to close.
                         If chkFields0.CheckState = CheckState.Checked AndAlso ultimaoper <> 0 Then
                             If ParametriATT.EquityLineCumulative = 1 Then
+                                capital2 = capitaleattres * (2 * singoloper - v_fo(ser))
                                 singoloper = v_fo(ser)
-                                capital2 = capitaleattres * singoloper
 
                                 capital2 = capital2 - ParametriATT.TSCommissOutFisse
 
@@ -683,7 +684,7 @@ Public Class f_genetico
                                 If commout < 2 Then commout = 2
                                 capital2 = capital2 - commout
                             Else
-                                rendperopclass = rendperopclass + singoloper - v_fo(ser) + (v_fo(ser) / 100 * ParametriATT.TSCommissOutPerc * 2.0)
+                                rendperopclass = rendperopclass + singoloper - v_fo(ser) - (v_fo(ser) / 100 * ParametriATT.TSCommissOutPerc * 2.0)
                                 singoloper = v_fo(ser)
                                 capital2 = capitaleattres * singoloper
 
@@ -849,8 +850,8 @@ Public Class f_genetico
         ElseIf ultimaoper = 2 Then
             If chkFields0.CheckState = CheckState.Checked Then
                 If ParametriATT.EquityLineCumulative = 1 Then
+                    capital2 = capitaleattres * (2 * singoloper - v_fo(ser))
                     singoloper = v_fo(ser)
-                    capital2 = capitaleattres * singoloper
 
                     capital2 = capital2 - ParametriATT.TSCommissOutFisse
 
@@ -858,7 +859,7 @@ Public Class f_genetico
                     If commout < 2 Then commout = 2
                     capital2 = capital2 - commout
                 Else
-                    rendperopclass = rendperopclass + singoloper - v_fo(ser) + (v_fo(ser) / 100 * ParametriATT.TSCommissOutPerc * 2.0)
+                    rendperopclass = rendperopclass + singoloper - v_fo(ser) - (v_fo(ser) / 100 * ParametriATT.TSCommissOutPerc * 2.0)
                     singoloper = v_fo(ser)
                     capital2 = capitaleattres * singoloper
 
@@ -1012,6 +1013,7 @@ Public Class f_genetico
         str_t_capitale = Me.t_capitale.Text
 
         ' Se modificato, aggiorna il sistema Commissioni Variabili
+        If Me.t_parlb10.Modified OrElse Me.t_parlb11.Modified OrElse Me.t_parlb12.Modified OrElse Me.t_parlb13.Modified Then
 
         Dim connOLE As New System.Data.OleDb.OleDbCommand()
         With connOLE
@@ -1027,6 +1029,7 @@ Public Class f_genetico
             .Parameters.AddWithValue("?", rntitolo)
             .ExecuteNonQuery()
         End With
+        End If
 
         str_t_parlb4 = Me.t_parlb4.Text
         str_t_parub4 = Me.t_parub4.Text
@@ -1080,6 +1083,7 @@ Public Class f_genetico
         ' again.
         If genera <> 0 Then Exit Sub
         genera = -1
+        Try
 
         Cursor.Current = Cursors.AppStarting
 
@@ -1104,9 +1108,9 @@ Public Class f_genetico
         ' DataElaborazione stores only today's date, so runs on the same day with the same
         ' description share the duplicate check.
         dataorainit = Today
-        ' hh is the 12-hour clock and there are no seconds, so two runs in the same minute, or
-        ' twelve hours apart, build the same name.
-        nomefilelog = path_db & "LogGenetico\" & ParametriATT.Nome & "_" & Format(Now, "yyyyMMdd_hh-mm") & ".log"
+        ' HH is the 24-hour clock and seconds are included, so only two runs in the same second
+        ' build the same name.
+        nomefilelog = path_db & "LogGenetico\" & ParametriATT.Nome & "_" & Format(Now, "yyyyMMdd_HH-mm-ss") & ".log"
 
         ' Deletes any log already using this name. WriteAllText below then writes the log once, at
         ' the end of the run.
@@ -1152,8 +1156,10 @@ Public Class f_genetico
 
         Me.pbar1.Value = 0
         ToolStripStatusLabel.Text = "Fine Elaborazione ... "
-        genera = 0
-        Cursor.Current = Cursors.Default
+        Finally
+            genera = 0
+            Cursor.Current = Cursors.Default
+        End Try
     End Sub
 
     Private Sub stopelab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles stopelab.Click
@@ -1203,13 +1209,14 @@ Public Class f_genetico
         genera = -1
         Me.listr.Items.Clear()
         dtora = Now
-        Me.listr.Items.Add("Inizio Elaborazione   [" + Format(dtora, "dddd, mmm d yyyy  hh:mm:ss") + "]")
+        Me.listr.Items.Add("Inizio Elaborazione   [" + Format(dtora, "dddd, MMM d yyyy  hh:mm:ss") + "]")
         Me.listr.Refresh()
 
         dataini = CType(t_ini.Text, Date)
         datafin = CType(t_fin.Text, Date)
         capital1 = Val(t_capitale.Text)
 
+        v_fo = Nothing
         InitTS()
         If v_fo IsNot Nothing AndAlso v_fo(0) <> 0 Then
             capital1 = Val(t_capitale.Text)
@@ -1218,8 +1225,8 @@ Public Class f_genetico
             ggmm1 = Val(t_parres4.Text)
             ggmm2 = Val(t_parres5.Text)
             ' basersi, sogliarsi, baseroc and ggmmroc are only ever set to 0 in this class, so
-            ' this tests that ggmm1 + ggmm2 is nonzero.
-            If basersi + sogliarsi + baseroc + ggmmroc + ggmm1 + ggmm2 <> 0 Then
+            ' this tests that ggmm1 + ggmm2 is nonzero and that neither period is 0.
+            If basersi + sogliarsi + baseroc + ggmmroc + ggmm1 + ggmm2 <> 0 AndAlso ggmm1 <> 0 AndAlso ggmm2 <> 0 Then
                 If ParametriATT.EquityLineCumulative <> 1 Then
                     listr.Items.Add("Operaz.        Data              Rendimento %")
                     listr.Refresh()
@@ -1231,7 +1238,7 @@ Public Class f_genetico
 
                 listr.Items.Add("Simulazione completata")
 
-                listr.Items.Add("Best fitness = " + Trim(Str(population(POPSIZE).fitness)) + "    Best member:  (" + Trim(Str(CInt(population(POPSIZE).gene(0)))) + Str(CInt(population(POPSIZE).gene(1))) + ")")
+                listr.Items.Add("Best fitness = " + t_capitale2.Text + "    Best member:  (" + Trim(Str(ggmm1)) + Str(ggmm2) + ")")
                 listr.Refresh()
                 listr.SelectedIndex = listr.Items.Count - 1
             Else
@@ -1240,7 +1247,7 @@ Public Class f_genetico
             End If
         End If
 
-        Me.listr.Items.Add("Fine elaborazione   [" + Format(Now, "dddd, mmm d yyyy  hh:mm:ss") + "]")
+        Me.listr.Items.Add("Fine elaborazione   [" + Format(Now, "dddd, MMM d yyyy  hh:mm:ss") + "]")
         Me.listr.Refresh()
 
         genera = 0
