@@ -155,6 +155,7 @@ Partial Public Class f_graflin
         Dim frm As New f_opzioni
         ftipoprefer = 5
         frm.ShowDialog()
+        frm.Dispose()
 
         ' Redraws after the dialog closes, whatever result it returned.
         If flagregen = True Then
