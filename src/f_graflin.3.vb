@@ -135,7 +135,7 @@ Partial Public Class f_graflin
 
         gra1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdX).AxisGrid.MajorPen.Style = MSChart20Lib.VtPenStyle.VtPenStyleNull
         gra1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY).AxisGrid.MajorPen.Style = MSChart20Lib.VtPenStyle.VtPenStyleSolid
-        gra1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY2).AxisGrid.MinorPen.Style = MSChart20Lib.VtPenStyle.VtPenStyleSolid
+        gra1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY).AxisGrid.MinorPen.Style = MSChart20Lib.VtPenStyle.VtPenStyleSolid
         gra1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdX).AxisGrid.MajorPen.VtColor.Set(191, 191, 191)
         gra1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY).AxisGrid.MajorPen.VtColor.Set(191, 191, 191)
         gra1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY).AxisGrid.MinorPen.VtColor.Set(191, 191, 191)
