@@ -379,8 +379,8 @@ Partial Public Class f_grafse
         Dim path_file_temp, stringa_wr, titolo As String
         Dim filetemp As String
 
-        ' Any failure, such as an unwritable path or a missing folder, is skipped silently. The
-        ' handler keeps going, and the template list can end up partly rebuilt.
+        ' A template that cannot be written is reported below. Any other failure is skipped
+        ' silently: the handler keeps going, and the template list can end up partly rebuilt.
         On Error Resume Next
 
         Salva.Title = "Salva l'Aspetto attuale del Grafico su File Modello ..."
@@ -398,11 +398,12 @@ Partial Public Class f_grafse
             path_file_temp = Salva.FileName
 
 
-            If My.Computer.FileSystem.FileExists(path_file_temp) Then
-                ' WriteAllText below appends, so the old file must be deleted first. Without this,
-                ' the new settings would be added after the old ones. The overwrite prompt has
-                ' already asked the user to confirm.
-                Kill(path_file_temp)
+            If My.Computer.FileSystem.FileExists(path_file_temp & ".tmp") Then
+                ' WriteAllText below appends to a temporary file, so any leftover copy must be
+                ' deleted first. Without this, the new settings would be added after the old ones.
+                ' The existing template is replaced only after the new one is fully written. The
+                ' overwrite prompt has already asked the user to confirm.
+                Kill(path_file_temp & ".tmp")
             End If
 
             ' The template is one value per line, and a value's position is its only identity. The
@@ -490,9 +491,16 @@ Partial Public Class f_grafse
             stringa_wr = stringa_wr & CInt(GraficoAvanzato.PivotPlot) & ControlChars.NewLine
 
 
-            ' The final argument appends, but the file was deleted above, so this call creates it
-            ' fresh with just these lines.
-            My.Computer.FileSystem.WriteAllText(path_file_temp, stringa_wr, True)
+            ' The final argument appends, but the temporary file was deleted above, so this call
+            ' creates it fresh with just these lines. It then replaces the template.
+            Err.Clear()
+            My.Computer.FileSystem.WriteAllText(path_file_temp & ".tmp", stringa_wr, True)
+            If Err.Number = 0 Then My.Computer.FileSystem.MoveFile(path_file_temp & ".tmp", path_file_temp, True)
+            If Err.Number <> 0 Then
+                MsgBox("Impossibile salvare il File Modello: " & Err.Description, MsgBoxStyle.Exclamation, PGLABEL)
+                Kill(path_file_temp & ".tmp")
+                Exit Sub
+            End If
 
             ' combo4 is rebuilt from the folder so the template just saved appears in the list.
             flagregen = False
