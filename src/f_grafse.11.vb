@@ -138,6 +138,7 @@ Partial Public Class f_grafse
             If Not objReader.EndOfStream Then GraficoAvanzato.PTLDownColore = objReader.ReadLine()  'PTL Down Colore
 
             If Not objReader.EndOfStream Then GraficoAvanzato.PivotPlot = CBool(CInt(objReader.ReadLine()))  'Pivot
+            objReader.Close()
 
             ' Pivot colours are not stored in the file; they always follow the three
             ' moving-average colours just loaded.
