@@ -159,6 +159,10 @@ Partial Public Class f_grafse
 
             dbSet1 = New DataSet
             dbAdapter1.Fill(dbSet1)
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical, PGLABEL)
+                Exit Sub
+            End If
 
             n = 0
             If dbSet1.Tables(0).Rows.Count > 0 Then n = dbSet1.Tables(0).Rows(0).Item(0)
@@ -181,6 +185,10 @@ Partial Public Class f_grafse
                 .CommandText = cmdsql
                 .ExecuteNonQuery()
             End With
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical, PGLABEL)
+                Exit Sub
+            End If
 
             dbSelectCommand1 = Nothing
 
@@ -262,7 +270,7 @@ Partial Public Class f_grafse
         dragtip = 27
 
         ' Attiva il tooltip
-        Dim infoMsg As New ToolTip
+        Dim infoMsg As ToolTip = NuovoToolTipArea()
         ' The balloon closes after 1000 ms.
         infoMsg.AutoPopDelay = 1000
         infoMsg.ToolTipTitle = "Nuova Operazione di Acquisto/Vendita:"
@@ -365,7 +373,9 @@ Partial Public Class f_grafse
             ElseIf ImageSaveDlg.FilterIndex = 3 Then
                 bmp.Save(myfile, System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
+            bmp.Dispose()
         End If
+        ImageSaveDlg.Dispose()
     End Sub
 
     Private Sub ExportButton_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExportButton.ButtonClick

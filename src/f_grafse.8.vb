@@ -129,7 +129,7 @@ Partial Public Class f_grafse
 		yprec = 20000
 		origyfib = 20000
 		
-		Dim timer1 As New ToolTip
+		Dim timer1 As ToolTip = NuovoToolTipArea()
 		
 		timer1.AutoPopDelay = 2000
 		

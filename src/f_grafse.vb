@@ -1193,4 +1193,16 @@ Partial Public Class f_grafse
         e.HasMorePages = False
     End Sub
 
+    Private ToolTipAreaGrafico As ToolTip
+
+    ''' <summary>
+    ''' Disposes the chart area's previous tooltip, if any, and returns a new one, so the tools'
+    ''' balloons do not pile up on area.
+    ''' </summary>
+    Private Function NuovoToolTipArea() As ToolTip
+        If ToolTipAreaGrafico IsNot Nothing Then ToolTipAreaGrafico.Dispose()
+        ToolTipAreaGrafico = New ToolTip
+        Return ToolTipAreaGrafico
+    End Function
+
 End Class
