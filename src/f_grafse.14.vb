@@ -148,7 +148,11 @@ Partial Public Class f_grafse
                     myexportstring = myexportstring & mydata & "," & Trim(Str(VettDatiGiorno(duevalori).Chiusura)) & "," & Trim(Str(myvect(1))) & "," & Trim(Str(myvect(2))) & "," & Trim(Str(myvect(3))) & "," & Trim(Str(myvect(4))) & "," & Trim(Str(myvect(5))) & "," & Trim(Str(VettDatiGiorno(duevalori).Apertura)) & "," & Trim(Str(VettDatiGiorno(duevalori).Minimo)) & "," & Trim(Str(VettDatiGiorno(duevalori).Massimo)) & "," & Trim(Str(VettDatiGiorno(duevalori).Volume)) & vbNewLine
                 End If
             Next
+            Err.Clear()
             My.Computer.FileSystem.WriteAllText(myfile, myexportstring, True)
+            If Err.Number <> 0 Then
+                MsgBox("Impossibile salvare il file " & myfile & ": " & Err.Description, MsgBoxStyle.Critical, PGLABEL)
+            End If
         End If
     End Sub
 
@@ -221,7 +225,7 @@ Partial Public Class f_grafse
         dragtip = 21
         ' A new balloon tooltip is made on each call and disappears after 1000 ms. It is attached
         ' only when the GraficoToolTip preference is on.
-        Dim menubox As New ToolTip
+        Dim menubox As ToolTip = NuovoToolTipArea()
         menubox.AutoPopDelay = 1000
         menubox.ToolTipTitle = "Sposta un SL o TP:"
         menubox.IsBalloon = True
@@ -254,7 +258,7 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 22
-        Dim menubox As New ToolTip
+        Dim menubox As ToolTip = NuovoToolTipArea()
         menubox.AutoPopDelay = 1000
         menubox.ToolTipTitle = "Attiva o disattiva un SL o TP:"
         menubox.IsBalloon = True
@@ -285,7 +289,7 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 20
-        Dim menubox As New ToolTip
+        Dim menubox As ToolTip = NuovoToolTipArea()
         menubox.AutoPopDelay = 1000
         menubox.ToolTipTitle = "Inserimento di un nuovo SL o TP:"
         menubox.IsBalloon = True
@@ -316,7 +320,7 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 23
-        Dim menubox As New ToolTip
+        Dim menubox As ToolTip = NuovoToolTipArea()
         menubox.AutoPopDelay = 1000
         menubox.ToolTipTitle = "Elimina un SL o TP:"
         menubox.IsBalloon = True
@@ -332,7 +336,7 @@ Partial Public Class f_grafse
         On Error Resume Next
 
         dragtip = 24
-        Dim menubox As New ToolTip
+        Dim menubox As ToolTip = NuovoToolTipArea()
         menubox.AutoPopDelay = 1000
         menubox.ToolTipTitle = "Seleziona una finestra temporale da ingrandire:"
         menubox.IsBalloon = True
@@ -358,7 +362,7 @@ Partial Public Class f_grafse
             Exit Sub
         End If
         dragtip = 1
-        Dim menubox As New ToolTip
+        Dim menubox As ToolTip = NuovoToolTipArea()
         menubox.AutoPopDelay = 1000
         menubox.ToolTipTitle = "Inserimento di una Trendline Semplice:"
         menubox.IsBalloon = True
@@ -440,7 +444,7 @@ Partial Public Class f_grafse
             End If
         End If
         dragtip = 15
-        Dim menubox As New ToolTip
+        Dim menubox As ToolTip = NuovoToolTipArea()
         menubox.AutoPopDelay = 1000
         menubox.ToolTipTitle = "Elimina una Entità:"
         menubox.IsBalloon = True
