@@ -76,7 +76,7 @@ Partial Public Class f_grafse
 
         ' A new ToolTip is attached to the area on every click. AutoPopDelay 1000 hides the
         ' balloon after one second.
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline a sbalzo:"
         AA.IsBalloon = True
@@ -105,7 +105,7 @@ Partial Public Class f_grafse
 
         dragtip = 7
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline a doppio sbalzo:"
         AA.IsBalloon = True
@@ -133,7 +133,7 @@ Partial Public Class f_grafse
 
         dragtip = 16
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline a doppio sbalzo:"
         AA.IsBalloon = True
@@ -161,7 +161,7 @@ Partial Public Class f_grafse
 
         dragtip = 4
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline Orizzontale:"
         AA.IsBalloon = True
@@ -190,7 +190,7 @@ Partial Public Class f_grafse
 
         dragtip = 8
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline Orizzontale estesa all'infinito:"
         AA.IsBalloon = True
@@ -219,7 +219,7 @@ Partial Public Class f_grafse
 
         dragtip = 5
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline Verticale:"
         AA.IsBalloon = True
@@ -246,7 +246,7 @@ Partial Public Class f_grafse
 
         dragtip = 9
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline Verticale estesa all'infinito:"
         AA.IsBalloon = True
@@ -275,7 +275,7 @@ Partial Public Class f_grafse
 
         dragtip = 12
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci due Trendline Parallele:"
         AA.IsBalloon = True
@@ -322,7 +322,7 @@ Partial Public Class f_grafse
 
         dragtip = 10
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci Rettangolo:"
         AA.IsBalloon = True
@@ -350,7 +350,7 @@ Partial Public Class f_grafse
 
         dragtip = 11
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci Cerchio:"
         AA.IsBalloon = True
@@ -378,7 +378,7 @@ Partial Public Class f_grafse
 
         dragtip = 13
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci Punto di Prezzo:"
         AA.IsBalloon = True
@@ -412,7 +412,7 @@ Partial Public Class f_grafse
         ' empty.
         dragtip = 6
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci Testo:"
         AA.IsBalloon = True
@@ -458,7 +458,7 @@ Partial Public Class f_grafse
         dragtip = 25
 
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci Linee di Fibonacci:"
         AA.IsBalloon = True
@@ -489,7 +489,7 @@ Partial Public Class f_grafse
 
         dragtip = 26
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci Fan di Fibonacci:"
         AA.IsBalloon = True
@@ -532,7 +532,7 @@ Partial Public Class f_grafse
         ' dragtip 18 is also set by SelectPTL_Click.
         dragtip = 18
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Seleziona una Trendline per Allarme di Perforazione:"
         AA.IsBalloon = True
@@ -567,7 +567,7 @@ Partial Public Class f_grafse
         ' entity's first point.
         dragtip = 17
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Modifica l'estensione o la posizione di una Entità:"
         AA.IsBalloon = True
@@ -601,7 +601,7 @@ Partial Public Class f_grafse
         ' dragtip 19 applies the current drawing settings to the entity clicked.
         dragtip = 19
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Modifica l'aspetto di una Entità secondo le impostazioni correnti:"
         AA.IsBalloon = True
@@ -633,7 +633,7 @@ Partial Public Class f_grafse
         ' line.
         dragtip = 28
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Inserisci una Trendline Parallela ad un'altra:"
         AA.IsBalloon = True
@@ -740,7 +740,7 @@ Partial Public Class f_grafse
         ' unchanged.
         dragtip = 18
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Seleziona una Trendline per Allarme di Perforazione:"
         AA.IsBalloon = True
@@ -771,7 +771,7 @@ Partial Public Class f_grafse
         ' the database directly.
         dragtip = 15
 
-        Dim AA As New ToolTip
+        Dim AA As ToolTip = NuovoToolTipArea()
         AA.AutoPopDelay = 1000
         AA.ToolTipTitle = "Elimina una Entità:"
         AA.IsBalloon = True
