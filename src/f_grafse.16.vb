@@ -196,7 +196,7 @@ Partial Public Class f_grafse
         If myf.ShowDialog(Me) = DialogResult.OK Then
             filetoread = myf.FileName
             fileportdema = filetoread
-            Dim fpDema As StreamReader = My.Computer.FileSystem.OpenTextFileReader(filetoread)
+            Using fpDema As StreamReader = My.Computer.FileSystem.OpenTextFileReader(filetoread)
             Do While Not fpDema.EndOfStream
                 RigaLetta = fpDema.ReadLine
 
@@ -243,6 +243,7 @@ Partial Public Class f_grafse
                     VettOpeDEMA(NumOpeDEMA - 1) = 2
                 End If
             Loop
+            End Using
 
         Else
             fileportdema = ""
