@@ -118,12 +118,12 @@ Partial Public Class f_grafse
         adoDR = Nothing
         adoComm = Nothing
         indcasotemp = 1
-        ' The date is reformatted and converted back to drop the time of day, so only the calendar
-        ' date is compared. If no row reaches dtini the start stays at 1.
+        ' The time of day is dropped with .Date, so only the calendar date is compared. If no row
+        ' reaches dtini the start stays at 1.
         For i = 1 To numdati
             'controllo se la data del valore è maggiore o al massimo uguale alla
             'data iniziale dell'auto-rescaling
-            If CDate(Format(MMS2Mom.MSDati2(i).Data, "dd/MM/yyyy")) >= CDate(Format(dtini, "dd/MM/yyyy")) Then
+            If CDate(MMS2Mom.MSDati2(i).Data).Date >= CDate(dtini).Date Then
                 indcasotemp = i
                 Exit For
             End If
@@ -131,7 +131,7 @@ Partial Public Class f_grafse
         ' This holds the first row on or after dtfin. If none reaches it, the last row is used.
         indtemp = numdati
         For i = 1 To numdati
-            If CDate(Format(MMS2Mom.MSDati2(i).Data, "dd/MM/yyyy")) >= CDate(Format(dtfin, "dd/MM/yyyy")) Then
+            If CDate(MMS2Mom.MSDati2(i).Data).Date >= CDate(dtfin).Date Then
                 indtemp = i
                 Exit For
             End If
@@ -144,14 +144,14 @@ Partial Public Class f_grafse
         For i = 1 To numdati
             'controllo se la data del valore è maggiore o al massimo uguale alla
             'data iniziale dell'auto-rescaling
-            If CDate(Format(MMS2Mom.MSDati2(i).Data, "dd/MM/yyyy")) >= CDate(Format(dtini2, "dd/MM/yyyy")) Then
+            If CDate(MMS2Mom.MSDati2(i).Data).Date >= CDate(dtini2).Date Then
                 indcasotemp = i
                 Exit For
             End If
         Next i
         indtemp = numdati
         For i = 1 To numdati
-            If CDate(Format(MMS2Mom.MSDati2(i).Data, "dd/MM/yyyy")) >= CDate(Format(dtfin, "dd/MM/yyyy")) Then
+            If CDate(MMS2Mom.MSDati2(i).Data).Date >= CDate(dtfin).Date Then
                 indtemp = i
                 Exit For
             End If
@@ -404,7 +404,7 @@ Partial Public Class f_grafse
     End Sub
 
     Private Sub ColorVerde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorVerde.Click
-        ColorButton.ForeColor = Color.FromArgb(0, 0, 255, 0)
+        ColorButton.ForeColor = Color.FromArgb(255, 0, 255, 0)
     End Sub
 
     Private Sub ColorViola_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorViola.Click
