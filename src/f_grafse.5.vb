@@ -10,7 +10,7 @@ Partial Public Class f_grafse
     ''' Stored Y values are flipped with yarea - e.Y so they grow upward from the bottom of area.
     ''' </summary>
     Private Sub area_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles area.MouseUp
-        Dim tooltipArea As New ToolTip()
+        Dim tooltipArea As ToolTip
         Dim pti As Point
         Dim ptf As Point
         Dim stmp As String
@@ -31,6 +31,7 @@ Partial Public Class f_grafse
         End If
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
+            tooltipArea = NuovoToolTipArea()
             tooltipArea.AutoPopDelay = 2000
             tooltipArea.ToolTipTitle = ""
             ' A fresh ToolTip is made on each release, and its text on area is cleared before any
@@ -92,7 +93,7 @@ Partial Public Class f_grafse
                     linep1x = e.X
                     linep1y = e.Y
                     tooltipArea.AutoPopDelay = 1000
-                    TrendButton.ToolTipText = "Inserisci una Trendline Orizzontale:"
+                    tooltipArea.ToolTipTitle = "Inserisci una Trendline Orizzontale:"
                     tooltipArea.IsBalloon = True
                     If MMain.PreferenzeGenerali.GraficoToolTip Then
                         tooltipArea.SetToolTip(area, "Cliccare il secondo punto della Linea Orizzontale (Proiezione)")
@@ -688,6 +689,7 @@ Partial Public Class f_grafse
                             rntitolo = myrntitolo
                             Dim datableform As New f_acquisto()
                             datableform.ShowDialog()
+                            datableform.Dispose()
                         End If
                     End If
                 Else
