@@ -92,7 +92,7 @@ Partial Public Class f_grafse
 		da.Fill(ds)
 		If ds.Tables(0).Rows.Count > 0 Then
 			For idat = 0 To ds.Tables(0).Rows.Count - 1
-				If dati1bis = ds.Tables(0).Rows(idat).Item(2) Then
+				If IsDate(dati1bis) AndAlso dati1bis = ds.Tables(0).Rows(idat).Item(2) Then
 					' An element is hit when its first point has the clicked date and its value
 					' lies within 1% of the shown price range. With minass 10 and maxass 110 the
 					' tolerance is 1.
@@ -176,7 +176,7 @@ Partial Public Class f_grafse
 		da.Fill(ds)
 		If ds.Tables(0).Rows.Count > 0 Then
 			For idat = 0 To ds.Tables(0).Rows.Count - 1
-				If dati1bis = ds.Tables(0).Rows(idat).Item(2) Then
+				If IsDate(dati1bis) AndAlso dati1bis = ds.Tables(0).Rows(idat).Item(2) Then
 					If Math.Abs(p1y - ds.Tables(0).Rows(idat).Item(3)) < ((maxass - minass) / 100) Then
 						rnoggler = ds.Tables(0).Rows(idat).Item(12)
 						' Here the type column Tipo is read, not Testo as in SetTrendline.
@@ -416,7 +416,7 @@ Partial Public Class f_grafse
 		da.Fill(ds)
 		If ds.Tables(0).Rows.Count > 0 Then
 			For idat = 0 To ds.Tables(0).Rows.Count - 1
-				If dati1bis = ds.Tables(0).Rows(idat).Item(2) Then
+				If IsDate(dati1bis) AndAlso dati1bis = ds.Tables(0).Rows(idat).Item(2) Then
 					If Math.Abs(p1y - ds.Tables(0).Rows(idat).Item(3)) < ((maxass - minass) / 100) Then
 						rnoggler = ds.Tables(0).Rows(idat).Item(12)
 						Exit For
