@@ -59,7 +59,6 @@ Partial Public Class f_grafse
             Next
 
             indpr = VettDatiGiorno(ik).Indicatore
-            mmipr = VettDatiGiorno(ik).IndicatoreMM
             minind = 0
             maxind = 100
             ' RSI has a fixed 0 to 100 scale, so no range scan is done for it.
@@ -87,6 +86,7 @@ Partial Public Class f_grafse
                 End If
 
             Next
+            mmipr = VettDatiGiorno(ik).IndicatoreMM
 
             If ParametriATT.AttivazioneTSSec = True And GraficoAvanzato.TSSecondarioPlot <> 0 Then
 
@@ -479,11 +479,11 @@ Partial Public Class f_grafse
 
                     If tot - lim <> 0 Then
                         ' With a high of 120, a low of 100 and a close of 115, the raw value is
-                        ' 75. A flat window copies the previous day's Indicatore instead of
+                        ' 75. A flat window copies the previous day's raw value instead of
                         ' dividing by zero.
                         VettDatiGiorno(t).MediaM1 = 100 * (VettDatiGiorno(t).Chiusura - lim) / (tot - lim)
                     Else
-                        VettDatiGiorno(t).MediaM1 = VettDatiGiorno(t - 1).Indicatore
+                        VettDatiGiorno(t).MediaM1 = VettDatiGiorno(t - 1).MediaM1
                     End If
 
                 Else
@@ -512,7 +512,6 @@ Partial Public Class f_grafse
             Next
 
             indpr = VettDatiGiorno(ik).Indicatore
-            mmipr = VettDatiGiorno(ik).IndicatoreMM
 
             ' The stochastic has a fixed 0 to 100 scale, like RSI.
             minind = 0
@@ -537,6 +536,7 @@ Partial Public Class f_grafse
                 End If
 
             Next
+            mmipr = VettDatiGiorno(ik).IndicatoreMM
 
             If ParametriATT.AttivazioneTSSec = True And GraficoAvanzato.TSSecondarioPlot <> 0 Then
 
@@ -855,6 +855,7 @@ Partial Public Class f_grafse
                     ' 30 and 10 give 50. A zero sum, or a warm-up day, copies day 1's Indicatore.
                     VettDatiGiorno(t).Indicatore = Math.Abs(lim - tot) / (lim + tot) * 100
                 Else
+                    If t = 1 Then VettDatiGiorno(1).Indicatore = 0
                     VettDatiGiorno(t).Indicatore = VettDatiGiorno(1).Indicatore
 
                 End If
