@@ -87,7 +87,7 @@ Partial Public Class f_grafse
 
         ' Only the single-point types TEXT, LORT, LVET and LABQ are exempt from this test. For the
         ' other types, resetting data1 to the sentinel stops the insert below.
-        If Not tipoent = "TEXT" And Not tipoent = "LORT" And Not tipoent = "LVET" And Not tipoent = "LABQ" And (data2 = Nothing) Then
+        If Not tipoent = "TEXT" And Not tipoent = "LORT" And Not tipoent = "LVET" And Not tipoent = "LABQ" And (data2 = #1/1/1800#) Then
             data1 = #1/1/1800#
         End If
 
