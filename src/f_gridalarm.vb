@@ -99,7 +99,7 @@ Public Class f_gridalarm
 
         ' Column 0 is the designer's Grafico image column and the query columns follow it, so
         ' index 5 is Ora. Changing the SELECT order or count shifts every index here.
-        DataGridView1.Columns(5).DefaultCellStyle.Format = "hh:mm:ss"
+        DataGridView1.Columns(5).DefaultCellStyle.Format = "HH:mm:ss"
 
         DataGridView1.Columns(0).Width = 30
         DataGridView1.Columns(1).Width = 200
@@ -158,7 +158,7 @@ Public Class f_gridalarm
 
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        If (DataGridView1.Rows.Count > 0) Then
+        If (DataGridView1.Rows.Count > 0) AndAlso (e.RowIndex >= 0) AndAlso Not DataGridView1.Rows(e.RowIndex).IsNewRow Then
             ' Same as the icon click, but a double click on any cell opens the chart.
             rntitolo = CLng(DataGridView1(9, DataGridView1.CurrentCell.RowIndex).Value)
             ascan = 2
