@@ -180,8 +180,13 @@ Public Class f_gridtitoli
             Dim myrows() As DataRow = DataGridView1.DataSource.Select("RN = " & Trim(Str(rntitolo)))
             If myrows.Length > 0 Then
                 DataGridView1.ClearSelection()
-                DataGridView1.Rows(DataGridView1.DataSource.Rows.IndexOf(myrows(0))).Selected = True
-                DataGridView1.CurrentCell = DataGridView1(0, DataGridView1.DataSource.Rows.IndexOf(myrows(0)))
+                Dim riga As Integer = 0
+                For Each r As DataGridViewRow In DataGridView1.Rows
+                    Dim drv As DataRowView = TryCast(r.DataBoundItem, DataRowView)
+                    If drv IsNot Nothing AndAlso drv.Row Is myrows(0) Then riga = r.Index
+                Next
+                DataGridView1.Rows(riga).Selected = True
+                DataGridView1.CurrentCell = DataGridView1(0, riga)
             Else
                 DataGridView1.ClearSelection()
                 DataGridView1.Rows(0).Selected = True
