@@ -108,6 +108,7 @@ Public Class f_modificaliste
             ' The file is deleted and then rebuilt by appending one row per item.
             If My.Computer.FileSystem.FileExists(path_db & "Liste Titoli Yahoo\" & strlistacorr & ".lis") Then
                 Kill(path_db & "Liste Titoli Yahoo\" & strlistacorr & ".lis")
+                If listtit.Items.Count = 0 Then My.Computer.FileSystem.WriteAllText(path_db & "Liste Titoli Yahoo\" & strlistacorr & ".lis", " ", False)
 
                 For i = 0 To listtit.Items.Count - 1
                     ' This reverses the item layout. Column 25 onward, trimmed, is the ticker and
@@ -362,7 +363,7 @@ Public Class f_modificaliste
                             End If
                         End If
                         fine = True
-                        i = 0
+                        i = -1
                     Else : fine = False
                     End If
                 Next i
@@ -408,6 +409,8 @@ Public Class f_modificaliste
                 listtit.Items.Remove(listtit.SelectedItems.Item(0))
                 listtit.Items.Add(streditticker)
                 flagmodifica = -1
+            Else
+                listtit.SetSelected(listtit.SelectedIndices.Item(0), False)
             End If
         Next i
 
