@@ -450,7 +450,7 @@ Partial Public Class f_opzioni
     End Sub
 
     Private Sub r_importrecenti_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles r_importrecenti.CheckedChanged
-        g_datirecenti.Enabled = True
+        g_datirecenti.Enabled = r_importrecenti.Checked
     End Sub
 
 #End Region
