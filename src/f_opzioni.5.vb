@@ -183,6 +183,7 @@ Partial Public Class f_opzioni
             ' no matching securities.
             listtitbarra.Items.Clear()
             filein = My.Computer.FileSystem.OpenTextFileReader(nomefilein)
+            Try
             ' legge
             While Not (filein.EndOfStream)
                 Try
@@ -215,9 +216,13 @@ Partial Public Class f_opzioni
                     comando = Nothing
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                     MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
+                Catch ex As InvalidCastException
+                    ' A line that is not a number is skipped.
                 End Try
             End While
-            filein.Close()
+            Finally
+                filein.Close()
+            End Try
         End If
     End Sub
 
@@ -230,7 +235,7 @@ Partial Public Class f_opzioni
             ' longer points at it. The first item cannot move up.
             i = listtitbarra.SelectedIndex
             If i > 0 Then
-                listtitbarra.Items.Remove(titolo)
+                listtitbarra.Items.RemoveAt(i)
                 listtitbarra.Items.Insert(i - 1, titolo)
                 ' Reselects the moved item so repeated clicks keep moving the same security.
                 listtitbarra.SelectedIndex = i - 1
@@ -246,7 +251,7 @@ Partial Public Class f_opzioni
             i = listtitbarra.SelectedIndex
             ' The last item cannot move down; the index is kept for the same reason as in muovisu.
             If i < (listtitbarra.Items.Count - 1) Then
-                listtitbarra.Items.Remove(titolo)
+                listtitbarra.Items.RemoveAt(i)
                 listtitbarra.Items.Insert(i + 1, titolo)
                 listtitbarra.SelectedIndex = i + 1
             End If
