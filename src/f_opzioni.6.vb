@@ -192,6 +192,7 @@ Partial Public Class f_opzioni
         ' until it is closed.
         Dim f1 As New f_impint
         f1.ShowDialog()
+        f1.Dispose()
     End Sub
 #End Region
 
