@@ -174,6 +174,13 @@ Public Class f_portafogli
         l_analisip.Text = ""
     End Sub
     Private Sub SaveCampi()
+        ' A new name already held by another portfolio is not accepted, and the old name is kept.
+        If locportcurrent <> Trim$(t_nome.Text) Then
+            If LeggiTabella(DBConnessione2, "SELECT RN FROM Portafogli WHERE Nome=? AND RN<>?", ClearPercent(CheckBlankSQL(Trim$(t_nome.Text))), rnporttmp).Rows.Count > 0 Then
+                MsgBox("Portafoglio " & UCase$(Trim$(t_nome.Text)) & " già presente !!!", MsgBoxStyle.Critical, PGLABEL)
+                t_nome.Text = locportcurrent
+            End If
+        End If
         ' The WHERE clause matches the old name held in locportcurrent, so a name edited in t_nome
         ' is renamed in place.
         cmdsql = "UPDATE Portafogli SET " &
@@ -246,7 +253,7 @@ Public Class f_portafogli
             ' none remain, the fields are cleared and the tab and buttons are disabled.
             locportcurrent = ""
             Call LoadLPortafogli()
-            listaport.SelectedItem = 0
+            listaport.Text = locportcurrent
             Call LoadTDati()
             l_prop.Text = locportcurrent
             okrefresh = -1
@@ -731,9 +738,9 @@ tro:
             l_analisip.Text = "STATICO"
         ElseIf spp >= 78.1666 And spp < 156.3332 Then
             l_analisip.Text = "PRUDENTE"
-        ElseIf spp >= 156.3332 And spp < 223.4998 Then
+        ElseIf spp >= 156.3332 And spp < 234.4998 Then
             l_analisip.Text = "EQUILIBRATO"
-        ElseIf spp >= 223.4998 And spp < 312.6664 Then
+        ElseIf spp >= 234.4998 And spp < 312.6664 Then
             l_analisip.Text = "DINAMICO"
         ElseIf spp >= 312.6664 And spp < 390.833 Then
             l_analisip.Text = "AGGRESSIVO"
@@ -965,9 +972,9 @@ salta:
             l_analisi.Text = "STATICO"
         ElseIf pcv >= 78.1666 And pcv < 156.3332 Then
             l_analisi.Text = "PRUDENTE"
-        ElseIf pcv >= 156.3332 And pcv < 223.4998 Then
+        ElseIf pcv >= 156.3332 And pcv < 234.4998 Then
             l_analisi.Text = "EQUILIBRATO"
-        ElseIf pcv >= 223.4998 And pcv < 312.6664 Then
+        ElseIf pcv >= 234.4998 And pcv < 312.6664 Then
             l_analisi.Text = "DINAMICO"
         ElseIf pcv >= 312.6664 And pcv < 390.833 Then
             l_analisi.Text = "AGGRESSIVO"
