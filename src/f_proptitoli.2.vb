@@ -311,11 +311,12 @@ Partial Public Class f_proptitoli
 
         barra = "Aggiornamento dei Titoli in corso ..."
         ' This must stay paired with CursorOn further down. Any new Exit Sub added between the two
-        ' has to call CursorOn first, or the busy state is never cleared.
+        ' has to stay inside the Try block, or the busy state is never cleared.
         CursorOff(barra)
         ' Cursor.Current only holds while this handler keeps the UI thread busy. It is set after
         ' CursorOff and reset to Default before CursorOn.
         Cursor.Current = Cursors.WaitCursor
+        Try
 
         ' With the basket option set, only the securities of the basket named in c_paniere are
         ' updated. Otherwise the other branch updates all of them.
@@ -372,9 +373,11 @@ Partial Public Class f_proptitoli
             ValBarraAvanzamento(50)
         End If
 
+        Finally
         Cursor.Current = Cursors.Default
 
         CursorOn()
+        End Try
         ' fscegli is reset only after the update has run. The cancel path at the confirmation
         ' skips this line.
         fscegli = 0
