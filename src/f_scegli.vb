@@ -425,7 +425,7 @@ Public Class f_scegli
         ' Rows arrive ordered by Paniere, so a new folder starts whenever the trimmed Paniere
         ' changes, compared without regard to case. Rows that follow are added to the latest
         ' folder, nc - 1.
-        If UCase(sfolder) <> UCase(Trim(ss1)) Then
+        If nc = 0 Or UCase(sfolder) <> UCase(Trim(ss1)) Then
           tree.Nodes(2).Nodes(nindex).Nodes.Add("m" & Trim(Str(nindex)) & Trim(Str(nc)), ss1, 4)
           If nfield = 1 Then
             tree.Nodes(2).Nodes(nindex).Nodes(nc).Nodes.Add("m" & Trim(Str(nindex)) & Trim(Str(nc)) & Trim(Str(DBRiga.Item("RN"))), ss2, 8)
@@ -506,7 +506,7 @@ Public Class f_scegli
 
         ' This uses the same Paniere grouping one level deeper, under FONDI, Elenco Categorie
         ' (nindex1 2, nindex2 1).
-        If UCase(sfolder) <> UCase(Trim(ss1)) Then
+        If nc = 0 Or UCase(sfolder) <> UCase(Trim(ss1)) Then
           tree.Nodes(2).Nodes(nindex1).Nodes(nindex2).Nodes.Add("m" & Trim(Str(nindex1)) & Trim(Str(nindex2)) & Trim(Str(nc)), ss1, 4)
           If nfield = 1 Then
             tree.Nodes(2).Nodes(nindex1).Nodes(nindex2).Nodes(nc).Nodes.Add("m" & Trim(Str(nindex1)) & Trim(Str(nindex2)) & Trim(Str(nc)) & Trim(Str(DBRiga.Item("RN"))), ss2, 8)
@@ -646,7 +646,7 @@ Public Class f_scegli
 
         ' This is the same Paniere grouping, under root 3, for rows with TipoMetastock non-zero.
         ' Here nflag is the child index within the folder, not an image index.
-        If UCase(sfolder) <> UCase(Trim(ss1)) Then
+        If nc = 0 Or UCase(sfolder) <> UCase(Trim(ss1)) Then
           tree.Nodes(3).Nodes.Add("s" & Trim(Str(nc)), ss1, 4)
           tree.Nodes(3).Nodes(nc).Nodes.Add("s" & Trim(Str(nc)) & Trim(Str(DBRiga.Item("RN"))), ss2, 8)
 
