@@ -324,6 +324,18 @@ Public Class f_segf
                 ReDim v_mm3(rnvalori)
                 ReDim v_sts(rnvalori)
 
+                ' Signal icons (columns 1-6) and flags (28-33) are reset before this row is
+                ' recomputed.
+                For I = 1 To 6
+                    bmc = DataGridView1.Rows(kk).Cells(I)
+                    If TypeOf bmc.Value Is Bitmap Then
+                        bmp = DirectCast(bmc.Value, Bitmap)
+                        bmc.Value = Nothing
+                        bmp.Dispose()
+                    End If
+                    DataGridView1(27 + I, kk).Value = "0"
+                Next
+
                 I = 1
 
                 For Each R In DBResult.Tables(0).Rows
@@ -792,7 +804,7 @@ Public Class f_segf
                         If vmax - vmin <> 0 Then
                             v_mm1(I) = 100 * (v_chiu(I) - vmin) / (vmax - vmin)
                         Else
-                            v_mm1(I) = v_ind(I - 1)
+                            v_mm1(I) = v_mm1(I - 1)
                         End If
                     Else
                         v_mm1(I) = 50
@@ -1096,7 +1108,8 @@ Public Class f_segf
                 p_tickerflg = DataGridView1(8, I).Value
                 p_grafico = DataGridView1(9, I).Value
                 p_titolo = DataGridView1(10, I).Value
-                p_prezzo = Format(CDate(DataGridView1(11, I).Value), "dd/MM")
+                p_prezzo = ""
+                If IsDate(DataGridView1(11, I).Value) Then p_prezzo = Format(CDate(DataGridView1(11, I).Value), "dd/MM")
                 p_indice5 = DataGridView1(23, I).Value
                 p_indice4 = DataGridView1(24, I).Value
                 p_indice3 = DataGridView1(25, I).Value
