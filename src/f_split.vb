@@ -15,9 +15,9 @@ Public Class f_split
 
     Private Sub eseguicancellazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles eseguicancellazione.Click
 
-        ' A failing statement is skipped and execution continues, so the cursor is always restored
-        ' at the end.
-        On Error Resume Next
+        ' A failing statement stops the elaboration and jumps to the handler at the end, which
+        ' restores the cursor and reports the error.
+        On Error GoTo ErroreDB
 
         Dim sqlperiodo As String = ""
 
@@ -38,6 +38,11 @@ Public Class f_split
         'Dichiarazione delle variabili non fisse della SELECT SQL
         Dim par1 As OleDbParameter
         Dim par2 As OleDbParameter
+
+        If r_split.Checked = True And Val(t_valore.Text) = 0 Then
+            MsgBox("Inserire un valore diverso da zero.", MsgBoxStyle.Critical, PGLABEL)
+            Exit Sub
+        End If
 
         xrisposta = SeiSicuroNo("Vuoi veramente proseguire l'elaborazione con le opzioni selezionate ?")
         ' Answering No leaves before any data is read or changed.
@@ -285,6 +290,12 @@ Public Class f_split
 
         Cursor.Current = Cursors.Default
         CursorOn()
+        Exit Sub
+
+ErroreDB:
+        Cursor.Current = Cursors.Default
+        CursorOn()
+        MsgBox("Errore durante l'elaborazione: " & Err.Description, MsgBoxStyle.Critical, PGLABEL)
 
     End Sub
 
