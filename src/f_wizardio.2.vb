@@ -448,6 +448,7 @@ Partial Public Class f_wizardio
 
             nomefile = finestra.FileName
             Dim test_tx As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(nomefile)
+            Try
 
             ' Every field checks EndOfStream first, so a short template fills the leading fields
             ' and leaves the rest as they were. An empty file changes nothing.
@@ -560,8 +561,10 @@ Partial Public Class f_wizardio
                     ch_tickname.Checked = False
                 End If
             End If
-            ' The reader is closed only after every field has been read.
-            test_tx.Close()
+            ' The reader is closed after every field has been read, or when reading stops early.
+            Finally
+                test_tx.Close()
+            End Try
 
         End If
     End Sub
@@ -650,10 +653,9 @@ Partial Public Class f_wizardio
             Else
                 l_head.Text &= " " & c_delimit.Text
             End If
-            ' The last column follows the same rule, but a blank last column adds no trailing
-            ' delimiter.
+            ' The last column adds no trailing delimiter, whether it is mapped or blank.
             If combo10.Text <> " " Then
-                l_head.Text &= header(combo10.SelectedIndex) & c_delimit.Text & " "
+                l_head.Text &= header(combo10.SelectedIndex)
             Else
                 l_head.Text &= " "
             End If
