@@ -417,12 +417,12 @@ Partial Public Class f_wizardio
 
                         ' Dropping the last character removes the trailing delimiter, e.g.
                         ' "<date>;<close>;" becomes "<date>;<close>". This works only for a
-                        ' one-character delimiter. combo0 must not be blank, otherwise the string
-                        ' is empty and Mid receives a length of -1.
-                        If ric = 0 Then intestazione = intestazione & Mid(wdata, 1, Len(wdata) - 1) & vbCrLf
+                        ' one-character delimiter. If combo0 is blank, the string is empty and
+                        ' an empty line is written.
+                        If ric = 0 Then intestazione = intestazione & Mid(wdata, 1, Math.Max(0, Len(wdata) - 1)) & vbCrLf
 
                         ' The whole file is built in memory and written once after the loop.
-                        intestazione = intestazione & Mid(ntick, 1, Len(ntick) - 1) & vbCrLf
+                        intestazione = intestazione & Mid(ntick, 1, Math.Max(0, Len(ntick) - 1)) & vbCrLf
                         ric = ric + 1
                         Application.DoEvents()
                     Next
