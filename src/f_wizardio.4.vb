@@ -156,7 +156,7 @@ Partial Public Class f_wizardio
                         nomebase = ""
                         ' Slots past this line's field count keep the values from the previous
                         ' line, because dr3 is not cleared between lines.
-                        For i = 0 To sline.Length - 1
+                        For i = 0 To Math.Min(sline.Length - 1, UBound(dr3))
                             dr3(i) = sline(i)
                         Next
 
