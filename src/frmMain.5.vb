@@ -263,7 +263,7 @@ Partial Public Class frmMain
 
         ' The workspace is reloaded only when this preference is set and Models\Default.alx
         ' exists.
-        If PreferenzeGenerali.GeneraleCaricaUltimoAmbiente = 0 Then Exit Sub
+        If PreferenzeGenerali.GeneraleCaricaUltimoAmbiente = 0 Then GoTo rileggiseparatori
 
         'Carico ultimo ambiente
 
@@ -273,7 +273,7 @@ Partial Public Class frmMain
         Dim ft As Integer, fn As String
         ft = PreferenzeGenerali.GraficoMDIChild
         fn = path_db & "Modelli\Default.alx"
-        If My.Computer.FileSystem.FileExists(fn) = False Then Exit Sub
+        If My.Computer.FileSystem.FileExists(fn) = False Then GoTo rileggiseparatori
 
 ' Closing a form removes it from OpenForms while the For Each is walking it, so the loop restarts
 ' from the top after every Close until only frmMain is left.
@@ -481,6 +481,7 @@ ritornoachiamante:
             f_videocorso.Show()
         End If
 
+rileggiseparatori:
         're-leggi separatore internazionale
 
         Value_sDecimal_C_U = My.Computer.Registry.GetValue( _
