@@ -27,7 +27,10 @@ Partial Public Class frmMain
 
         Dim namedatabase As String = ""
         namedatabase = InputBox("Digitare il nome del nuovo Database Dati di Momentum X :", PGLABEL, "NuovoDB.mdb")
-        If namedatabase = "" Then Exit Sub
+        If namedatabase = "" Then
+            RiattivaTimer()
+            Exit Sub
+        End If
         'se il file non contiene la dicitura ".mdb" la si aggiunge
         If InStr(LCase(namedatabase), ".mdb") = 0 Then
             namedatabase = namedatabase + ".mdb"
@@ -38,6 +41,7 @@ Partial Public Class frmMain
         ' existing file.
         If Dir$(path_db + namedatabase) <> "" Then
             MsgBox("File di Database già esistente !!!  Ripetere l'operazione con un nome di file diverso.", MsgBoxStyle.Critical, PGLABEL)
+            RiattivaTimer()
             Exit Sub
         End If
 
@@ -101,6 +105,12 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub RiattivaTimer()
+        timer1.Enabled = True
+        TimerExcel.Enabled = Me.CiclaAggExcel.Checked
+        TimerTicker.Enabled = (TickerToolStripMenuItem.CheckState <> CheckState.Unchecked)
+    End Sub
+
     Private Sub SalvaConNomeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click, SalvaConNomeToolStripMenuItem.Click
         On Error Resume Next
 
@@ -130,6 +140,7 @@ Partial Public Class frmMain
             ' match on the full path (with "\" and "/" alike: the dialog gives "/", path_db ends in "\").
             If Replace(nomenewnome_db, "\", "/") = Replace(name_db, "\", "/") Then
                 MsgBox("Copia del Database non autorizzata. Non è possibile copiare il Database Dati sul Database di Sistema !!!", MsgBoxStyle.Exclamation, "Applicazione Momentum ...")
+                RiattivaTimer()
                 Exit Sub
             Else
                 Me.Cursor = Cursors.WaitCursor
@@ -140,7 +151,17 @@ Partial Public Class frmMain
                 DBConnessione2.Close()
                 DBConnessione2 = Nothing
                 My.Application.DoEvents()
+                Err.Clear()
                 FileCopy(name_db2, nomenewnome_db)
+                If Err.Number <> 0 Then
+                    MsgBox("Errore: " & Trim(Str(Err.Number)) & "  " & Err.Description, MsgBoxStyle.Exclamation, "Applicazione Momentum ...")
+                    Err.Clear()
+                    DBConnessione2 = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & name_db2)
+                    DBConnessione2.Open()
+                    Me.Cursor = Cursors.Default
+                    RiattivaTimer()
+                    Exit Sub
+                End If
                 My.Application.DoEvents()
                 adesso = Now
                 ' This waits five seconds after the copy, pumping messages, before the copied file
@@ -444,10 +465,10 @@ Partial Public Class frmMain
                     cmdodbc.Connection = DBConnessione2
                     cmdodbc.CommandType = CommandType.Text
                     cmdsql = "SELECT Data, Chiusura, Differenza FROM Valori WHERE RNTitolo=%n AND Data=%d "
-                    ' Formatting Now to a date and back drops the time of day, so only the row
+                    ' Taking the date part of Now drops the time of day, so only the row
                     ' stored for today's date can match. The %n and %d markers are handed to
                     ' SetParSQL with the row number and that date.
-                    SetParSQL(cmdsql, valriga, CDate(Format(Now, "dd/MM/yyyy")))
+                    SetParSQL(cmdsql, valriga, Now.Date)
                     cmdodbc.CommandText = cmdsql
                     ' Torno ad usare Adequery con risultanti valori !!!
                     dacmdodbc = New OleDbDataAdapter
@@ -458,8 +479,8 @@ Partial Public Class frmMain
                     ' and the equal image.
                     If dsodbcdataset.Tables(0).Rows.Count > 0 Then
 
-                        valprezzo = CSng(Trim(Str(dsodbcdataset.Tables(0).Rows(0).Item(1))))
-                        valvpercentuale = CSng(Trim(Str(dsodbcdataset.Tables(0).Rows(0).Item(2))))
+                        valprezzo = CSng(dsodbcdataset.Tables(0).Rows(0).Item(1))
+                        valvpercentuale = CSng(dsodbcdataset.Tables(0).Rows(0).Item(2))
 
                     End If
                     dsodbcdataset = Nothing
