@@ -65,7 +65,7 @@ Partial Public Class frmMain
                                 cmdsql = "SELECT RN FROM Titoli WHERE Nome=%s "
                                 ' The title name is the text before the first "[", trimmed. For
                                 ' example, "ENI [ENI.MI]" looks up "ENI".
-                                SetParSQL(cmdsql, Trim(Mid(currentRow(6), 1, InStr(currentRow(6), "[") - 1)))
+                                SetParSQL(cmdsql, Trim(Mid(currentRow(6), 1, InStr(currentRow(6) & "[", "[") - 1)))
                                 Cmd.CommandText = cmdsql
                                 Adp = New System.Data.OleDb.OleDbDataAdapter
                                 Adp.SelectCommand = Cmd
