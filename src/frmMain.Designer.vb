@@ -655,7 +655,7 @@ Partial Class frmMain
         '
         Me.PortafogliToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ApriUnPortafoglioListaToolStripMenuItem, Me.ArchivioDeiPortafogliEListeTitoliToolStripMenuItem, Me.ToolStripSeparator6, Me.AcquistaOVendiUnTitoloDelPortafoglioCorrenteToolStripMenuItem, Me.ListaDiTutteLeOperazioniDiAcquistoOVenditaDelPortafoglioCorrenteToolStripMenuItem, Me.ToolStripSeparator38, Me.FunzioniCancellazionePortToolStripMenuItem})
         Me.PortafogliToolStripMenuItem.Name = "PortafogliToolStripMenuItem"
-        Me.PortafogliToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.PortafogliToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.PortafogliToolStripMenuItem.Size = New System.Drawing.Size(71, 20)
         Me.PortafogliToolStripMenuItem.Text = "&Portafogli"
         '
