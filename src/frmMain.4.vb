@@ -14,7 +14,7 @@ Partial Public Class frmMain
         ' for Sunday and 7 for Saturday, the same values as those enum members.
         If PreferenzeGenerali.YahooTemporizzaLimitaFeriali <> 0 And Weekday(Now, FirstDayOfWeek.Sunday) <> FirstDayOfWeek.Sunday And Weekday(Now, FirstDayOfWeek.Sunday) <> FirstDayOfWeek.Saturday Or PreferenzeGenerali.YahooTemporizzaLimitaFeriali = 0 Then
             ' Both ends of the window are inclusive.
-            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo <> 0 And Now >= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle) And Now <= CDate(Format(Today, "dd/MM/yyyy") + " " + PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle) Or PreferenzeGenerali.YahooTemporizzaLimitaIntervallo = 0 Then
+            If PreferenzeGenerali.YahooTemporizzaLimitaIntervallo <> 0 And Now >= Today + CDate(PreferenzeGenerali.YahooTemporizzaLimitaIntervalloDalle).TimeOfDay And Now <= Today + CDate(PreferenzeGenerali.YahooTemporizzaLimitaIntervalloAlle).TimeOfDay Or PreferenzeGenerali.YahooTemporizzaLimitaIntervallo = 0 Then
                 ' The strict < means at least the full cycle has elapsed. With a cycle of 5 and a
                 ' last launch at 10:00, the next run is on the first tick after 10:05.
                 If DateAdd("n", PreferenzeGenerali.YahooTemporizzaCiclaMinuti, oralancio) < Now Then
