@@ -225,6 +225,15 @@ Public Class OpzioniTest
         f.edittitolo.PerformClick()
         f.ButtonChiudi.PerformClick()
         Assert.Equal({"ENEL.MI;Enel", "ENI2.MI;Eni"}, Righe(cartella, "Azioni"))
+        ' a list emptied of every title keeps its file
+        f = New f_modificaliste
+        f.Show()
+        Do While f.listtit.Items.Count > 0
+            f.listtit.SetSelected(0, True)
+            f.muovidx.PerformClick()
+        Loop
+        f.ButtonChiudi.PerformClick()
+        Assert.True(File.Exists(Path.Combine(cartella, "Liste Titoli Yahoo", "Azioni.lis")))
     End Sub
 
     ' The preferred lists are shown on opening and kept by OK; a list made while f_modificaliste is

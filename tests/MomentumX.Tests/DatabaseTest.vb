@@ -97,6 +97,7 @@ Public Class DatabaseTest
             Assert.Equal(1, r.Messaggi.Count)
         End Using
         Assert.Equal(1, Conta("Titoli"))
+        Assert.True(Forme.frmMain.timer1.Enabled)      ' the refresh goes on after the refusal
     End Sub
 
     <Fact>

@@ -31,7 +31,7 @@ Public Class MetaStockTest
     Public Sub ImportaCartellaESottoCartelle()
         Dim cartella As String = Ambiente.Prepara()
         Dim ms As String = CartellaMS(cartella)
-        ScriviMS(Path.Combine(ms, "Italia"), 1, "FIAT", "F.MI", QuoteFIAT)
+        ScriviMS(Path.Combine(ms, "Italia"), 1, "FIAT", "F.MI", QuoteFIAT, 6)
         With MMain.PreferenzeGenerali
             .MetastockVisualizzaOpzioni = 0 : .MetastockCartellaPrincipale = ms : .MetastockCreaTitoli = -1
             .MetastockImportaDatiRecenti = 0 : .MetastockImportaDefinizioni = 0 : .YahooAzioniImporta = -1
@@ -51,6 +51,9 @@ Public Class MetaStockTest
         Assert.Equal(#1/2/2005#, CDate(v.Rows(1)(0)))
         Assert.Equal({10.5, 12.75, 10.25, 12.5, 2500.0}, {CDbl(v.Rows(1)(1)), CDbl(v.Rows(1)(2)), CDbl(v.Rows(1)(3)), CDbl(v.Rows(1)(4)), CDbl(v.Rows(1)(5))})
         Assert.Equal(19.05, CDbl(v.Rows(1)(6)), 2)
+        ' FIAT's file has six fields, 24-byte records
+        v = Ambiente.Righe("SELECT Chiusura FROM Valori, Titoli WHERE Titoli.RN=Valori.RNTitolo AND Ticker1='F.MI' ORDER BY Data")
+        Assert.Equal({4.25, 4.5}, v.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))).ToArray())
     End Sub
 
     ' A second import of the same folder updates the stored quotes and adds no row.
@@ -166,16 +169,16 @@ Public Class MetaStockTest
     End Function
 
     ' Adds (or rewrites) entry numfile of the folder's MASTER and writes F<numfile>.DAT, named in
-    ' MetaStock's upper case: 53-byte Master entries, 28-byte records of seven MBF values, as
-    ' MMS2Mom reads them.
-    Friend Shared Sub ScriviMS(ByVal cartella As String, ByVal numfile As Integer, ByVal nome As String, ByVal ticker As String, ByVal quote As Single(,))
+    ' MetaStock's upper case: 53-byte Master entries, records of campi MBF values (seven: 28
+    ' bytes, six: 24 bytes, without the open interest), as MMS2Mom reads them.
+    Friend Shared Sub ScriviMS(ByVal cartella As String, ByVal numfile As Integer, ByVal nome As String, ByVal ticker As String, ByVal quote As Single(,), Optional ByVal campi As Integer = 7)
         Directory.CreateDirectory(cartella)
         Dim master As String = Path.Combine(cartella, "MASTER")
         Dim m As Byte() = If(File.Exists(master), File.ReadAllBytes(master), New Byte(52) {})
         If m.Length < (numfile + 1) * 53 Then Array.Resize(m, (numfile + 1) * 53)
         m(0) = CByte(numfile) : m(2) = CByte(numfile + 1)
         Dim e As Integer = numfile * 53
-        m(e) = CByte(numfile) : m(e + 1) = AscW("e"c) : m(e + 3) = 28 : m(e + 4) = 7
+        m(e) = CByte(numfile) : m(e + 1) = AscW("e"c) : m(e + 3) = CByte(campi * 4) : m(e + 4) = CByte(campi)
         Text.Encoding.ASCII.GetBytes(nome.PadRight(16)).CopyTo(m, e + 7)
         Mbf(quote(0, 0)).CopyTo(m, e + 25)
         Mbf(quote(quote.GetLength(0) - 1, 0)).CopyTo(m, e + 29)
@@ -184,12 +187,12 @@ Public Class MetaStockTest
         File.WriteAllBytes(master, m)
 
         Dim n As Integer = quote.GetLength(0)
-        Dim d As Byte() = New Byte((n + 1) * 28 - 1) {}
+        Dim d As Byte() = New Byte((n + 1) * campi * 4 - 1) {}
         BitConverter.GetBytes(CShort(n + 1)).CopyTo(d, 0)
         BitConverter.GetBytes(CShort(n + 1)).CopyTo(d, 2)
         For r As Integer = 0 To n - 1
             For c As Integer = 0 To 5
-                Mbf(quote(r, c)).CopyTo(d, (r + 1) * 28 + c * 4)
+                Mbf(quote(r, c)).CopyTo(d, ((r + 1) * campi + c) * 4)
             Next
         Next
         File.WriteAllBytes(Path.Combine(cartella, "F" & numfile & ".DAT"), d)

@@ -54,6 +54,8 @@ Public Class PortafogliTest
         f.ButtonNew.PerformClick()
         Dialoghi.Rispondi("UNO", "Due")       ' the same name again, then another one
         f.ButtonNew.PerformClick()
+        f.t_nome.Text = "Uno"                 ' Due renamed as the other one is refused
+        Dialoghi.Rispondi("OK")
         f.ButtonChiudi.PerformClick()
         Assert.Equal({"Due", "Uno"}, Ambiente.Righe("SELECT Nome FROM Portafogli ORDER BY Nome").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
@@ -107,6 +109,15 @@ Public Class PortafogliTest
         Assert.Equal("V", t.Rows(2)("Tipo"))
         Assert.Equal(vendita, CLng(t.Rows(0)("RNOperazione")))
         Assert.Equal({3.0, 24.0, 0.0}, {CDbl(t.Rows(1)("Quote")), CDbl(t.Rows(1)("Importo")), CDbl(t.Rows(1)("RNOperazione"))})
+        ' a sale of more than the 3 quotes held is refused
+        Dim h As New f_acquisto
+        h.Show()
+        h.o_tipo2.Checked = True
+        h.t_quote.Text = "5"
+        Dialoghi.Rispondi("OK")
+        h.ok.PerformClick()
+        h.Close()
+        Assert.Equal(3, Ambiente.Righe("SELECT * FROM Operazioni").Rows.Count)
         MMain.rntitolo = TitoliTest.NuovoTitolo("Niente", "P", 8)
         Dim g As New f_acquisto
         g.Show()
@@ -192,16 +203,18 @@ Public Class PortafogliTest
     <Fact>
     Public Sub EliminaPortafoglio()
         Ambiente.Prepara()
-        NuovoPortafoglio("Resta") : Attiva("Via", NuovoPortafoglio("Via"))
+        Dim resta = NuovoPortafoglio("Resta") : Attiva("Via", NuovoPortafoglio("Via"))
         Dim f = Momentum_X.My.MyProject.Forms.f_portafogli
         f.Show()
         Dialoghi.Rispondi("Sì")
         f.ButtonElimina.PerformClick()
         Assert.Equal("Resta", f.l_prop.Text)
-        f.Close()
         Assert.Equal({"Resta"}, Colonna("SELECT Nome FROM Portafogli"))
         Assert.Equal(0L, CLng(MMain.rnportafoglio))
         Assert.Equal("Nessun Portafoglio Attivo.", Momentum_X.My.MyProject.Forms.frmMain.ToolStripStatusLabel.Text)
+        f.ButtonAttiva.PerformClick()         ' the portfolio left is the one activated
+        f.Close()
+        Assert.Equal(resta, CLng(MMain.rnportafoglio))
     End Sub
 
     ' "Aggiungi": Yes adds the title chosen in f_scegli, No the whole basket of the chosen title.
