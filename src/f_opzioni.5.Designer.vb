@@ -1,4 +1,0 @@
-Partial Class f_opzioni
-    Inherits System.Windows.Forms.Form
-
-End Class
