@@ -5,7 +5,7 @@ Partial Class ExplorerStyleViewer
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' FileListView.vb:485 disposes the dialog inside the list's double-click, and Mono then
+        ' FileListView.OnItemActivate disposes the dialog inside the list's double-click, and Mono then
         ' still hands the mouse-up to the disposed list (ObjectDisposedException ends the program).
         ' While shown modally, the dispose only ends ShowDialog, as closing a dialog does.
         If disposing AndAlso Me.Modal AndAlso Me.Visible Then

@@ -3,7 +3,7 @@ Imports System.IO
 ''' <summary>
 ''' Folder browser for Metastock data: a folder tree beside a FileListView. Selecting a folder lists
 ''' its titles; activating titles imports them, sets rntitolo and disposes this form through
-''' Me.Parent.Parent.Parent of the list (FileListView.vb:485), so the list must stay exactly three
+''' Me.Parent.Parent.Parent of the list (FileListView.OnItemActivate), so the list must stay exactly three
 ''' levels below the form: Form > SplitContainer1 > Panel2 > FileListView1. Closing without
 ''' choosing leaves rntitolo at 0, which the callers read as "nothing opened".
 ''' </summary>
@@ -32,7 +32,7 @@ Public Class ExplorerStyleViewer
         inizio = Path.GetFullPath(inizio)
 
         ' The root node stands for a drive such as "C:\" with PathSeparator "\", so a FullPath reads
-        ' "C:\\Dati\Sub" and FileListView.vb:479 drops its fourth character to store "C:\Dati\Sub".
+        ' "C:\\Dati\Sub" and FileListView.OnItemActivate drops its fourth character to store "C:\Dati\Sub".
         ' The Unix root "/" is shown as the three characters "/./" for the same reason: the path
         ' "/./\home\user" works (MONO_IOMAP turns "\" into "/") and becomes "/./home\user".
         radice = Path.GetPathRoot(inizio)

@@ -391,7 +391,7 @@ Module MMain
     Public dtoperaz As Date
     Public oralancio As Date
     Public eodagg As Boolean
-    ' -1 until frmMain_Load has filled the minutes box (frmMain.6.vb:247).
+    ' -1 until frmMain_Load has filled the minutes box (frmMain.t_EODminuti_TextChanged).
     Public nochangemin As Integer = -1
     Public valore As Single
     Public Value_sDecimal_C_U As String = "."
@@ -538,7 +538,7 @@ Module MMain
         Value_sThousand_C_U = smig
     End Sub
 
-    ''' <summary>Opens the system and the data database, as frmMain.6.vb:37-48 reopens them.</summary>
+    ''' <summary>Opens the system and the data database, as frmMain.CompattaIlDatabaseCorrenteToolStripMenuItem_Click reopens them.</summary>
     Public Sub ApriDatabase()
         On Error Resume Next
         Err.Clear()
@@ -1837,7 +1837,7 @@ Module MMain
                     End If
                 Next
                 indm = MediaTS(ind, p.GGMediaStocastico)
-                ' The band of the chart's secondary TS on the stochastic (f_grafse.9.vb).
+                ' The band of the chart's secondary TS on the stochastic (f_grafse.Indicatori.vb).
                 soglia = Math.Abs(indm(n)) >= 50 + (p.TSSecSogliaPercStocastico / 100) * 50 Or Math.Abs(ind(n)) <= 50 - (p.TSSecSogliaPercStocastico / 100) * 50
             Case Else
                 Return 0
@@ -2254,6 +2254,6 @@ Module MMain
 
 End Module
 
-' Imported by f_grafse.15.vb; it has no members of its own.
+' Imported by f_grafse.StrumentiDisegno.vb; it has no members of its own.
 Namespace NewGen
 End Namespace

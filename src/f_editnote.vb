@@ -7,7 +7,7 @@ Public Class f_editnote
 
     Private Sub f_editnote_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Same choices, in the same order, as in f_titoli (F_Titoli.3.vb).
+        ' Same choices, in the same order, as in f_titoli (f_titoli.Caricamento.vb).
         c_note1.Items.Add("Fuori")
         c_note1.Items.Add("Fuori (Attenzione)")
         c_note1.Items.Add("Fuori (Neutri)")

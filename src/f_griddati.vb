@@ -61,7 +61,7 @@ Public Class f_griddati
     End Sub
 
     ''' <summary>
-    ''' Loads the quotes of rntitolo. Called on Load, by Rileggi and by the chart (F_GRAFSE.12.vb)
+    ''' Loads the quotes of rntitolo. Called on Load, by Rileggi and by the chart (f_grafse.Titolo.vb)
     ''' when the grid is already open; pending edits of the previous load are saved first,
     ''' because a new dataset would otherwise discard them.
     ''' </summary>

@@ -1,5 +1,5 @@
 ' Stand-in for JRO (Microsoft Jet and Replication Objects, a COM library): JetEngine.CompactDatabase
-' as frmMain.6.vb calls it. The .mdb files are SQLite databases (see stubs/OleDb), so the
+' as frmMain.Download.vb calls it. The .mdb files are SQLite databases (see stubs/OleDb), so the
 ' compaction is SQLite's VACUUM INTO the destination file. Both arguments are Jet connection
 ' strings: only their Data Source is used (Engine Type and the other keys are ignored).
 Imports Mono.Data.Sqlite

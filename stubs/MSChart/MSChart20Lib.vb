@@ -1,6 +1,6 @@
 ' Stand-in for the MSChart 2.0 ActiveX type library (MSChart20Lib, MSCHRT20.OCX): the enums with
 ' the type library's values and the chart's object chain, only as far as f_graflin uses them
-' (f_graflin.3.vb:75-162 and the series blocks from 2573). The objects only keep the settings;
+' (f_graflin.DrawGraph: its axis settings and its series blocks). The objects only keep the settings;
 ' AxMSChart (AxMSChart.vb) draws with them. Pen and frame widths are in twips, as in MSChart.
 Namespace Global.MSChart20Lib
 

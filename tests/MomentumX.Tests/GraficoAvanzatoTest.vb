@@ -23,7 +23,7 @@ Public Class GraficoAvanzatoTest
         Return rn
     End Function
 
-    ' The chart of the title, opened as frmMain opens it after f_scegli (frmMain.9.vb:163).
+    ' The chart of the title, opened as frmMain opens it after f_scegli (frmMain.CercaSuMSConPrezzo_Click).
     Private Shared Function Apri(ByVal rn As Long) As f_grafse
         MMain.rntitolo = rn
         Dim f As New f_grafse

@@ -157,7 +157,7 @@ Public Class PortafogliTest
         Dim rnp = Attiva("Mio", NuovoPortafoglio("Mio"))
         Dim rnt = TitoliTest.NuovoTitolo("Tit", "P", Enumerable.Range(0, 60).Select(Function(i) 10 + Math.Sin(i / 5.0)).ToArray())
         Dim rnt2 = TitoliTest.NuovoTitolo("Due", "P", 5, 6, 7)
-        ' Two titles: ElabGrid and the export work only on grids of more than one row (f_segf.vb:268, :1093).
+        ' Two titles: ElabGrid and the export work only on grids of more than one row (f_segf.ElabGrid and EsportaHtlm).
         MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO TitoliPortafoglio (RNPortafoglio, NP, RNTitolo) VALUES (?, 1, ?), (?, 2, ?)", rnp, rnt, rnp, rnt2)
         Dim f As New f_segf
         f.Show()
