@@ -1,7 +1,7 @@
 Imports System.Linq
 
 ''' <summary>
-''' The alarm jobs (issue 10): the four tests of the Allarmi menu, the toggles, the fired-alarm
+''' The alarm jobs: the four tests of the Allarmi menu, the toggles, the fired-alarm
 ''' grid, the re-arming of SL/TP, the per-title SL/TP grid and the pop-up, through frmMain's menu
 ''' items, on titles and quotes of the test's own (the last quote is today's, the evaluation day).
 ''' </summary>

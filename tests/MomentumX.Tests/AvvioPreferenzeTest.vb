@@ -1,6 +1,6 @@
 ''' <summary>
-''' Start, preferences and licence (issue 15); the preferences dialog f_opzioni and the lists of
-''' titles to download (issue 6).
+''' Start, preferences and licence; the preferences dialog f_opzioni and the lists of
+''' titles to download.
 ''' </summary>
 Public Module DialoghiForm
 

@@ -6,7 +6,7 @@ Imports System.Linq
 ''' </summary>
 Public Class DatiStoriciTest
 
-    ' Job 19: the toggle "Agg. da Excel" starts TimerExcel, whose ticks write the rows of the sheet
+    ' The toggle "Agg. da Excel" starts TimerExcel, whose ticks write the rows of the sheet
     ' in Valori. Dati/AggiornaRT.xls, sheet "Quotazioni", columns B to I (A is empty): ticker, close,
     ' diff %, open, min, max, volume, date; rows ENI.MI, XXX.MI (no title has it), G.MI.
     <Fact>
@@ -45,7 +45,7 @@ Public Class DatiStoriciTest
         Assert.Equal(22.25, CDbl(v.Rows(1)(2)))
     End Sub
 
-    ' Job 21: split dividing by 2, all titles, only the quotes of 2 and 3 June.
+    ' Split dividing by 2, all titles, only the quotes of 2 and 3 June.
     <Fact>
     Public Sub SplitPerDueSoloNelPeriodo()
         Dim s As f_split = ApriSplit()
@@ -62,7 +62,7 @@ Public Class DatiStoriciTest
         Assert.Equal(15.0, CDbl(v.Rows(2)(3)))
     End Sub
 
-    ' Job 21: daily % changes recomputed from the closes, all titles, all dates.
+    ' Daily % changes recomputed from the closes, all titles, all dates.
     <Fact>
     Public Sub RicalcolaDifferenze()
         Dim s As f_split = ApriSplit()

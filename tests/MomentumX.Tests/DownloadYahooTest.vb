@@ -72,7 +72,7 @@ Public Class DownloadYahooTest
         GetType(frmMain).GetMethod("timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty})
     End Sub
 
-    ' Job 10: history of the period 2-5 January 2024 for ENI.MI and XXX (which the server doesn't
+    ' History of the period 2-5 January 2024 for ENI.MI and XXX (which the server doesn't
     ' know): ENI.MI is created with its four days, nothing is made for XXX.
     <Fact>
     Public Sub ScaricaStorici()
@@ -111,7 +111,7 @@ Public Class DownloadYahooTest
         Assert.Equal("Eni", Ambiente.Righe("SELECT Nome FROM Titoli").Rows(0)(0))
     End Sub
 
-    ' Job 11: end-of-day download of today's quotes; the name comes from the page (import of the
+    ' End-of-day download of today's quotes; the name comes from the page (import of the
     ' descriptions on); an unknown ticker's "N/A" line writes nothing.
     <Fact>
     Public Sub ScaricaDatiOdierni()
@@ -129,9 +129,9 @@ Public Class DownloadYahooTest
         Assert.Equal(1, Ambiente.Righe("SELECT COUNT(*) FROM Titoli").Rows(0)(0))
     End Sub
 
-    ' Job 12 and its rules: timer1 downloads when a full cycle has passed, the menu item is
-    ' checked, it's a weekday (when limited to weekdays) and the time is inside the window (when
-    ' limited); the daily launch runs once in its minute on weekdays.
+    ' Timed download: timer1 downloads when a full cycle has passed, the menu item is checked, it's
+    ' a weekday (when limited to weekdays) and the time is inside the window (when limited); the
+    ' daily launch runs once in its minute on weekdays.
     <Fact>
     Public Sub DownloadCiclicoEGiornaliero()
         Prepara("G.MI")
@@ -183,7 +183,7 @@ Public Class DownloadYahooTest
         End Try
     End Sub
 
-    ' Job 14: the basket FTSEMIB (asked by InputBox) becomes "Liste Titoli Yahoo/FTSEMIB.lis" with
+    ' The basket FTSEMIB (asked by InputBox) becomes "Liste Titoli Yahoo/FTSEMIB.lis" with
     ' its tickers and names, and the list combos offer it; an unknown basket writes no list.
     <Fact>
     Public Sub ScaricaListaPaniere()
@@ -202,7 +202,7 @@ Public Class DownloadYahooTest
         Assert.Contains("FTSEMIB", Main.c_EODlista.Items.Cast(Of Object).Select(Function(x) CStr(x)))
     End Sub
 
-    ' Job 48: after the end-of-day download the ticker bar shows each title's close and change
+    ' After the end-of-day download the ticker bar shows each title's close and change
     ' of today.
     <Fact>
     Public Sub BarraTickerDaiDatiOdierni()

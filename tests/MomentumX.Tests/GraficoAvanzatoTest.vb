@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' The advanced chart f_grafse (issue 5, job 29): its drawing, the layout fields that the mouse
+''' The advanced chart f_grafse: its drawing, the layout fields that the mouse
 ''' handlers read back, the drawing tools and the print, on a title with quotes of the test's own.
 ''' </summary>
 Public Class GraficoAvanzatoTest

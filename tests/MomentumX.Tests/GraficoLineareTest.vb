@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 31, the linear multi-chart (f_graflin), read from the data grid of the MSChart stand-in:
+''' The linear multi-chart (f_graflin), read from the data grid of the MSChart stand-in:
 ''' two titles chosen in the preferences, from 1 to 6 March 2024; ENI has no quote on the 3rd and 4th.
 ''' </summary>
 Public Class GraficoLineareTest

@@ -26,7 +26,7 @@ Public Class MetaStockTest
         Assert.Equal(16, MMS2Mom.CVI(Chr(&H10) & Chr(0)))
     End Sub
 
-    ' Job 17: Dati Storici > Importa Storici da File Metastock, folder and sub-folders.
+    ' Dati Storici > Importa Storici da File Metastock, folder and sub-folders.
     <Fact>
     Public Sub ImportaCartellaESottoCartelle()
         Dim cartella As String = Ambiente.Prepara()
@@ -70,7 +70,7 @@ Public Class MetaStockTest
         Assert.Equal(13.0, CDbl(v.Rows(1)(0)))
     End Sub
 
-    ' Job 30: Grafici > Apri un Grafico da File Metastock; the title chosen in ExplorerStyleViewer is
+    ' Grafici > Apri un Grafico da File Metastock; the title chosen in ExplorerStyleViewer is
     ' imported and its chart opens.
     <Fact>
     Public Sub GraficoDaFileMetastock()
@@ -95,7 +95,7 @@ Public Class MetaStockTest
         grafici.ForEach(Sub(g) g.Close())
     End Sub
 
-    ' Job 18: a title is found by the date and close of one of its days, then imported.
+    ' A title is found by the date and close of one of its days, then imported.
     <Fact>
     Public Sub CercaTitoloPerPrezzo()
         Dim cartella As String = Ambiente.Prepara()
@@ -112,7 +112,7 @@ Public Class MetaStockTest
         Assert.Equal(2, Ambiente.Righe("SELECT RN FROM Valori").Rows.Count)
     End Sub
 
-    ' Job 20 (a): the wizard imports only the titles picked in f_seltms.
+    ' The wizard imports only the titles picked in f_seltms.
     <Fact>
     Public Sub WizardImportaTitoliScelti()
         Dim cartella As String = Ambiente.Prepara()
@@ -138,7 +138,7 @@ Public Class MetaStockTest
         Assert.Equal("F.MI", t.Rows(0)(0))
     End Sub
 
-    ' Job 22: the title archive takes Ticker1 from the title picked in a MetaStock folder.
+    ' The title archive takes Ticker1 from the title picked in a MetaStock folder.
     <Fact>
     Public Sub ArchivioCercaTickerMetastock()
         Dim cartella As String = Ambiente.Prepara()

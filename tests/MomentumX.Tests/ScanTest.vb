@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 34, the market scan (f_scan) with the filters built by f_filtris, on three titles with six
+''' The market scan (f_scan) with the filters built by f_filtris, on three titles with six
 ''' daily quotes each up to today (the scan's default date).
 ''' </summary>
 Public Class ScanTest

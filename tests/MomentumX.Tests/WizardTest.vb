@@ -1,7 +1,7 @@
 Imports System.Linq
 
 ''' <summary>
-''' The import/export wizard f_wizardio (job 20 b, c): ASCII import with the field mapping, export of
+''' The import/export wizard f_wizardio: ASCII import with the field mapping, export of
 ''' a title, a basket and the active portfolio's titles to Export\Ascii, and its .wie option files.
 ''' </summary>
 Public Class WizardTest
@@ -30,7 +30,7 @@ Public Class WizardTest
         Assert.Equal(Quote, File.ReadAllLines(Path.Combine(cartella, "Export", "Ascii", "ENI.MI.PRN")))
     End Sub
 
-    ' Job 20 (b): ";" file with date, close and volume only, the ticker from the file name.
+    ' ";" file with date, close and volume only, the ticker from the file name.
     <Fact>
     Public Sub ImportaCsvConMappaturaCampi()
         Dim cartella As String = Ambiente.Prepara()
@@ -54,7 +54,7 @@ Public Class WizardTest
         Assert.Equal({4.75, 4.75, 4.75, 4.75, 2000.0}, Enumerable.Range(2, 5).Select(Function(i) CDbl(v.Rows(1)(i))).ToArray())
     End Sub
 
-    ' Job 20 (c): the whole basket of the chosen title goes to Export\Ascii\<basket>.PRN.
+    ' The whole basket of the chosen title goes to Export\Ascii\<basket>.PRN.
     <Fact>
     Public Sub EsportaPaniere()
         Dim cartella As String = TreTitoli()
@@ -66,7 +66,7 @@ Public Class WizardTest
         Assert.Equal({"<ticker>", "ENI.MI", "G.MI"}, righe.Select(Function(r) r.Split(","c)(0)).ToArray())
     End Sub
 
-    ' Job 20 (c): with a portfolio open, the basket export takes the portfolio's titles instead.
+    ' With a portfolio open, the basket export takes the portfolio's titles instead.
     <Fact>
     Public Sub EsportaTitoliDelPortafoglio()
         Dim cartella As String = TreTitoli()
@@ -84,7 +84,7 @@ Public Class WizardTest
         Assert.Equal({"<ticker>", "AAPL", "ENI.MI"}, righe.Select(Function(r) r.Split(","c)(0)).ToArray())
     End Sub
 
-    ' Job 20: the options saved to a .wie model come back when it is loaded in a new wizard.
+    ' The options saved to a .wie model come back when it is loaded in a new wizard.
     <Fact>
     Public Sub ModelloWie()
         Dim cartella As String = Ambiente.Prepara()
