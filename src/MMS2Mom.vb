@@ -348,8 +348,9 @@ Module MMS2Mom
             System.Windows.Forms.Application.DoEvents()
 
             ' The count is the header's last_rec and is set before the loop; an early exit on a
-            ' short file returns one past the last complete record instead. Callers loop 1 To count - 1 because last_rec is one
-            ' past the last data record: a last_rec of 5 means records 1 to 4.
+            ' short file returns one past the last complete record instead. Callers loop 1 To
+            ' count - 1 because last_rec is one past the last data record: a last_rec of 5 means
+            ' records 1 to 4.
             LeggiDatiMS = CShort(MSDati1.last_rec)
 
             For i = 1 To MSDati1.last_rec - 1

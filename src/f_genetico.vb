@@ -320,7 +320,7 @@ Public Class f_genetico
 
         For i = 0 To POPSIZE - 1
             population(i) = newpopulation(i)
-            population(i).gene = CType(newpopulation(i).gene.Clone(), Double())
+            population(i).gene = newpopulation(i).gene.Clone()
         Next
     End Sub
     ''' <summary>
