@@ -27,10 +27,7 @@ Partial Public Class frmMain
 
         Dim namedatabase As String = ""
         namedatabase = InputBox("Digitare il nome del nuovo Database Dati di Momentum X :", PGLABEL, "NuovoDB.mdb")
-        If namedatabase = "" Then
-            RiattivaTimer()
-            Exit Sub
-        End If
+        If namedatabase = "" Then GoTo riattivatimer
         'se il file non contiene la dicitura ".mdb" la si aggiunge
         If InStr(LCase(namedatabase), ".mdb") = 0 Then
             namedatabase = namedatabase + ".mdb"
@@ -41,8 +38,7 @@ Partial Public Class frmMain
         ' existing file.
         If Dir$(path_db + namedatabase) <> "" Then
             MsgBox("File di Database già esistente !!!  Ripetere l'operazione con un nome di file diverso.", MsgBoxStyle.Critical, PGLABEL)
-            RiattivaTimer()
-            Exit Sub
+            GoTo riattivatimer
         End If
 
         Me.Cursor = Cursors.WaitCursor
@@ -91,6 +87,7 @@ Partial Public Class frmMain
         fscegli = 0
         Me.Cursor = Cursors.Default
 
+riattivatimer:
         ' TimerExcel and TimerTicker resume only if their toolbar and menu toggles are still on.
         timer1.Enabled = True
         If Me.CiclaAggExcel.Checked = True Then
@@ -103,12 +100,6 @@ Partial Public Class frmMain
         Else
             TimerTicker.Enabled = True
         End If
-    End Sub
-
-    Private Sub RiattivaTimer()
-        timer1.Enabled = True
-        TimerExcel.Enabled = Me.CiclaAggExcel.Checked
-        TimerTicker.Enabled = (TickerToolStripMenuItem.CheckState <> CheckState.Unchecked)
     End Sub
 
     Private Sub SalvaConNomeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click, SalvaConNomeToolStripMenuItem.Click
@@ -140,8 +131,7 @@ Partial Public Class frmMain
             ' match on the full path (with "\" and "/" alike: the dialog gives "/", path_db ends in "\").
             If Replace(nomenewnome_db, "\", "/") = Replace(name_db, "\", "/") Then
                 MsgBox("Copia del Database non autorizzata. Non è possibile copiare il Database Dati sul Database di Sistema !!!", MsgBoxStyle.Exclamation, "Applicazione Momentum ...")
-                RiattivaTimer()
-                Exit Sub
+                GoTo riattivatimer
             Else
                 Me.Cursor = Cursors.WaitCursor
                 CloseAllToolStripMenuItem_Click(Nothing, Nothing)
@@ -159,8 +149,7 @@ Partial Public Class frmMain
                     DBConnessione2 = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & name_db2)
                     DBConnessione2.Open()
                     Me.Cursor = Cursors.Default
-                    RiattivaTimer()
-                    Exit Sub
+                    GoTo riattivatimer
                 End If
                 My.Application.DoEvents()
                 adesso = Now
@@ -195,6 +184,7 @@ Partial Public Class frmMain
 
             End If
         End If
+riattivatimer:
         timer1.Enabled = True
         If Me.CiclaAggExcel.Checked = True Then
             TimerExcel.Enabled = True
