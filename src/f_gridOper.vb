@@ -15,8 +15,10 @@ Public Class f_gridoper
     End Sub
 
     Private Sub f_gridoper_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Pending grid edits are written when the form closes; FormClosed then drops the adapter
-        ' and DataSet.
+        ' Pending grid edits, with a cell still in edit, are written when the form closes;
+        ' FormClosed then drops the adapter and DataSet.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterOper.Update(DBResultOper, "Operazioni")
 
     End Sub
@@ -27,8 +29,10 @@ Public Class f_gridoper
     End Sub
 
     Private Sub rileggi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rileggi.Click
-        ' Pending edits are written first, because LoadGrOper replaces the DataSet and would drop
-        ' them.
+        ' Pending edits, with a cell still in edit, are written first, because LoadGrOper replaces
+        ' the DataSet and would drop them.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterOper.Update(DBResultOper, "Operazioni")
         LoadGrOper()
 
@@ -165,13 +169,18 @@ Public Class f_gridoper
     End Sub
 
     Private Sub salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salva.Click
+        ' A cell still in edit is committed to its row first, so that Update sees it.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterOper.Update(DBResultOper, "Operazioni")
 
     End Sub
 
     Private Sub VisualizzaTutte_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VisualizzaTutte.CheckStateChanged
-        ' Toggling the filter reloads the grid, so pending edits are saved before the DataSet is
-        ' replaced.
+        ' Toggling the filter reloads the grid, so pending edits, with a cell still in edit, are
+        ' saved before the DataSet is replaced.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterOper.Update(DBResultOper, "Operazioni")
         LoadGrOper()
 
@@ -179,9 +188,11 @@ Public Class f_gridoper
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         If DataGridView1.CurrentCell.ColumnIndex = 13 Then
-            ' Quote = Importo / ValQuota, e.g. 1000 / 12.5 = 80. Val returns Double, so a zero
-            ' unit price does not raise here.
-            DataGridView1(14, DataGridView1.CurrentCell.RowIndex).Value = Val(ClearValuta(DataGridView1(13, DataGridView1.CurrentCell.RowIndex).Value)) / Val(ClearValuta(DataGridView1(15, DataGridView1.CurrentCell.RowIndex).Value))
+            ' Quote = Importo / ValQuota, e.g. 1000 / 12.5 = 80. With a zero or empty unit price
+            ' the units cannot be derived and are left as they are.
+            If Val(ClearValuta(DataGridView1(15, DataGridView1.CurrentCell.RowIndex).Value)) <> 0 Then
+                DataGridView1(14, DataGridView1.CurrentCell.RowIndex).Value = Val(ClearValuta(DataGridView1(13, DataGridView1.CurrentCell.RowIndex).Value)) / Val(ClearValuta(DataGridView1(15, DataGridView1.CurrentCell.RowIndex).Value))
+            End If
         ElseIf DataGridView1.CurrentCell.ColumnIndex = 14 Then
             ' Importo = Quote * ValQuota, e.g. 80 * 12.5 = 1000; editing units or unit price both
             ' recompute the amount.
@@ -197,6 +208,8 @@ Public Class f_gridoper
         If rnportafoglio = 0 Then
             Exit Sub
         End If
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterOper.Update(DBResultOper, "Operazioni")
 
         f_scegli.ShowDialog()

@@ -145,10 +145,39 @@ Public Class PortafogliTest
         f.salva.PerformClick()
         Dim r = Ambiente.Righe("SELECT Quote, Importo FROM Operazioni ORDER BY RN").Rows(0)
         Assert.Equal({4.0, 32.0}, {CDbl(r(0)), CDbl(r(1))})
+        ' An amount on a row without unit price leaves the units, and Salva takes the cell still in edit.
+        f.DataGridView1(15, 1).Value = 0
+        f.DataGridView1.CurrentCell = f.DataGridView1(13, 1)
+        f.DataGridView1.BeginEdit(False)
+        f.DataGridView1.EditingControl.Text = "50"
+        f.salva.PerformClick()
+        r = Ambiente.Righe("SELECT Quote, Importo FROM Operazioni ORDER BY RN").Rows(1)
+        Assert.Equal({1.0, 50.0}, {CDbl(r(0)), CDbl(r(1))})
         Dialoghi.Rispondi("Sì")
         f.elimina.PerformClick()
         f.Close()
         Assert.Equal(0, Ambiente.Righe("SELECT * FROM Operazioni").Rows.Count)
+    End Sub
+
+    ' Every button that writes the grid, and closing it, takes a cell still in edit.
+    <Theory>
+    <InlineData("rileggi")>
+    <InlineData("VisualizzaTutte")>
+    <InlineData("NuovaOper")>
+    <InlineData("chiudi")>
+    Public Sub GrigliaOperazioniSalvaLaCellaInModifica(ByVal bottone As String)
+        Ambiente.Prepara()
+        Acquisto(Attiva("P", NuovoPortafoglio("P")), TitoliTest.NuovoTitolo("Tit", "P", 8), Today, 10, 8)
+        Dim f As New f_gridoper
+        f.Show()
+        f.DataGridView1.CurrentCell = f.DataGridView1(14, 0)
+        f.DataGridView1.BeginEdit(False)
+        f.DataGridView1.EditingControl.Text = "4"
+        Dialoghi.AlModale("f_scegli", Sub(s) CType(s, f_scegli).Cancel_Button.PerformClick())
+        Dim premuto = {f.rileggi, f.VisualizzaTutte, f.NuovaOper, f.chiudi}.First(Function(b) b.Name = bottone)
+        premuto.PerformClick()
+        Assert.Equal(4.0, CDbl(Ambiente.Righe("SELECT Quote FROM Operazioni").Rows(0)(0)))
+        f.Close()
     End Sub
 
     <Fact>
