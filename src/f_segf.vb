@@ -875,14 +875,14 @@ Public Class f_segf
 
                 If rpar.AttivazioneTSSec = True Then
                     If v_ind(rnvalori - 1) < v_indm(rnvalori - 1) And v_ind(rnvalori) > v_indm(rnvalori) Then
-                        If Math.Abs(v_indm(rnvalori)) >= (rpar.TSSecSogliaPercPC / 100) * rmax Then
+                        If Math.Abs(v_indm(rnvalori)) >= 50 + (rpar.TSSecSogliaPercStocastico / 100) * 50 Or Math.Abs(v_ind(rnvalori)) <= 50 - (rpar.TSSecSogliaPercStocastico / 100) * 50 Then
                             bmp = New Bitmap(My.Resources.sup2)
                             bmc = DataGridView1.Rows(kk).Cells(5)
                             bmc.Value = bmp
                             DataGridView1(32, kk).Value = "1"
                         End If
                     ElseIf v_ind(rnvalori - 1) > v_indm(rnvalori - 1) And v_ind(rnvalori) < v_indm(rnvalori) Then
-                        If Math.Abs(v_indm(rnvalori)) >= (rpar.TSSecSogliaPercPC / 100) * rmax Then
+                        If Math.Abs(v_indm(rnvalori)) >= 50 + (rpar.TSSecSogliaPercStocastico / 100) * 50 Or Math.Abs(v_ind(rnvalori)) <= 50 - (rpar.TSSecSogliaPercStocastico / 100) * 50 Then
                             bmp = New Bitmap(My.Resources.giup2)
                             bmc = DataGridView1.Rows(kk).Cells(5)
                             bmc.Value = bmp

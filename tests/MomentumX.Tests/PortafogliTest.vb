@@ -199,6 +199,29 @@ Public Class PortafogliTest
         Assert.Contains("Tit", html)
     End Sub
 
+    ' The secondary signal of the stochastic (column 32): on the last quote the stochastic (base 14,
+    ' average 3) crosses its average upward at about 46 over 41. Its own band (the average at least
+    ' 50 + 50 * soglia%, or the stochastic at most 50 - 50 * soglia%) keeps it at soglia 0 and
+    ' drops it at soglia 80.
+    <Fact>
+    Public Sub SegnaleSecondarioStocasticoSullaSuaBanda()
+        Ambiente.Prepara()
+        Dim rnp = Attiva("Mio", NuovoPortafoglio("Mio"))
+        Dim chiusure = {10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24, 23, 22, 21, 20, 19, 18, 19, 22.0}
+        Dim rnt = TitoliTest.NuovoTitolo("Zero", "P", chiusure)
+        Dim rnt2 = TitoliTest.NuovoTitolo("Ottanta", "P", chiusure)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET AttivazioneTSSec=-1")
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET TSSecSogliaPercStocastico=80 WHERE RN=?", rnt2)
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO TitoliPortafoglio (RNPortafoglio, NP, RNTitolo) VALUES (?, 1, ?), (?, 2, ?)", rnp, rnt, rnp, rnt2)
+        Dim f As New f_segf
+        f.Show()
+        f.LoadGrid()
+        f.ElabGrid()
+        Dim flag = Enumerable.Range(0, 2).ToDictionary(Function(k) CLng(f.DataGridView1(20, k).Value), Function(k) CStr(f.DataGridView1(32, k).Value))
+        Assert.Equal({"1", "0"}, {flag(rnt), flag(rnt2)})
+        f.Close()
+    End Sub
+
     ' 10 quotes bought at 10 on 01/01/2024, last close 12 on 01/07/2024 (182 days): return 20%,
     ' annualised 20 / 182 * 365.
     <Fact>
