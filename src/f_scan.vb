@@ -736,7 +736,7 @@ Public Class f_scan
 
                                 For r = j - paramtit.GGBaseVolatilita + 1 To j
 
-                                    somma1 = somma1 + (v_diff(r) - v_mm1(r)) ^ 2
+                                    somma1 = somma1 + (v_diff(r) - v_mm1(j)) ^ 2
 
                                 Next
 

@@ -106,6 +106,24 @@ Public Class ScanTest
         f.Close()
     End Sub
 
+    ' Historical volatility over 3 quotes: the differences 1, 2, 3 deviate from their window's
+    ' mean 2, so the value is Sqrt(2 / 3) * Sqrt(252).
+    <Fact>
+    Public Sub VolatilitaStoricaSullaMediaDellaFinestra()
+        Ambiente.Prepara()
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Titoli (Nome, Tipo, Paniere, GGBaseVolatilita) VALUES ('ENI', 'TITOLO', 'MIB', 3)")
+        Dim rn As Integer = CInt(Ambiente.Righe("SELECT MAX(RN) FROM Titoli").Rows(0)(0))
+        For g As Integer = 0 To 5
+            MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Chiusura, Differenza) VALUES (?, ?, 10, ?)", rn, Today.AddDays(g - 5), Math.Max(g - 2, 0))
+        Next
+        Dim f As New f_scan
+        f.Show()
+        f.combo1.SelectedIndex = 6
+        f.aggiorna.PerformClick()
+        Assert.Equal(Math.Sqrt(2 / 3) * Math.Sqrt(252), CDbl(f.DataGridView1.Item(10, 0).Value), 3)
+        f.Close()
+    End Sub
+
     ' With the comma as decimal separator (f_impint) the filters compare the same numbers.
     <Fact>
     Public Sub FiltroConLaVirgolaDecimale()
