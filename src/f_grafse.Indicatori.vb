@@ -679,7 +679,7 @@ Partial Public Class f_grafse
                     a = 0
 
                     For i = t - ParametriATT.GGBaseVolatilita + 1 To t
-                        a = a + (VettDatiGiorno(i).Differenza - VettDatiGiorno(i).MediaM1) ^ 2
+                        a = a + (VettDatiGiorno(i).Differenza - VettDatiGiorno(t).MediaM1) ^ 2
                     Next
                     ' Divides by the window length, not by length minus one.
                     a = a / (ParametriATT.GGBaseVolatilita - 0)

@@ -486,6 +486,27 @@ Public Class GraficoAvanzatoTest
         End Try
     End Sub
 
+    ' The volatility indicator over 3 days: the deviations of the last three differences are
+    ' taken from their window's mean.
+    <Fact>
+    Public Sub VolatilitaSullaMediaDellaFinestra()
+        Ambiente.Prepara()
+        Dim rn = TitoloConQuote(40)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET GGBaseVolatilita=3 WHERE RN=?", rn)
+        MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Valori SET Differenza=Chiusura WHERE RNTitolo=?", rn)
+        Dim f = Apri(rn)
+        Try
+            f.combo1.SelectedIndex = 6
+            Dim numval = CInt(Campo(f, "numval"))
+            Dim vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+            Dim d = Enumerable.Range(numval - 2, 3).Select(Function(i) CDbl(vett(i).Differenza)).ToArray()
+            Dim attesa = Math.Sqrt(d.Sum(Function(x) (x - d.Average()) ^ 2) / 3) * Math.Sqrt(252)
+            Assert.InRange(vett(numval).Indicatore, CSng(attesa) - 0.01F, CSng(attesa) + 0.01F)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ' Acts on the next modal dialog; an action that fails closes it, so a test cannot hang on it.
     Private Shared Sub Modale(ByVal azione As Action(Of Form))
         Dialoghi.Dialogo(Sub(d As Form)
