@@ -179,8 +179,8 @@ Partial Public Class f_grafse
         Dim OleDbDtAdapter1 As OleDbDataAdapter
         Dim OleDbCommand1 As OleDbCommand
 
-        ' Indices 0 to 100 are available, so a file can hold at most 101 buy, sell and result
-        ' lines.
+        ' Indices 0 to 100 to begin with; the arrays grow while the file is read, so a file may
+        ' hold any number of buy, sell and result lines.
         ReDim VettDtDEMA(100) : ReDim VettOpeDEMA(100)
         fileportdema = ""
         NumOpeDEMA = 0
@@ -199,6 +199,7 @@ Partial Public Class f_grafse
             Using fpDema As StreamReader = My.Computer.FileSystem.OpenTextFileReader(filetoread)
             Do While Not fpDema.EndOfStream
                 RigaLetta = fpDema.ReadLine
+                If NumOpeDEMA > UBound(VettOpeDEMA) Then ReDim Preserve VettDtDEMA(2 * NumOpeDEMA) : ReDim Preserve VettOpeDEMA(2 * NumOpeDEMA)
 
                 If InStr(RigaLetta, "Operazione di Acquisto") Then
                     NumOpeDEMA = NumOpeDEMA + 1
