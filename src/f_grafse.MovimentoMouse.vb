@@ -324,10 +324,10 @@ Partial Public Class f_grafse
 					rett.Height = t1.Y - t2.Y
 				End If
 
-				' The new frame is drawn only when an old one exists. The first move after a reset
-				' just records the pointer, and the second move draws only the old-position frame.
+				' The new frame is drawn on every move, and the old-position frame is erased once one
+				' was drawn, as for the lines above.
+				System.Windows.Forms.ControlPaint.DrawReversibleFrame(rett, System.Drawing.Color.FromArgb(0, 255 - ColorButton.ForeColor.R, 255 - ColorButton.ForeColor.G, 255 - ColorButton.ForeColor.B), System.Windows.Forms.FrameStyle.Dashed)
 				If xprec <> -1 Then
-					System.Windows.Forms.ControlPaint.DrawReversibleFrame(rett, System.Drawing.Color.FromArgb(0, 255 - ColorButton.ForeColor.R, 255 - ColorButton.ForeColor.G, 255 - ColorButton.ForeColor.B), System.Windows.Forms.FrameStyle.Dashed)
 					t1.X = linep1x + area.Left
 					t1.Y = linep1y + area.Top
 					t1 = PointToScreen(t1)
