@@ -57,6 +57,7 @@ Public Class AllarmiTest
     <Fact>
     Public Sub StopLossScattaSulSuperamentoUnaVoltaFinoAllaReimpostazione()
         Prepara()
+        Main().Show()                                            ' the alarm grid opens inside it
         Dim rn = Titolo("AllarmeSL=-1, AllarmeTP=-1", 100, 98, 96)
         Livello(rn, "<", 95) : Livello(rn, ">", 120)
         Main().TestSugliAllarmiStopLossETakeProfitToolStripMenuItem.PerformClick()
@@ -75,6 +76,7 @@ Public Class AllarmiTest
         Assert.Equal(0, Ambiente.Righe("SELECT * FROM SLeTP WHERE Scattato<>0").Rows.Count)
         Main().TestSugliAllarmiStopLossETakeProfitToolStripMenuItem.PerformClick()
         Assert.Equal(2, Allarmi().Length)                        ' re-armed: fires again
+        Main().Close()
     End Sub
 
     <Fact>
