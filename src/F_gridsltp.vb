@@ -30,6 +30,8 @@ Public Class f_gridsltp
     Private Sub f_gridsltp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Writes pending grid edits before the form goes, since FormClosed then drops the adapter
         ' and dataset.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterSLTP.Update(DBResultSLTP, "SLeTP")
     End Sub
 
@@ -47,6 +49,8 @@ Public Class f_gridsltp
     Private Sub rileggi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rileggi.Click
         '° Ricarica Griglia Quotazioni
         '-----------------------------
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterSLTP.Update(DBResultSLTP, "SLeTP")
         LoadGrSLTP()
     End Sub
@@ -203,6 +207,9 @@ Public Class f_gridsltp
     End Sub
 
     Private Sub salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salva.Click
+        ' A cell still in edit is committed to its row first, so that Update sees it.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterSLTP.Update(DBResultSLTP, "SLeTP")
     End Sub
 End Class

@@ -14,6 +14,8 @@ Public Class f_gridtitoli
         ' Pending grid edits are written on every close, including the close from titoli_Click.
         ' Update accepts the changes of the rows it saves, so a second Update right after finds
         ' nothing left to write.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterTmp.Update(DBResultTmp, "Titoli")
     End Sub
 
@@ -23,11 +25,16 @@ Public Class f_gridtitoli
 
     Private Sub salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salva.Click
         fscegli = 0
+        ' A cell still in edit is committed to its row first, so that Update sees it.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterTmp.Update(DBResultTmp, "Titoli")
     End Sub
 
     Private Sub titoli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles titoli.Click
         fscegli = 0
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterTmp.Update(DBResultTmp, "Titoli")
         f_titoli.MdiParent = frmMain
         f_titoli.Show()
@@ -39,6 +46,8 @@ Public Class f_gridtitoli
         fscegli = 0
         ' The reload replaces the DataSet, so unsaved edits are written first or they would be
         ' lost.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterTmp.Update(DBResultTmp, "Titoli")
         Call LoadGrTitoli()
     End Sub
@@ -202,6 +211,8 @@ Public Class f_gridtitoli
         fscegli = 0
         ' Saving before the modal dialog lets it work on the current database rows. The reload
         ' afterwards shows whatever the dialog changed.
+        DataGridView1.EndEdit()
+        DataGridView1.BindingContext(DataGridView1.DataSource).EndCurrentEdit()
         DBAdapterTmp.Update(DBResultTmp, "Titoli")
         prtitoli.ShowDialog()
         Call LoadGrTitoli()

@@ -193,6 +193,26 @@ Public Class AllarmiTest
         Assert.Equal({"<", "<"}, Ambiente.Righe("SELECT Tipo FROM SLeTP ORDER BY Valore DESC").Rows.Cast(Of DataRow).Select(Function(r) Trim(r(0))).ToArray())
     End Sub
 
+    ' Every button that writes the grid, and closing it, takes a cell still in edit.
+    <Theory>
+    <InlineData("salva")>
+    <InlineData("rileggi")>
+    <InlineData("chiudi")>
+    Public Sub GrigliaSLTPSalvaLaCellaInModifica(ByVal bottone As String)
+        Prepara()
+        MMain.rntitolo = Titolo("AllarmeSL=-1", 100)
+        Livello(MMain.rntitolo, "<", 95)
+        Dim f As New f_gridsltp
+        f.Show()
+        f.DataGridView1.CurrentCell = f.DataGridView1(1, 0)
+        f.DataGridView1.BeginEdit(False)
+        f.DataGridView1.EditingControl.Text = "90"
+        Dim premuto = {f.salva, f.rileggi, f.chiudi}.First(Function(b) b.Name = bottone)
+        premuto.PerformClick()
+        Assert.Equal(90.0, CDbl(Ambiente.Righe("SELECT Valore FROM SLeTP").Rows(0)(0)))
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub PopupPerOgniAllarmeETuttiLiChiude()
         Prepara()

@@ -107,6 +107,29 @@ Public Class TitoliTest
         Assert.Equal(33, CInt(r(1)))
     End Sub
 
+    ' Every button that writes the grid, and closing it, takes a cell still in edit.
+    <Theory>
+    <InlineData("salva")>
+    <InlineData("rileggi")>
+    <InlineData("titoli")>
+    <InlineData("proprieta")>
+    <InlineData("chiudi")>
+    Public Sub GrigliaTitoliSalvaLaCellaInModifica(ByVal bottone As String)
+        Ambiente.Prepara()
+        NuovoTitolo("Griglia", "P")
+        Dim f As New f_gridtitoli
+        f.Show()
+        f.DataGridView1.CurrentCell = f.DataGridView1(3, 0)
+        f.DataGridView1.BeginEdit(False)
+        f.DataGridView1.EditingControl.Text = "nuovo"
+        Dialoghi.AlModale("f_proptitoli", Sub(d) CType(d, f_proptitoli).Cancel.PerformClick())
+        Dim premuto = {f.salva, f.rileggi, f.titoli, f.proprieta, f.chiudi}.First(Function(b) b.Name = bottone)
+        premuto.PerformClick()
+        Assert.Equal("nuovo", CStr(Ambiente.Righe("SELECT Commento FROM Titoli").Rows(0)(0)))
+        f.Close()
+        Momentum_X.My.MyProject.Forms.f_titoli.Close()
+    End Sub
+
     <Fact>
     Public Sub ProprietaSoloCampiSpuntatiEPaniereScelto()
         Ambiente.Prepara()
