@@ -626,7 +626,7 @@ Public Class f_scan
                                 If somma1 - somma2 <> 0 Then
                                     v_mm1(j) = 100 * (v_chiu(j) - somma2) / (somma1 - somma2)
                                 Else
-                                    v_mm1(j) = v_ind(j - 1)
+                                    v_mm1(j) = v_mm1(j - 1)
                                 End If
 
                             Else

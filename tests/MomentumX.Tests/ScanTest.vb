@@ -106,21 +106,25 @@ Public Class ScanTest
         f.Close()
     End Sub
 
-    ' Historical volatility over 3 quotes: the differences 1, 2, 3 deviate from their window's
-    ' mean 2, so the value is Sqrt(2 / 3) * Sqrt(252).
-    <Fact>
-    Public Sub VolatilitaStoricaSullaMediaDellaFinestra()
+    ' The indicators over 3 quotes (the title's base set to 3) on the last of six days. Historical
+    ' volatility (6): the differences 1, 2, 3 deviate from their window's mean 2, so the value is
+    ' Sqrt(2 / 3) * Sqrt(252). Stochastic (4): a flat window (22, 22, 22) keeps the previous raw
+    ' value, 100, so the smoothed values 50, 75 go on to 87.5 and 93.75.
+    <Theory>
+    <InlineData(6, "GGBaseVolatilita", New Double() {0, 0, 0, 1, 2, 3}, 12.96148)>
+    <InlineData(4, "GGBaseStocastico", New Double() {0, 1, 2, 2, 2, 2}, 93.75)>
+    Public Sub IndicatoreSuTreQuote(ByVal indicatore As Integer, ByVal base As String, ByVal valori() As Double, ByVal atteso As Double)
         Ambiente.Prepara()
-        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Titoli (Nome, Tipo, Paniere, GGBaseVolatilita) VALUES ('ENI', 'TITOLO', 'MIB', 3)")
+        MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Titoli (Nome, Tipo, Paniere, " & base & ") VALUES ('ENI', 'TITOLO', 'MIB', 3)")
         Dim rn As Integer = CInt(Ambiente.Righe("SELECT MAX(RN) FROM Titoli").Rows(0)(0))
         For g As Integer = 0 To 5
-            MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Chiusura, Differenza) VALUES (?, ?, 10, ?)", rn, Today.AddDays(g - 5), Math.Max(g - 2, 0))
+            MMain.EseguiSQL(MMain.DBConnessione2, "INSERT INTO Valori (RNTitolo, Data, Chiusura, Differenza) VALUES (?, ?, ?, ?)", rn, Today.AddDays(g - 5), 20 + valori(g), valori(g))
         Next
         Dim f As New f_scan
         f.Show()
-        f.combo1.SelectedIndex = 6
+        f.combo1.SelectedIndex = indicatore
         f.aggiorna.PerformClick()
-        Assert.Equal(Math.Sqrt(2 / 3) * Math.Sqrt(252), CDbl(f.DataGridView1.Item(10, 0).Value), 3)
+        Assert.Equal(atteso, CDbl(f.DataGridView1.Item(10, 0).Value), 3)
         f.Close()
     End Sub
 
