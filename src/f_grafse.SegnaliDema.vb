@@ -117,23 +117,23 @@ Partial Public Class f_grafse
 
             For i = 2 To numval
                 If i <= FirstSignal Then
-                    VettDatiGiorno(i).SegnaliTS = -1
+                    If VettDatiGiorno(i).SegnaliTS <= 0 Then VettDatiGiorno(i).SegnaliTS = -1
                 Else
                     If iope = 2 Or iope = 0 Then
                         'we're short, we can go long (BUY indication)
                         If (VettDatiGiorno(i - 1).MediaM1 <= VettDatiGiorno(i - 1).MediaM2 And _
                             VettDatiGiorno(i).MediaM1 > VettDatiGiorno(i).MediaM2) Then
                             ' A buy needs M1 at or below M2 on the previous day and above it
-                            ' today. The code (1 = buy, 2 = sell) is added to the value the day
-                            ' already holds.
-                            VettDatiGiorno(i).SegnaliTS = VettDatiGiorno(i).SegnaliTS + 1
+                            ' today. The code (1 = buy, 2 = sell) is added to the marks the day
+                            ' already holds; the -1 of a day in the secondary's warm-up counts as 0.
+                            VettDatiGiorno(i).SegnaliTS = Math.Max(VettDatiGiorno(i).SegnaliTS, 0) + 1
                             iope = 1
                         End If
                     ElseIf iope = 1 Then
                         'We are long, got short (SELL indication)
                         If (VettDatiGiorno(i - 1).MediaM1 >= VettDatiGiorno(i - 1).MediaM2 And _
                             VettDatiGiorno(i).MediaM1 < VettDatiGiorno(i).MediaM2) Then
-                            VettDatiGiorno(i).SegnaliTS = VettDatiGiorno(i).SegnaliTS + 2
+                            VettDatiGiorno(i).SegnaliTS = Math.Max(VettDatiGiorno(i).SegnaliTS, 0) + 2
                             iope = 2
                         End If
                     End If

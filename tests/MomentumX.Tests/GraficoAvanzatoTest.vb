@@ -507,6 +507,36 @@ Public Class GraficoAvanzatoTest
         End Try
     End Sub
 
+    ' Both trading systems on one chart, the secondary on the RSI. With main averages of 3 and 8
+    ' and an RSI of 70 days, the main signals inside the RSI's warm-up keep their codes, so they
+    ' alternate buy, sell from a buy; with main averages of 3 and 80 and an RSI of 14 days, the
+    ' RSI marks before day 80 stay.
+    <Fact>
+    Public Sub SegnaliDeiDueTradingSystemInsieme()
+        Ambiente.Prepara()
+        Dim rn = TitoloConQuote(200)
+        For Each medie In {({8, 70}), ({80, 14})}
+            MMain.EseguiSQL(MMain.DBConnessione2, "UPDATE Titoli SET AttivazioneTSSec=-1, TSPrGGMediaM1=3, TSPrGGMediaM2=?, GGBaseRSI=? WHERE RN=?", medie(0), medie(1), rn)
+            Dim f = Apri(rn)
+            Try
+                f.combo1.SelectedIndex = 0
+                f.vistspr.Checked = True
+                f.vistssec.Checked = True
+                Dim vett = CType(Campo(f, "VettDatiGiorno"), MMain.DatiGiorno())
+                Dim giorni = Enumerable.Range(1, CInt(Campo(f, "numval")))
+                If medie(0) = 8 Then
+                    Dim codici = giorni.Where(Function(i) vett(i).SegnaliTS > 0 AndAlso vett(i).SegnaliTS Mod 10 > 0).Select(Function(i) vett(i).SegnaliTS Mod 10).ToArray()
+                    Assert.NotEmpty(codici)
+                    Assert.Equal(Enumerable.Range(0, codici.Length).Select(Function(k) 1 + k Mod 2).ToArray(), codici)
+                Else
+                    Assert.Contains(giorni.Where(Function(i) i <= 80), Function(i) vett(i).SegnaliTS > 0 AndAlso (vett(i).SegnaliTS \ 10) Mod 10 > 0)
+                End If
+            Finally
+                f.Close()
+            End Try
+        Next
+    End Sub
+
     ' Acts on the next modal dialog; an action that fails closes it, so a test cannot hang on it.
     Private Shared Sub Modale(ByVal azione As Action(Of Form))
         Dialoghi.Dialogo(Sub(d As Form)
