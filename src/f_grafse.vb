@@ -687,7 +687,8 @@ Partial Public Class f_grafse
 
         ' Equity line of the main TS (units digit of SegnaliTS: 1 buy, 2 sell), in price units: it
         ' starts at the close of the first buy and follows the long (and, with Long+Short, the
-        ' short) positions, less the percent commissions. -1000000 marks the bars before it.
+        ' short) positions, less the percent commissions; out of the market it keeps its value,
+        ' from which the next buy goes on. -1000000 marks the bars before it.
         pos = 0
         For i = 1 To numval
             VettDatiGiorno(i).EquityL = -1000000
@@ -696,7 +697,7 @@ Partial Public Class f_grafse
             End If
             cifra = IIf(VettDatiGiorno(i).SegnaliTS > 0, VettDatiGiorno(i).SegnaliTS Mod 10, 0)
             If cifra = 1 And pos <> 1 Then
-                If pos = 0 Then VettDatiGiorno(i).EquityL = VettDatiGiorno(i).Chiusura
+                If pos = 0 Then VettDatiGiorno(i).EquityL = IIf(i > 1 AndAlso VettDatiGiorno(i - 1).EquityL <> -1000000, VettDatiGiorno(i - 1).EquityL, VettDatiGiorno(i).Chiusura)
                 pos = 1
                 VettDatiGiorno(i).EquityL = VettDatiGiorno(i).EquityL * (1 - (ParametriATT.TSCommissInPerc + ParametriATT.TSCommissOutPerc) / 100)
             ElseIf cifra = 2 And pos = 1 Then

@@ -509,8 +509,8 @@ Public Class GraficoAvanzatoTest
 
     ' Both trading systems on one chart, the secondary on the RSI. With main averages of 3 and 8
     ' and an RSI of 70 days, the main signals inside the RSI's warm-up keep their codes, so they
-    ' alternate buy, sell from a buy; with main averages of 3 and 80 and an RSI of 14 days, the
-    ' RSI marks before day 80 stay.
+    ' alternate buy, sell from a buy, and the equity line follows them; with main averages of 3
+    ' and 80 and an RSI of 14 days, the RSI marks before day 80 stay.
     <Fact>
     Public Sub SegnaliDeiDueTradingSystemInsieme()
         Ambiente.Prepara()
@@ -528,6 +528,10 @@ Public Class GraficoAvanzatoTest
                     Dim codici = giorni.Where(Function(i) vett(i).SegnaliTS > 0 AndAlso vett(i).SegnaliTS Mod 10 > 0).Select(Function(i) vett(i).SegnaliTS Mod 10).ToArray()
                     Assert.NotEmpty(codici)
                     Assert.Equal(Enumerable.Range(0, codici.Length).Select(Function(k) 1 + k Mod 2).ToArray(), codici)
+                    ' Long only and without commissions, the equity line goes on at the second buy
+                    ' from the value it kept out of the market.
+                    Dim acquisto = giorni.Where(Function(i) vett(i).SegnaliTS > 0 AndAlso vett(i).SegnaliTS Mod 10 = 1).ElementAt(1)
+                    Assert.Equal(vett(acquisto - 1).EquityL, vett(acquisto).EquityL)
                 Else
                     Assert.Contains(giorni.Where(Function(i) i <= 80), Function(i) vett(i).SegnaliTS > 0 AndAlso (vett(i).SegnaliTS \ 10) Mod 10 > 0)
                 End If
